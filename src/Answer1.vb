@@ -52,6 +52,46 @@ Partial Module Answer1
     End Function
 
 
+    Private Function CheckQ101() As Boolean
+        On Error Resume Next
+        Dim i As Integer
+        Dim iPara As Integer = 0
+        '見出し「利用手続きの流れ」の段落
+        For i = 1 To MyApp.ActiveDocument.Paragraphs.Count
+            If MyApp.ActiveDocument.Paragraphs(i).Range.Find.Execute(FindText:="利用手続きの流れ", Forward:=True) Then
+                iPara = i
+                Exit For
+            End If
+        Next
+
+        Q1 = True
+        ' The Navigation pane must stay open.
+        If MyApp.Application.CommandBars.Item("Navigation").Visible = False Then
+            Q1 = False
+        End If
+        ' The insertion point must be on the heading, or on the line below it where part 2 pastes.
+        If iPara = 0 Then
+            Q1 = False
+        ElseIf MyApp.ActiveDocument.ActiveWindow.Selection.Start < MyApp.ActiveDocument.Paragraphs(iPara).Range.Start Then
+            Q1 = False
+        ElseIf MyApp.ActiveDocument.ActiveWindow.Selection.Start >= MyApp.ActiveDocument.Paragraphs(iPara + 1).Range.End Then
+            Q1 = False
+        End If
+
+        Q2 = True
+        ' The screenshot is one picture on the line below the heading; the heading holds none.
+        If iPara = 0 Then
+            Q2 = False
+        ElseIf MyApp.ActiveDocument.Paragraphs(iPara + 1).Range.InlineShapes.Count <> 1 Then
+            Q2 = False
+        ElseIf MyApp.ActiveDocument.Paragraphs(iPara + 1).Range.InlineShapes(1).Type <> Word.WdInlineShapeType.wdInlineShapePicture Then
+            Q2 = False
+        ElseIf MyApp.ActiveDocument.Paragraphs(iPara).Range.InlineShapes.Count <> 0 Then
+            Q2 = False
+        End If
+
+    End Function
+
     Private Function CheckQ102() As Boolean
         ' Any COM error on a missing object is ignored and execution continues. Results are left
         ' in Q1 and Q2.
@@ -97,6 +137,34 @@ Partial Module Answer1
 
     End Function
 
+    Private Function CheckQ103() As Boolean
+        On Error Resume Next
+        Q1 = True
+        ' 1行目の段落だけが「表題」
+        If MyApp.ActiveDocument.Paragraphs(1).Style.NameLocal <> "表題" Then
+            Q1 = False
+        End If
+        If MyApp.ActiveDocument.Paragraphs(2).Style.NameLocal = "表題" Then
+            Q1 = False
+        End If
+
+        Q2 = True
+        ' The first three numbers must read I. II. III. (the period half or full width).
+        Dim strRoman() As String = {"I", "II", "III"}
+        Dim strNumber As String
+        If MyApp.ActiveDocument.Lists(1).ListParagraphs.Count < 3 Then
+            Q2 = False
+        Else
+            For i As Integer = 1 To 3
+                strNumber = MyApp.ActiveDocument.Lists(1).ListParagraphs(i).Range.ListFormat.ListString
+                If strNumber <> strRoman(i - 1) & "." And strNumber <> strRoman(i - 1) & "．" Then
+                    Q2 = False
+                End If
+            Next
+        End If
+
+    End Function
+
     Private Function CheckQ104() As Boolean
         On Error Resume Next
         Q1 = True
@@ -138,6 +206,132 @@ Partial Module Answer1
         End If
     End Function
 
+    Private Function CheckQ105() As Boolean
+        On Error Resume Next
+        Q1 = True
+        Dim i As Integer
+        Dim iTop As Integer = 0
+        '最上部にある図形
+        For i = 1 To MyApp.ActiveDocument.Shapes.Count
+            If iTop = 0 Then
+                iTop = i
+            ElseIf MyApp.ActiveDocument.Shapes(i).Top < MyApp.ActiveDocument.Shapes(iTop).Top Then
+                iTop = i
+            End If
+        Next
+
+        If iTop = 0 Then
+            Q1 = False
+        Else
+            With MyApp.ActiveDocument.Shapes(iTop).TextFrame
+                ' 文字列の配置「上」
+                If .VerticalAnchor <> Microsoft.Office.Core.MsoVerticalAnchor.msoAnchorTop Then
+                    Q1 = False
+                End If
+                ' The inserted text itself must be 18 pt.
+                Dim oRange As Word.Range
+                oRange = .TextRange
+                If oRange.Find.Execute(FindText:="社内レター", Forward:=True) = False Then
+                    Q1 = False
+                ElseIf oRange.Font.Size <> 18 Then
+                    Q1 = False
+                End If
+            End With
+        End If
+
+        Q2 = True
+        ' 最終版にする
+        If MyApp.ActiveDocument.Final <> True Then
+            Q2 = False
+        End If
+
+    End Function
+
+    Private Function CheckQ106() As Boolean
+        On Error Resume Next
+        Q1 = True
+        Dim oRange As Word.Range
+        Dim iPara As Integer
+        For iPara = 1 To MyApp.ActiveDocument.Paragraphs.Count
+            oRange = MyApp.ActiveDocument.Paragraphs(iPara).Range
+            If oRange.Find.Execute(FindText:="誤記内容　下表のとおり", Forward:=True) Then Exit For
+        Next
+        ' 水色 is turquoise; the paragraphs before and after stay without highlight.
+        If oRange.HighlightColorIndex <> Word.WdColorIndex.wdTurquoise Then
+            Q1 = False
+        End If
+        If MyApp.ActiveDocument.Paragraphs(iPara - 1).Range.HighlightColorIndex <> Word.WdColorIndex.wdNoHighlight Then
+            Q1 = False
+        End If
+        If MyApp.ActiveDocument.Paragraphs(iPara + 1).Range.HighlightColorIndex <> Word.WdColorIndex.wdNoHighlight Then
+            Q1 = False
+        End If
+
+        Q2 = True
+        ' The blog post is a new, unsaved document in Web Layout that carries the text over.
+        If MyApp.ActiveDocument.Path <> "" Then
+            Q2 = False
+        End If
+        If MyApp.ActiveWindow.View.Type <> Word.WdViewType.wdWebView Then
+            Q2 = False
+        End If
+        oRange = MyApp.ActiveDocument.Content
+        If oRange.Find.Execute(FindText:="誤記内容", Forward:=True) = False Then
+            Q2 = False
+        End If
+
+    End Function
+
+    Private Function CheckQ107() As Boolean
+        On Error Resume Next
+        Q1 = True
+        Dim i As Integer
+        Dim k As Integer
+        Dim blnEffect As Boolean
+        Dim iCount As Integer = 0
+        ' Exactly one picture, inline or floating, carries the art effect パステル：滑らか, and it is
+        ' on page 2.
+        With MyApp.ActiveDocument
+            For i = 1 To .InlineShapes.Count
+                blnEffect = False
+                For k = 1 To .InlineShapes(i).Fill.PictureEffects.Count
+                    blnEffect = blnEffect Or (.InlineShapes(i).Fill.PictureEffects(k).Type = Microsoft.Office.Core.MsoPictureEffectType.msoEffectPastelsSmooth)
+                Next
+                If blnEffect Then
+                    iCount = iCount + 1
+                    If .InlineShapes(i).Range.Information(Word.WdInformation.wdActiveEndPageNumber) <> 2 Then Q1 = False
+                End If
+            Next
+            For i = 1 To .Shapes.Count
+                blnEffect = False
+                For k = 1 To .Shapes(i).Fill.PictureEffects.Count
+                    blnEffect = blnEffect Or (.Shapes(i).Fill.PictureEffects(k).Type = Microsoft.Office.Core.MsoPictureEffectType.msoEffectPastelsSmooth)
+                Next
+                If blnEffect Then
+                    iCount = iCount + 1
+                    If .Shapes(i).Anchor.Information(Word.WdInformation.wdActiveEndPageNumber) <> 2 Then Q1 = False
+                End If
+            Next
+        End With
+        If iCount <> 1 Then
+            Q1 = False
+        End If
+
+        Q2 = True
+        ' 上下に分割: the upper pane's insertion point on page 1, the lower pane's on page 2.
+        With MyApp.ActiveWindow
+            If .Split <> True Then
+                Q2 = False
+            ElseIf .Panes.Count <> 2 Then
+                Q2 = False
+            Else
+                If .Panes(1).Selection.Information(Word.WdInformation.wdActiveEndPageNumber) <> 1 Then Q2 = False
+                If .Panes(2).Selection.Information(Word.WdInformation.wdActiveEndPageNumber) <> 2 Then Q2 = False
+            End If
+        End With
+
+    End Function
+
     Private Function CheckQ108() As Boolean
         On Error Resume Next
 
@@ -173,6 +367,207 @@ Partial Module Answer1
                 Q2 = False
             End If
         End With
+
+    End Function
+
+    Private Function CheckQ109() As Boolean
+        On Error Resume Next
+        Q1 = True
+        Dim i As Integer
+        ' タイトル(1段落目)の下の、空行でない最初の段落
+        For i = 2 To MyApp.ActiveDocument.Paragraphs.Count
+            If MyApp.ActiveDocument.Paragraphs(i).Range.Text <> vbCr Then Exit For
+        Next
+        ' Left and right indents of 2 characters; the title keeps its own indent.
+        If MyApp.ActiveDocument.Paragraphs(i).CharacterUnitLeftIndent <> 2 Then
+            Q1 = False
+        End If
+        If MyApp.ActiveDocument.Paragraphs(i).CharacterUnitRightIndent <> 2 Then
+            Q1 = False
+        End If
+        If MyApp.ActiveDocument.Paragraphs(1).CharacterUnitLeftIndent = 2 Then
+            Q1 = False
+        End If
+
+        Q2 = True
+        ' 単一ファイルWebページ (.mht) under the same name in the Documents folder.
+        If MyApp.ActiveDocument.SaveFormat <> Word.WdSaveFormat.wdFormatWebArchive Then
+            Q2 = False
+        End If
+        If MyApp.ActiveDocument.Name.IndexOf("w01-09.") <> 0 Then
+            Q2 = False
+        End If
+        If MyApp.ActiveDocument.Path.ToUpper() <> GetFolderPath(5).ToUpper() Then
+            Q2 = False
+        End If
+        If FileExist(GetFolderPath(5) & "\" & MyApp.ActiveDocument.Name) = False Then
+            Q2 = False
+        End If
+
+    End Function
+
+    Private Function CheckQ110() As Boolean
+        On Error Resume Next
+        Q1 = True
+        Dim oRange As Word.Range
+        oRange = MyApp.ActiveDocument.Content
+        ' The link sits on exactly this text and points to the given address.
+        If oRange.Find.Execute(FindText:="弊社のWebサイト", Forward:=True) = False Then
+            Q1 = False
+        ElseIf oRange.Hyperlinks.Count <> 1 Then
+            Q1 = False
+        ElseIf oRange.Hyperlinks(1).Range.Text <> "弊社のWebサイト" Then
+            Q1 = False
+        ElseIf oRange.Hyperlinks(1).Address.IndexOf("www.meron.xxx.jp") < 0 Then
+            Q1 = False
+        End If
+
+        Q2 = True
+        If MyApp.ActiveDocument.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Text.IndexOf("5周年キャンペーン") < 0 Then
+            Q2 = False
+        End If
+
+    End Function
+
+    Private Function CheckQ111() As Boolean
+        On Error Resume Next
+        Q1 = True
+        Dim i As Integer
+        ' Only that comment is gone: the others remain.
+        If MyApp.ActiveDocument.Comments.Count = 0 Then
+            Q1 = False
+        End If
+        For i = 1 To MyApp.ActiveDocument.Comments.Count
+            If MyApp.ActiveDocument.Comments(i).Range.Text.IndexOf("数量を確認すること") >= 0 Then
+                Q1 = False
+            End If
+        Next
+
+        Q2 = True
+        Dim iBottom As Integer = 0
+        '最下部のテキストボックス
+        For i = 1 To MyApp.ActiveDocument.Shapes.Count
+            If MyApp.ActiveDocument.Shapes(i).Type = Microsoft.Office.Core.MsoShapeType.msoTextBox Then
+                If iBottom = 0 Then
+                    iBottom = i
+                ElseIf MyApp.ActiveDocument.Shapes(i).Top > MyApp.ActiveDocument.Shapes(iBottom).Top Then
+                    iBottom = i
+                End If
+            End If
+        Next
+        If iBottom = 0 Then
+            Q2 = False
+        Else
+            With MyApp.ActiveDocument.Shapes(iBottom)
+                ' オフセット（斜め左下）: a visible shadow shifted left and down.
+                If .Shadow.Visible <> Microsoft.Office.Core.MsoTriState.msoTrue Then Q2 = False
+                If .Shadow.OffsetX >= 0 Then Q2 = False
+                If .Shadow.OffsetY <= 0 Then Q2 = False
+                ' 垂直方向の中央
+                If .TextFrame.VerticalAnchor <> Microsoft.Office.Core.MsoVerticalAnchor.msoAnchorMiddle Then Q2 = False
+            End With
+        End If
+
+    End Function
+
+    Private Function CheckQ112() As Boolean
+        On Error Resume Next
+        Q1 = True
+        Dim i As Integer
+        Dim iCol As Integer = 0
+        Dim strBuff1 As String
+        Dim strBuff2 As String
+        With MyApp.ActiveDocument.Tables(1)
+            ' The heading row stays on top; its 商品名 cell names the sort column.
+            For i = 1 To .Rows(1).Cells.Count
+                If .Rows(1).Cells(i).Range.Text.IndexOf("商品名") >= 0 Then
+                    iCol = i
+                    Exit For
+                End If
+            Next
+            If iCol = 0 Then
+                Q1 = False
+            End If
+            ' Rows 2 to 6 in ascending order of 商品名.
+            For i = 2 To 5
+                strBuff2 = .Rows(i).Cells(iCol).Range.Text
+                strBuff1 = .Rows(i + 1).Cells(iCol).Range.Text
+                If StrComp(strBuff1, strBuff2, CompareMethod.Text) < 0 Then
+                    Q1 = False
+                End If
+            Next
+        End With
+
+        Q2 = True
+        ' 透かし「至急 1」: the watermark object in the header, text 至急, laid diagonally.
+        Dim iCount As Integer = 0
+        With MyApp.ActiveDocument.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Shapes
+            For i = 1 To .Count
+                If .Item(i).Name.IndexOf("PowerPlusWaterMarkObject") = 0 Then
+                    iCount = iCount + 1
+                    If .Item(i).TextEffect.Text <> "至急" Then Q2 = False
+                    If .Item(i).Rotation <> 315 Then Q2 = False
+                End If
+            Next
+        End With
+        If iCount <> 1 Then
+            Q2 = False
+        End If
+
+    End Function
+
+    Private Function CheckQ113() As Boolean
+        On Error Resume Next
+        Q1 = True
+        Dim i As Integer
+        Dim oArt As Object = Nothing
+        Dim iLevel1 As Integer = 0
+        Dim iLevel2 As Integer = 0
+        ' The SmartArt graphic, inline or floating.
+        For i = 1 To MyApp.ActiveDocument.InlineShapes.Count
+            If MyApp.ActiveDocument.InlineShapes(i).HasSmartArt = Microsoft.Office.Core.MsoTriState.msoTrue Then
+                oArt = MyApp.ActiveDocument.InlineShapes(i).SmartArt
+            End If
+            If oArt IsNot Nothing Then Exit For
+        Next
+        If oArt Is Nothing Then
+            For i = 1 To MyApp.ActiveDocument.Shapes.Count
+                If MyApp.ActiveDocument.Shapes(i).HasSmartArt = Microsoft.Office.Core.MsoTriState.msoTrue Then
+                    oArt = MyApp.ActiveDocument.Shapes(i).SmartArt
+                End If
+                If oArt IsNot Nothing Then Exit For
+            Next
+        End If
+
+        If oArt Is Nothing Then
+            Q1 = False
+        Else
+            ' One first-level shape reading インターネット; of the four second-level shapes, one is
+            ' deleted.
+            For i = 1 To oArt.AllNodes.Count
+                If oArt.AllNodes(i).Level = 1 Then
+                    iLevel1 = iLevel1 + 1
+                    If oArt.AllNodes(i).TextFrame2.TextRange.Text <> "インターネット" Then Q1 = False
+                ElseIf oArt.AllNodes(i).Level = 2 Then
+                    iLevel2 = iLevel2 + 1
+                End If
+            Next
+            If iLevel1 <> 1 Then Q1 = False
+            If iLevel2 <> 3 Then Q1 = False
+        End If
+
+        Q2 = True
+        ' The theme part of the document must name the theme コンポジット (Composite).
+        Dim strXML As String = ""
+        Dim iPos As Integer
+        strXML = MyApp.ActiveDocument.WordOpenXML
+        iPos = strXML.IndexOf("<a:theme ")
+        If iPos < 0 Then
+            Q2 = False
+        Else
+            strXML = strXML.Substring(iPos, strXML.IndexOf(">", iPos) - iPos)
+            If strXML.IndexOf("name=""Composite""") < 0 And strXML.IndexOf("name=""コンポジット""") < 0 Then Q2 = False
+        End If
 
     End Function
 
@@ -341,6 +736,55 @@ err1:
 
     End Function
 
+
+    Private Function CheckQ118() As Boolean
+        On Error Resume Next
+        Q1 = True
+        Dim oRange As Word.Range
+        Dim dblWidth As Double = 0
+        ' The width of 【持ち込みの受付】 as it stands: one full-width character per character.
+        oRange = MyApp.ActiveDocument.Content
+        If oRange.Find.Execute(FindText:="【持ち込みの受付】", Forward:=True) Then
+            dblWidth = oRange.Text.Length * oRange.Font.Size
+        End If
+        ' 【所在地】 is fitted to that width.
+        oRange = MyApp.ActiveDocument.Content
+        If dblWidth = 0 Then
+            Q1 = False
+        ElseIf oRange.Find.Execute(FindText:="【所在地】", Forward:=True) = False Then
+            Q1 = False
+        ElseIf ValueCheckWithError(oRange.FitTextWidth, dblWidth, 1) = False Then
+            Q1 = False
+        End If
+
+        Q2 = True
+        Dim i As Integer
+        Dim k As Integer
+        Dim iPara As Integer = 0
+        Dim blnTab As Boolean
+        For i = 1 To MyApp.ActiveDocument.Paragraphs.Count
+            If MyApp.ActiveDocument.Paragraphs(i).Range.Find.Execute(FindText:="お問い合わせ先一覧", Forward:=True) Then
+                iPara = i
+                Exit For
+            End If
+        Next
+        If iPara = 0 Then
+            Q2 = False
+        Else
+            ' The five paragraphs below the heading hold a left tab with a leader at 20 characters
+            ' (210 pt at 10.5 pt); the heading holds none.
+            For i = iPara To iPara + 5
+                blnTab = False
+                With MyApp.ActiveDocument.Paragraphs(i).TabStops
+                    For k = 1 To .Count
+                        blnTab = blnTab Or (.Item(k).Alignment = Word.WdTabAlignment.wdAlignTabLeft And .Item(k).Leader <> Word.WdTabLeader.wdTabLeaderSpaces And ValueCheckWithError(.Item(k).Position, 210, 1))
+                    Next
+                End With
+                If blnTab <> (i > iPara) Then Q2 = False
+            Next
+        End If
+
+    End Function
 
     Private Function CheckQ119() As Boolean
         On Error Resume Next
