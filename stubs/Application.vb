@@ -1,0 +1,256 @@
+' Part of the Word stand-in (see README): the Application that CreateObject("Word.Application")
+' makes, its Documents, windows, views, command bars and options. Nothing here is Word: it keeps
+' what is set and opens and saves documents in the stand-in's own serialized form.
+Imports System.Runtime.InteropServices
+
+Namespace Microsoft.Office.Interop.Word
+
+    <ProgId("Word.Application")>
+    Public Class Application
+        Public ReadOnly Property Documents As Documents
+        Public ReadOnly Property Options As New Options
+        Public ReadOnly Property CommandBars As New CommandBars
+        Public Property Visible As Boolean
+
+        Public Sub New()
+            Documents = New Documents(Me)
+        End Sub
+
+        Public ReadOnly Property Application As Application
+            Get
+                Return Me
+            End Get
+        End Property
+
+        Public ReadOnly Property ActiveDocument As Document
+            Get
+                If Documents.Active Is Nothing Then Throw New COMException("This command is not available because no document is open.")
+                Return Documents.Active
+            End Get
+        End Property
+
+        Public ReadOnly Property ActiveWindow As Window
+            Get
+                Return ActiveDocument.ActiveWindow
+            End Get
+        End Property
+
+        Public ReadOnly Property Selection As Selection
+            Get
+                Return ActiveWindow.Selection
+            End Get
+        End Property
+
+        Public Sub Quit(Optional SaveChanges As Object = Nothing, Optional OriginalFormat As Object = Nothing, Optional RouteDocument As Object = Nothing)
+            Documents.Close(SaveChanges)
+        End Sub
+    End Class
+
+    Public Class Documents
+        Implements IEnumerable
+        Private ReadOnly app As Application
+        Private ReadOnly list As New List(Of Document)
+        Friend Active As Document
+
+        Friend Sub New(app As Application)
+            Me.app = app
+        End Sub
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return list.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(Index As Object) As Document
+            Get
+                If TypeOf Index Is String Then Return list.First(Function(d) d.Name = CStr(Index) OrElse d.FullName = CStr(Index))
+                Return list(CInt(Index) - 1)
+            End Get
+        End Property
+
+        Public Function Add(Optional Template As Object = Nothing, Optional NewTemplate As Object = Nothing, Optional DocumentType As Object = Nothing, Optional Visible As Object = Nothing) As Document
+            Dim doc As New Document()
+            doc.Name = "文書" & (list.Count + 1)
+            Attach(doc)
+            Return doc
+        End Function
+
+        ' Reads a document saved by the stand-in; a document with a password opens only with it.
+        Public Function Open(FileName As Object, Optional ConfirmConversions As Object = Nothing, Optional [ReadOnly] As Object = Nothing, Optional AddToRecentFiles As Object = Nothing,
+                             Optional PasswordDocument As Object = Nothing, Optional PasswordTemplate As Object = Nothing, Optional Revert As Object = Nothing,
+                             Optional WritePasswordDocument As Object = Nothing, Optional WritePasswordTemplate As Object = Nothing, Optional Format As Object = Nothing,
+                             Optional Encoding As Object = Nothing, Optional Visible As Object = Nothing) As Document
+            Dim path = Document.LocalPath(CStr(FileName))
+            Dim already = list.FirstOrDefault(Function(d) d.FullName = path)
+            If already IsNot Nothing Then Active = already : Return already
+            If Not File.Exists(path) Then Throw New COMException("File not found: " & path)
+            Dim doc As Document
+            Try
+                Using stream = File.OpenRead(path)
+                    doc = DirectCast(New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(stream), Document)
+                End Using
+            Catch ex As Exception
+                Throw New COMException("Word cannot open this file: " & path)
+            End Try
+            If doc.Password <> "" AndAlso CStr(PasswordDocument) <> doc.Password Then Throw New COMException("The password is incorrect. Word cannot open the document.")
+            doc.SetFile(path)
+            Attach(doc)
+            Return doc
+        End Function
+
+        Public Sub Close(Optional SaveChanges As Object = Nothing, Optional OriginalFormat As Object = Nothing, Optional RouteDocument As Object = Nothing)
+            For Each doc In list.ToArray()
+                doc.Close(SaveChanges)
+            Next
+        End Sub
+
+        Private Sub Attach(doc As Document)
+            doc.App = app
+            list.Add(doc)
+            Active = doc
+        End Sub
+
+        Friend Sub Detach(doc As Document)
+            list.Remove(doc)
+            If Active Is doc Then Active = list.LastOrDefault()
+        End Sub
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return list.ToList().GetEnumerator()
+        End Function
+    End Class
+
+    <Serializable>
+    Public Class Window
+        Friend Doc As Document
+        Public ReadOnly Property View As New View
+        Public ReadOnly Property Selection As Selection
+        Public Property Caption As String = ""
+
+        Friend Sub New(doc As Document)
+            Me.Doc = doc
+            Selection = New Selection(doc.MainStory)
+        End Sub
+
+        Public ReadOnly Property Document As Document
+            Get
+                Return Doc
+            End Get
+        End Property
+
+        Public Function Panes(Index As Integer) As Pane
+            Return New Pane(Doc)
+        End Function
+
+        Public ReadOnly Property ActivePane As Pane
+            Get
+                Return New Pane(Doc)
+            End Get
+        End Property
+    End Class
+
+    <Serializable>
+    Public Class View
+        Public Property Type As WdViewType = WdViewType.wdPrintView
+        Public Property TableGridlines As Boolean = True
+        Public Property ShowComments As Boolean = True
+        Public Property ShowRevisionsAndComments As Boolean = True
+        Public Property RevisionsMode As WdRevisionsMode = WdRevisionsMode.wdBalloonRevisions
+        Public Property ShowFieldCodes As Boolean
+        Public Property Zoom As New Zoom
+    End Class
+
+    <Serializable>
+    Public Class Zoom
+        Public Property Percentage As Integer = 100
+        Public Property PageColumns As Integer = 1
+    End Class
+
+    Public Class Pane
+        Private ReadOnly doc As Document
+        Friend Sub New(doc As Document)
+            Me.doc = doc
+        End Sub
+        Public ReadOnly Property Pages As Pages
+            Get
+                Return New Pages(doc.PageOf(doc.MainStory.Length))
+            End Get
+        End Property
+    End Class
+
+    Public Class Pages
+        Public ReadOnly Property Count As Integer
+        Friend Sub New(count As Integer)
+            Me.Count = count
+        End Sub
+    End Class
+
+    <Serializable>
+    Public Class Selection
+        Inherits Range
+        Friend Sub New(story As Story)
+            MyBase.New(story, 0, 0)
+        End Sub
+        Public Overrides Sub [Select]()
+        End Sub
+        Public ReadOnly Property Range As Range
+            Get
+                Return New Range(Story, Start, [End])
+            End Get
+        End Property
+    End Class
+
+    Public Class CommandBars
+        Implements IEnumerable
+        Private ReadOnly bars As New Dictionary(Of String, CommandBar)(StringComparer.OrdinalIgnoreCase)
+        Default Public ReadOnly Property Item(Index As Object) As CommandBar
+            Get
+                Dim name = CStr(Index)
+                If Not bars.ContainsKey(name) Then bars(name) = New CommandBar With {.Name = name}
+                Return bars(name)
+            End Get
+        End Property
+        Public ReadOnly Property Count As Integer
+            Get
+                Return bars.Count
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return bars.Values.GetEnumerator()
+        End Function
+    End Class
+
+    Public Class CommandBar
+        Public Property Name As String
+        Public Property Visible As Boolean
+    End Class
+
+    Public Class Options
+        Public Property AutoFormatAsYouTypeReplaceHyperlinks As Boolean = True
+        Public Property AutoFormatReplaceHyperlinks As Boolean = True
+        Public Property IgnoreUppercase As Boolean = True
+        Public Property CheckSpellingAsYouType As Boolean = True
+        Public Property CheckGrammarAsYouType As Boolean = True
+        Private ReadOnly paths As New Dictionary(Of WdDefaultFilePath, String)
+
+        ' Word's folders; an unset one reads as the folder Word uses by default.
+        Public Property DefaultFilePath(Path As WdDefaultFilePath) As String
+            Get
+                If paths.ContainsKey(Path) Then Return paths(Path)
+                Dim appData = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
+                Select Case Path
+                    Case WdDefaultFilePath.wdDocumentsPath : Return Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+                    Case WdDefaultFilePath.wdPicturesPath : Return Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
+                    Case WdDefaultFilePath.wdUserTemplatesPath : Return appData & "\Microsoft\Templates"
+                    Case WdDefaultFilePath.wdAutoRecoverPath : Return appData & "\Microsoft\Word"
+                End Select
+                Return ""
+            End Get
+            Set(value As String)
+                paths(Path) = value
+            End Set
+        End Property
+    End Class
+
+End Namespace

@@ -1,0 +1,517 @@
+' Part of the Word stand-in (see README): a document, its sections, page setup, headers and
+' footers, protection and properties. Save and SaveAs write the whole document in the stand-in's
+' own serialized form; Documents.Open reads it back.
+Imports System.Runtime.InteropServices
+Imports System.Runtime.Serialization.Formatters.Binary
+
+Namespace Microsoft.Office.Interop.Word
+
+    <Serializable>
+    Public Class Document
+        <NonSerialized> Friend App As Application
+        Friend MainStory As Story
+        Friend LastSection As SectionData
+        Friend Password As String = ""
+        Private protectionPassword As String = ""
+        Private isProtected As Boolean
+        Private fileName As String = ""
+        Private documentName As String = ""
+        Private ReadOnly properties As New Dictionary(Of String, Object)
+        Friend ReadOnly CommentList As New List(Of Comment)
+        Friend ReadOnly ListData As New Dictionary(Of Integer, ListTemplate)
+        Friend ReadOnly TableData As New Dictionary(Of Integer, TableData)
+        Friend ReadOnly TocList As New List(Of TableOfContents)
+        Friend NextId As Integer = 1
+
+        Public ReadOnly Property ActiveWindow As Window
+        Public ReadOnly Property MailMerge As MailMerge
+        Public ReadOnly Property Shapes As New Shapes
+        Public ReadOnly Property Background As New Shape
+        Public Property ProtectionType As WdProtectionType = WdProtectionType.wdNoProtection
+        Public Property EnforceStyle As Boolean
+        Public Property AutoHyphenation As Boolean
+        Public Property SpellingChecked As Boolean
+        Public Property Saved As Boolean
+
+        Friend Sub New()
+            MainStory = New Story(Me, WdStoryType.wdMainTextStory, True)
+            LastSection = New SectionData(Me)
+            ActiveWindow = New Window(Me)
+            MailMerge = New MailMerge(Me)
+        End Sub
+
+        Public Property Name As String
+            Get
+                Return documentName
+            End Get
+            Friend Set(value As String)
+                documentName = value
+            End Set
+        End Property
+
+        Public ReadOnly Property FullName As String
+            Get
+                Return If(fileName = "", documentName, fileName)
+            End Get
+        End Property
+
+        Public ReadOnly Property Path As String
+            Get
+                Return If(fileName = "", "", IO.Path.GetDirectoryName(fileName))
+            End Get
+        End Property
+
+        Public ReadOnly Property Application As Application
+            Get
+                Return App
+            End Get
+        End Property
+
+        Public ReadOnly Property Content As Range
+            Get
+                Return New Range(MainStory, 0, MainStory.Length)
+            End Get
+        End Property
+
+        Public Function Range(Optional Start As Object = Nothing, Optional [End] As Object = Nothing) As Range
+            Return New Range(MainStory, If(Start Is Nothing, 0, CInt(Start)), If([End] Is Nothing, MainStory.Length, CInt([End])))
+        End Function
+
+        Public ReadOnly Property Paragraphs As Paragraphs
+            Get
+                Return Content.Paragraphs
+            End Get
+        End Property
+
+        Public ReadOnly Property Sections As Sections
+            Get
+                Return New Sections(Me)
+            End Get
+        End Property
+
+        Public ReadOnly Property PageSetup As PageSetup
+            Get
+                Return Sections(1).PageSetup
+            End Get
+        End Property
+
+        Public ReadOnly Property HasPassword As Boolean
+            Get
+                Return Password <> ""
+            End Get
+        End Property
+
+        Public Sub Activate()
+            If App IsNot Nothing Then App.Documents.Active = Me
+        End Sub
+
+        Public Sub Protect(Type As WdProtectionType, Optional NoReset As Object = Nothing, Optional Password As Object = Nothing, Optional UseIRM As Object = Nothing, Optional EnforceStyleLock As Object = Nothing)
+            ProtectionType = Type
+            protectionPassword = If(Password Is Nothing, "", CStr(Password))
+            If EnforceStyleLock IsNot Nothing Then EnforceStyle = CBool(EnforceStyleLock)
+            isProtected = True
+        End Sub
+
+        ' Fails when the document is not protected, or when its protection password is not given.
+        Public Sub Unprotect(Optional Password As Object = Nothing)
+            If Not isProtected Then Throw New COMException("The document is not protected.")
+            If protectionPassword <> "" AndAlso CStr(Password) <> protectionPassword Then Throw New COMException("The password is incorrect.")
+            isProtected = False
+            ProtectionType = WdProtectionType.wdNoProtection
+        End Sub
+
+        Public ReadOnly Property BuiltInDocumentProperties As DocumentProperties
+            Get
+                Return New DocumentProperties(Me, properties)
+            End Get
+        End Property
+
+        Public Sub Save()
+            If fileName = "" Then Throw New COMException("The document has not been saved yet.")
+            Write(fileName)
+        End Sub
+
+        Public Sub SaveAs(Optional FileName As Object = Nothing, Optional FileFormat As Object = Nothing, Optional LockComments As Object = Nothing, Optional Password As Object = Nothing,
+                          Optional AddToRecentFiles As Object = Nothing, Optional WritePassword As Object = Nothing, Optional ReadOnlyRecommended As Object = Nothing,
+                          Optional EmbedTrueTypeFonts As Object = Nothing, Optional SaveNativePictureFormat As Object = Nothing, Optional SaveFormsData As Object = Nothing,
+                          Optional SaveAsAOCELetter As Object = Nothing, Optional Encoding As Object = Nothing, Optional InsertLineBreaks As Object = Nothing,
+                          Optional AllowSubstitutions As Object = Nothing, Optional LineEnding As Object = Nothing, Optional AddBiDiMarks As Object = Nothing)
+            Dim path = LocalPath(If(FileName Is Nothing, documentName, CStr(FileName)))
+            If IO.Path.GetExtension(path) = "" Then path &= ".docx"
+            If Password IsNot Nothing Then Me.Password = CStr(Password)
+            SetFile(path)
+            Write(path)
+        End Sub
+
+        Public Sub Close(Optional SaveChanges As Object = Nothing, Optional OriginalFormat As Object = Nothing, Optional RouteDocument As Object = Nothing)
+            If SaveChanges IsNot Nothing AndAlso CInt(SaveChanges) = WdSaveOptions.wdSaveChanges Then Save()
+            If App IsNot Nothing Then App.Documents.Detach(Me)
+        End Sub
+
+        Friend Sub SetFile(path As String)
+            fileName = path
+            documentName = IO.Path.GetFileName(path)
+        End Sub
+
+        Private Sub Write(path As String)
+            Using stream = File.Create(path)
+                Call New BinaryFormatter().Serialize(stream, Me)
+            End Using
+            Saved = True
+        End Sub
+
+        ' Paths may be written Windows-style; here they use this system's separator.
+        Friend Shared Function LocalPath(path As String) As String
+            Return path.Replace("\"c, IO.Path.DirectorySeparatorChar)
+        End Function
+
+        Friend Shared Function CloneData(Of T)(value As T) As T
+            Using stream As New MemoryStream
+                Dim formatter As New BinaryFormatter()
+                formatter.Serialize(stream, value)
+                stream.Position = 0
+                Return DirectCast(formatter.Deserialize(stream), T)
+            End Using
+        End Function
+
+        ' The page of a main-text position: one more than the page breaks and new-page section
+        ' breaks before it.
+        Friend Function PageOf(position As Integer) As Integer
+            Dim page = 1
+            For i = 0 To Math.Min(position, MainStory.Length) - 1
+                If MainStory.Text(i) = Chr(12) Then
+                    Dim data As Object = Nothing
+                    If Not MainStory.Props(i).TryGetValue("SB", data) OrElse DirectCast(data, SectionData).BreakType <> WdBreakType.wdSectionBreakContinuous Then page += 1
+                End If
+            Next
+            Return page
+        End Function
+
+        Friend Function SectionAt(position As Integer) As Section
+            Dim sections = Me.Sections
+            For i = 1 To sections.Count
+                If position < sections(i).Range.End Then Return sections(i)
+            Next
+            Return sections(sections.Count)
+        End Function
+    End Class
+
+    Public Class DocumentProperties
+        Private ReadOnly doc As Document
+        Private ReadOnly values As Dictionary(Of String, Object)
+        Friend Sub New(doc As Document, values As Dictionary(Of String, Object))
+            Me.doc = doc
+            Me.values = values
+        End Sub
+        Default Public ReadOnly Property Item(Index As Object) As DocumentProperty
+            Get
+                Return New DocumentProperty(doc, values, CStr(Index))
+            End Get
+        End Property
+    End Class
+
+    ' "Number of bytes" is the saved file's length; the other properties hold what is set.
+    Public Class DocumentProperty
+        Private ReadOnly doc As Document
+        Private ReadOnly values As Dictionary(Of String, Object)
+        Public ReadOnly Property Name As String
+        Friend Sub New(doc As Document, values As Dictionary(Of String, Object), name As String)
+            Me.doc = doc
+            Me.values = values
+            Me.Name = name
+        End Sub
+        Public Property Value As Object
+            Get
+                If Name = "Number of bytes" Then Return If(File.Exists(doc.FullName), New FileInfo(doc.FullName).Length, 0)
+                Return If(values.ContainsKey(Name), values(Name), "")
+            End Get
+            Set(value As Object)
+                values(Name) = value
+            End Set
+        End Property
+    End Class
+
+    ' What a section holds: its page setup, page borders, headers and footers.
+    <Serializable>
+    Friend Class SectionData
+        Friend BreakType As Integer = WdBreakType.wdSectionBreakNextPage
+        Friend ReadOnly PageSetup As New PageSetup
+        Friend ReadOnly Borders As New Borders(4)
+        Friend ReadOnly Headers As New Dictionary(Of Integer, HeaderFooter)
+        Friend ReadOnly Footers As New Dictionary(Of Integer, HeaderFooter)
+        Friend Sub New(doc As Document)
+            For i = 1 To 3
+                Headers(i) = New HeaderFooter(doc, If(i = 1, WdStoryType.wdPrimaryHeaderStory, If(i = 2, WdStoryType.wdFirstPageHeaderStory, WdStoryType.wdEvenPagesHeaderStory)), i = 1)
+                Footers(i) = New HeaderFooter(doc, If(i = 1, WdStoryType.wdPrimaryFooterStory, If(i = 2, WdStoryType.wdFirstPageFooterStory, WdStoryType.wdEvenPagesFooterStory)), i = 1)
+            Next
+        End Sub
+    End Class
+
+    Public Class Sections
+        Implements IEnumerable
+        Private ReadOnly doc As Document
+        Private ReadOnly breaks As New List(Of Integer)
+        Friend Sub New(doc As Document)
+            Me.doc = doc
+            For i = 0 To doc.MainStory.Length - 1
+                If doc.MainStory.Props(i).ContainsKey("SB") Then breaks.Add(i)
+            Next
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return breaks.Count + 1
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Section
+            Get
+                If Index < 1 OrElse Index > Count Then Throw New COMException("The requested member of the collection does not exist.")
+                Dim s = If(Index = 1, 0, breaks(Index - 2) + 1)
+                Dim e = If(Index = Count, doc.MainStory.Length, breaks(Index - 1) + 1)
+                Dim data = If(Index = Count, doc.LastSection, DirectCast(doc.MainStory.Props(breaks(Index - 1))("SB"), SectionData))
+                Return New Section(doc, data, Index, s, e)
+            End Get
+        End Property
+        Public ReadOnly Property First As Section
+            Get
+                Return Item(1)
+            End Get
+        End Property
+        Public ReadOnly Property Last As Section
+            Get
+                Return Item(Count)
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Section
+        Private ReadOnly doc As Document
+        Friend ReadOnly Data As SectionData
+        Public ReadOnly Property Index As Integer
+        Private ReadOnly s As Integer, e As Integer
+        Friend Sub New(doc As Document, data As SectionData, index As Integer, start As Integer, [end] As Integer)
+            Me.doc = doc
+            Me.Data = data
+            Me.Index = index
+            s = start
+            e = [end]
+        End Sub
+        Public ReadOnly Property Range As Range
+            Get
+                Return New Range(doc.MainStory, s, e)
+            End Get
+        End Property
+        Public ReadOnly Property PageSetup As PageSetup
+            Get
+                Return Data.PageSetup
+            End Get
+        End Property
+        Public ReadOnly Property Borders As Borders
+            Get
+                Return Data.Borders
+            End Get
+        End Property
+        Public ReadOnly Property Headers As HeadersFooters
+            Get
+                Return New HeadersFooters(Data.Headers)
+            End Get
+        End Property
+        Public ReadOnly Property Footers As HeadersFooters
+            Get
+                Return New HeadersFooters(Data.Footers)
+            End Get
+        End Property
+    End Class
+
+    Public Class HeadersFooters
+        Private ReadOnly items As Dictionary(Of Integer, HeaderFooter)
+        Friend Sub New(items As Dictionary(Of Integer, HeaderFooter))
+            Me.items = items
+        End Sub
+        Default Public ReadOnly Property Item(Index As WdHeaderFooterIndex) As HeaderFooter
+            Get
+                Return items(Index)
+            End Get
+        End Property
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+    End Class
+
+    <Serializable>
+    Public Class HeaderFooter
+        Friend ReadOnly Story As Story
+        Public Property Exists As Boolean
+        Public Property LinkToPrevious As Boolean
+        Public ReadOnly Property PageNumbers As New PageNumbers
+        Public ReadOnly Property Shapes As New Shapes
+        Friend Sub New(doc As Document, type As WdStoryType, exists As Boolean)
+            Story = New Story(doc, type, True)
+            Me.Exists = exists
+        End Sub
+        Public ReadOnly Property Range As Range
+            Get
+                Return New Range(Story, 0, Story.Length)
+            End Get
+        End Property
+    End Class
+
+    <Serializable>
+    Public Class PageNumbers
+        Private numbers As Integer
+        Public Property RestartNumberingAtSection As Boolean
+        Public Property StartingNumber As Integer
+        Public Property NumberStyle As WdPageNumberStyle = WdPageNumberStyle.wdPageNumberStyleArabic
+        Public Property ShowFirstPageNumber As Boolean = True
+        Public Property IncludeChapterNumber As Boolean
+        Public Property ChapterPageSeparator As WdSeparatorType = WdSeparatorType.wdSeparatorHyphen
+        Public ReadOnly Property Count As Integer
+            Get
+                Return numbers
+            End Get
+        End Property
+        Public Sub Add(Optional PageNumberAlignment As Object = Nothing, Optional FirstPage As Object = Nothing)
+            numbers += 1
+        End Sub
+    End Class
+
+    ' Page setup; a paper size sets the page's width and height (swapped in landscape), and a
+    ' width and height that are no known paper make a custom size.
+    <Serializable>
+    Public Class PageSetup
+        Private Shared ReadOnly Papers As New Dictionary(Of WdPaperSize, Single()) From {
+            {WdPaperSize.wdPaperA4, {595.3!, 841.9!}}, {WdPaperSize.wdPaperA3, {841.9!, 1190.55!}}, {WdPaperSize.wdPaperA5, {419.55!, 595.3!}},
+            {WdPaperSize.wdPaperB4, {728.5!, 1031.8!}}, {WdPaperSize.wdPaperB5, {515.9!, 728.5!}}, {WdPaperSize.wdPaperLetter, {612.0!, 792.0!}},
+            {WdPaperSize.wdPaperLegal, {612.0!, 1008.0!}}}
+        Private width As Single = 595.3!
+        Private height As Single = 841.9!
+        Public Property TopMargin As Single = 99.25!
+        Public Property BottomMargin As Single = 85.05!
+        Public Property LeftMargin As Single = 85.05!
+        Public Property RightMargin As Single = 85.05!
+        Public Property HeaderDistance As Single = 42.55!
+        Public Property FooterDistance As Single = 49.6!
+        Public Property OddAndEvenPagesHeaderFooter As Integer
+        Public Property DifferentFirstPageHeaderFooter As Integer
+        Public ReadOnly Property TextColumns As New TextColumns
+
+        Public Property Orientation As WdOrientation
+            Get
+                Return If(width > height, WdOrientation.wdOrientLandscape, WdOrientation.wdOrientPortrait)
+            End Get
+            Set(value As WdOrientation)
+                If value <> Orientation Then
+                    Dim w = width
+                    width = height
+                    height = w
+                End If
+            End Set
+        End Property
+
+        Public Property PaperSize As WdPaperSize
+            Get
+                Dim small = Math.Min(width, height), large = Math.Max(width, height)
+                For Each paper In Papers
+                    If Math.Abs(paper.Value(0) - small) < 1 AndAlso Math.Abs(paper.Value(1) - large) < 1 Then Return paper.Key
+                Next
+                Return WdPaperSize.wdPaperCustom
+            End Get
+            Set(value As WdPaperSize)
+                If Not Papers.ContainsKey(value) Then Return
+                Dim landscape = Orientation = WdOrientation.wdOrientLandscape
+                width = Papers(value)(If(landscape, 1, 0))
+                height = Papers(value)(If(landscape, 0, 1))
+            End Set
+        End Property
+
+        Public Property PageWidth As Single
+            Get
+                Return width
+            End Get
+            Set(value As Single)
+                width = value
+            End Set
+        End Property
+
+        Public Property PageHeight As Single
+            Get
+                Return height
+            End Get
+            Set(value As Single)
+                height = value
+            End Set
+        End Property
+    End Class
+
+    <Serializable>
+    Public Class TextColumns
+        Public Property Count As Integer = 1
+        Public Sub SetCount(NumColumns As Integer)
+            Count = NumColumns
+        End Sub
+    End Class
+
+    ' Borders by side: index 1 to 4 are top, left, bottom, right; or a WdBorderType.
+    <Serializable>
+    Public Class Borders
+        Implements IEnumerable
+        Private ReadOnly sides As New Dictionary(Of Integer, Border)
+        Private ReadOnly sideCount As Integer
+        Friend Sub New(count As Integer)
+            sideCount = count
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return sideCount
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Border
+            Get
+                Dim side = If(Index > 0, -Index, Index)
+                If Not sides.ContainsKey(side) Then sides(side) = New Border
+                Return sides(side)
+            End Get
+        End Property
+        Public Property Enable As Integer
+            Get
+                Return If(Enumerable.Range(1, sideCount).All(Function(i) Item(i).Visible), -1, 0)
+            End Get
+            Set(value As Integer)
+                For i = 1 To sideCount
+                    Item(i).LineStyle = If(value <> 0, WdLineStyle.wdLineStyleSingle, WdLineStyle.wdLineStyleNone)
+                Next
+            End Set
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Enumerable.Range(1, sideCount).Select(Function(i) Item(i)).GetEnumerator()
+        End Function
+    End Class
+
+    ' A border is visible once it has a line or an art style.
+    <Serializable>
+    Public Class Border
+        Public Property LineStyle As WdLineStyle = WdLineStyle.wdLineStyleNone
+        Public Property LineWidth As WdLineWidth = WdLineWidth.wdLineWidth050pt
+        Public Property ArtStyle As WdPageBorderArt
+        Public Property ArtWidth As Integer
+        Public Property ColorIndex As WdColorIndex
+        Public Property Visible As Boolean
+            Get
+                Return LineStyle <> WdLineStyle.wdLineStyleNone OrElse ArtStyle <> 0
+            End Get
+            Set(value As Boolean)
+                If Not value Then
+                    LineStyle = WdLineStyle.wdLineStyleNone
+                    ArtStyle = 0
+                ElseIf Not Visible Then
+                    LineStyle = WdLineStyle.wdLineStyleSingle
+                End If
+            End Set
+        End Property
+    End Class
+
+End Namespace

@@ -1,0 +1,336 @@
+' Part of the Word stand-in (see README): the Word and Office enums that the program uses,
+' with Word's numeric values.
+Namespace Microsoft.Office.Interop.Word
+    Public Enum WdConstants
+        wdUndefined = 9999999
+        wdToggle = 9999998
+    End Enum
+    Public Enum WdBorderType
+        wdBorderTop = -1
+        wdBorderLeft = -2
+        wdBorderBottom = -3
+        wdBorderRight = -4
+        wdBorderHorizontal = -5
+        wdBorderVertical = -6
+        wdBorderDiagonalDown = -7
+        wdBorderDiagonalUp = -8
+    End Enum
+    Public Enum WdColorIndex
+        wdByAuthor = -1
+        wdAuto = 0
+        wdNoHighlight = 0
+        wdBlack = 1
+        wdBlue = 2
+        wdTurquoise = 3
+        wdBrightGreen = 4
+        wdPink = 5
+        wdRed = 6
+        wdYellow = 7
+        wdWhite = 8
+        wdDarkBlue = 9
+        wdTeal = 10
+        wdGreen = 11
+        wdViolet = 12
+        wdDarkRed = 13
+        wdDarkYellow = 14
+        wdGray50 = 15
+        wdGray25 = 16
+    End Enum
+    Public Enum WdDefaultFilePath
+        wdDocumentsPath = 0
+        wdPicturesPath = 1
+        wdUserTemplatesPath = 2
+        wdWorkgroupTemplatesPath = 3
+        wdUserOptionsPath = 4
+        wdAutoRecoverPath = 5
+        wdToolsPath = 6
+        wdTutorialPath = 7
+        wdStartupPath = 8
+        wdProgramPath = 9
+    End Enum
+    Public Enum WdFieldType
+        wdFieldEmpty = -1
+        wdFieldRef = 3
+        wdFieldSequence = 12
+        wdFieldTOC = 13
+        wdFieldDate = 31
+        wdFieldTime = 32
+        wdFieldPage = 33
+        wdFieldMergeField = 59
+        wdFieldHyperlink = 88
+    End Enum
+    Public Enum WdHeaderFooterIndex
+        wdHeaderFooterPrimary = 1
+        wdHeaderFooterFirstPage = 2
+        wdHeaderFooterEvenPages = 3
+    End Enum
+    Public Enum WdInformation
+        wdActiveEndAdjustedPageNumber = 1
+        wdActiveEndSectionNumber = 2
+        wdActiveEndPageNumber = 3
+        wdNumberOfPagesInDocument = 4
+    End Enum
+    Public Enum WdLineSpacing
+        wdLineSpaceSingle = 0
+        wdLineSpace1pt5 = 1
+        wdLineSpaceDouble = 2
+        wdLineSpaceAtLeast = 3
+        wdLineSpaceExactly = 4
+        wdLineSpaceMultiple = 5
+    End Enum
+    Public Enum WdLineStyle
+        wdLineStyleNone = 0
+        wdLineStyleSingle = 1
+        wdLineStyleDot = 2
+        wdLineStyleDashSmallGap = 3
+        wdLineStyleDashLargeGap = 4
+        wdLineStyleDashDot = 5
+        wdLineStyleDashDotDot = 6
+        wdLineStyleDouble = 7
+        wdLineStyleTriple = 8
+    End Enum
+    Public Enum WdLineWidth
+        wdLineWidth025pt = 2
+        wdLineWidth050pt = 4
+        wdLineWidth075pt = 6
+        wdLineWidth100pt = 8
+        wdLineWidth150pt = 12
+        wdLineWidth225pt = 18
+        wdLineWidth300pt = 24
+        wdLineWidth450pt = 36
+        wdLineWidth600pt = 48
+    End Enum
+    Public Enum WdListType
+        wdListNoNumbering = 0
+        wdListListNumOnly = 1
+        wdListBullet = 2
+        wdListSimpleNumbering = 3
+        wdListOutlineNumbering = 4
+        wdListMixedNumbering = 5
+        wdListPictureBullet = 6
+    End Enum
+    Public Enum WdMailMergeActiveRecord
+        wdNoActiveRecord = -1
+        wdNextRecord = -2
+        wdPreviousRecord = -3
+        wdFirstRecord = -4
+        wdLastRecord = -5
+    End Enum
+    Public Enum WdMailMergeMainDocType
+        wdNotAMergeDocument = -1
+        wdFormLetters = 0
+        wdMailingLabels = 1
+        wdEnvelopes = 2
+        wdCatalog = 3
+        wdEMail = 4
+        wdFax = 5
+    End Enum
+    Public Enum WdOrientation
+        wdOrientPortrait = 0
+        wdOrientLandscape = 1
+    End Enum
+    Public Enum WdOutlineLevel
+        wdOutlineLevel1 = 1
+        wdOutlineLevel2 = 2
+        wdOutlineLevel3 = 3
+        wdOutlineLevel4 = 4
+        wdOutlineLevel5 = 5
+        wdOutlineLevel6 = 6
+        wdOutlineLevel7 = 7
+        wdOutlineLevel8 = 8
+        wdOutlineLevel9 = 9
+        wdOutlineLevelBodyText = 10
+    End Enum
+    Public Enum WdPageNumberStyle
+        wdPageNumberStyleArabic = 0
+        wdPageNumberStyleUppercaseRoman = 1
+        wdPageNumberStyleLowercaseRoman = 2
+        wdPageNumberStyleUppercaseLetter = 3
+        wdPageNumberStyleLowercaseLetter = 4
+        wdPageNumberStyleArabicFullWidth = 14
+    End Enum
+    Public Enum WdPaperSize
+        wdPaper10x14 = 0
+        wdPaper11x17 = 1
+        wdPaperLetter = 2
+        wdPaperLetterSmall = 3
+        wdPaperLegal = 4
+        wdPaperExecutive = 5
+        wdPaperA3 = 6
+        wdPaperA4 = 7
+        wdPaperA4Small = 8
+        wdPaperA5 = 9
+        wdPaperB4 = 10
+        wdPaperB5 = 11
+        wdPaperCustom = 41
+    End Enum
+    Public Enum WdProtectionType
+        wdNoProtection = -1
+        wdAllowOnlyRevisions = 0
+        wdAllowOnlyComments = 1
+        wdAllowOnlyFormFields = 2
+        wdAllowOnlyReading = 3
+    End Enum
+    Public Enum WdRevisionsMode
+        wdBalloonRevisions = 0
+        wdInLineRevisions = 1
+        wdMixedRevisions = 2
+    End Enum
+    Public Enum WdSeparatorType
+        wdSeparatorHyphen = 0
+        wdSeparatorPeriod = 1
+        wdSeparatorColon = 2
+        wdSeparatorEmDash = 3
+        wdSeparatorEnDash = 4
+    End Enum
+    Public Enum WdStoryType
+        wdMainTextStory = 1
+        wdFootnotesStory = 2
+        wdEndnotesStory = 3
+        wdCommentsStory = 4
+        wdEvenPagesHeaderStory = 6
+        wdPrimaryHeaderStory = 7
+        wdEvenPagesFooterStory = 8
+        wdPrimaryFooterStory = 9
+        wdFirstPageHeaderStory = 10
+        wdFirstPageFooterStory = 11
+    End Enum
+    Public Enum WdTabLeader
+        wdTabLeaderSpaces = 0
+        wdTabLeaderDots = 1
+        wdTabLeaderDashes = 2
+        wdTabLeaderLines = 3
+        wdTabLeaderHeavy = 4
+        wdTabLeaderMiddleDot = 5
+    End Enum
+    Public Enum WdThemeColorIndex
+        wdNotThemeColor = -1
+        wdThemeColorMainDark1 = 0
+        wdThemeColorMainLight1 = 1
+        wdThemeColorMainDark2 = 2
+        wdThemeColorMainLight2 = 3
+        wdThemeColorAccent1 = 4
+        wdThemeColorAccent2 = 5
+        wdThemeColorAccent3 = 6
+        wdThemeColorAccent4 = 7
+        wdThemeColorAccent5 = 8
+        wdThemeColorAccent6 = 9
+        wdThemeColorHyperlink = 10
+        wdThemeColorHyperlinkFollowed = 11
+        wdThemeColorBackground1 = 12
+        wdThemeColorText1 = 13
+        wdThemeColorBackground2 = 14
+        wdThemeColorText2 = 15
+    End Enum
+    Public Enum WdUnderline
+        wdUnderlineNone = 0
+        wdUnderlineSingle = 1
+        wdUnderlineWords = 2
+        wdUnderlineDouble = 3
+        wdUnderlineDotted = 4
+        wdUnderlineThick = 6
+    End Enum
+    Public Enum WdViewType
+        wdNormalView = 1
+        wdOutlineView = 2
+        wdPrintView = 3
+        wdPrintPreview = 4
+        wdMasterView = 5
+        wdWebView = 6
+        wdReadingView = 7
+    End Enum
+    Public Enum WdSaveOptions
+        wdDoNotSaveChanges = 0
+        wdSaveChanges = -1
+        wdPromptToSaveChanges = -2
+    End Enum
+    Public Enum WdBreakType
+        wdSectionBreakNextPage = 2
+        wdSectionBreakContinuous = 3
+        wdSectionBreakEvenPage = 4
+        wdSectionBreakOddPage = 5
+        wdLineBreak = 6
+        wdPageBreak = 7
+        wdColumnBreak = 8
+    End Enum
+    Public Enum WdReplace
+        wdReplaceNone = 0
+        wdReplaceOne = 1
+        wdReplaceAll = 2
+    End Enum
+    Public Enum WdPageBorderArt
+        wdArtApples = 1
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Core
+    Public Enum MsoFillType
+        msoFillMixed = -2
+        msoFillSolid = 1
+        msoFillPatterned = 2
+        msoFillGradient = 3
+        msoFillTextured = 4
+        msoFillBackground = 5
+        msoFillPicture = 6
+    End Enum
+    Public Enum MsoTriState
+        msoTrue = -1
+        msoFalse = 0
+        msoCTrue = 1
+        msoTriStateToggle = -3
+        msoTriStateMixed = -2
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Interop.Word
+    Public Enum WdBuiltinStyle
+        wdStyleNormal = -1
+        wdStyleHeading1 = -2
+        wdStyleHeading2 = -3
+        wdStyleHeading3 = -4
+        wdStyleHeading4 = -5
+        wdStyleHeading5 = -6
+        wdStyleHeading6 = -7
+        wdStyleHeading7 = -8
+        wdStyleHeading8 = -9
+        wdStyleHeading9 = -10
+    End Enum
+    Public Enum WdCollapseDirection
+        wdCollapseEnd = 0
+        wdCollapseStart = 1
+    End Enum
+    Public Enum WdSaveFormat
+        wdFormatDocument = 0
+        wdFormatTemplate = 1
+        wdFormatText = 2
+        wdFormatRTF = 6
+        wdFormatHTML = 8
+        wdFormatDocument97 = 0
+        wdFormatXMLDocument = 12
+        wdFormatDocumentDefault = 16
+        wdFormatPDF = 17
+        wdFormatXPS = 18
+    End Enum
+    Public Enum WdListGalleryType
+        wdBulletGallery = 1
+        wdNumberGallery = 2
+        wdOutlineNumberGallery = 3
+    End Enum
+    Public Enum WdListNumberStyle
+        wdListNumberStyleArabic = 0
+        wdListNumberStyleUppercaseRoman = 1
+        wdListNumberStyleLowercaseRoman = 2
+        wdListNumberStyleUppercaseLetter = 3
+        wdListNumberStyleLowercaseLetter = 4
+        wdListNumberStyleArabicFullWidth = 14
+        wdListNumberStyleBullet = 23
+        wdListNumberStylePictureBullet = 249
+    End Enum
+    Public Enum WdParagraphAlignment
+        wdAlignParagraphLeft = 0
+        wdAlignParagraphCenter = 1
+        wdAlignParagraphRight = 2
+        wdAlignParagraphJustify = 3
+        wdAlignParagraphDistribute = 4
+    End Enum
+End Namespace

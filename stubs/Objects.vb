@@ -1,0 +1,954 @@
+' Part of the Word stand-in (see README): what a document holds besides its text and tables:
+' fields and mail merge, comments, endnotes, lists, pictures and shapes, tables of contents and
+' spelling errors.
+Imports System.Runtime.InteropServices
+
+Namespace Microsoft.Office.Interop.Word
+
+    Partial Public Class Document
+        Public ReadOnly Property Tables As Tables
+            Get
+                Return Content.Tables
+            End Get
+        End Property
+
+        Public ReadOnly Property Fields As Fields
+            Get
+                Return Content.Fields
+            End Get
+        End Property
+
+        Public ReadOnly Property Comments As Comments
+            Get
+                Return New Comments(Me)
+            End Get
+        End Property
+
+        Public ReadOnly Property Endnotes As Endnotes
+            Get
+                Return New Endnotes(MainStory)
+            End Get
+        End Property
+
+        Public ReadOnly Property InlineShapes As InlineShapes
+            Get
+                Return Content.InlineShapes
+            End Get
+        End Property
+
+        Public ReadOnly Property Lists As Lists
+            Get
+                Return New Lists(MainStory)
+            End Get
+        End Property
+
+        Public ReadOnly Property ListParagraphs As ListParagraphs
+            Get
+                Return New ListParagraphs(MainStory, Nothing)
+            End Get
+        End Property
+
+        Public ReadOnly Property TablesOfContents As TablesOfContents
+            Get
+                Return New TablesOfContents(Me)
+            End Get
+        End Property
+
+        Public ReadOnly Property SpellingErrors As ProofreadingErrors
+            Get
+                Return Content.SpellingErrors
+            End Get
+        End Property
+
+        Public ReadOnly Property WordOpenXML As String
+            Get
+                Return Content.WordOpenXML
+            End Get
+        End Property
+
+        ' Shows each merge field as «name» or as the active record's value.
+        Friend Sub RefreshMergeFields()
+            For Each id In MainStory.ValuesOf("F", 0, MainStory.Length)
+                Dim data = DirectCast(id, FieldData)
+                If data.MergeName Is Nothing Then Continue For
+                Dim span = MainStory.SpanOf("F", data)
+                Dim shown = If(MailMerge.ViewMailMergeFieldCodes <> 0, "«" & data.MergeName & "»", MailMerge.DataSource.Value(data.MergeName))
+                Fields.Show(MainStory, span(0), span(1), shown, data)
+            Next
+        End Sub
+    End Class
+
+    Partial Public Class Range
+        Public ReadOnly Property Fields As Fields
+            Get
+                Return New Fields(Story, Start, [End])
+            End Get
+        End Property
+
+        Public ReadOnly Property InlineShapes As InlineShapes
+            Get
+                Return New InlineShapes(Me)
+            End Get
+        End Property
+
+        Public ReadOnly Property ListFormat As ListFormat
+            Get
+                Return New ListFormat(Me)
+            End Get
+        End Property
+
+        Public ReadOnly Property SpellingErrors As ProofreadingErrors
+            Get
+                Return New ProofreadingErrors(Me)
+            End Get
+        End Property
+
+        ' The section's page setup where the range starts.
+        Public ReadOnly Property PageSetup As PageSetup
+            Get
+                Return Story.Doc.SectionAt(Start).PageSetup
+            End Get
+        End Property
+
+        ' The range in the stand-in's own Open XML-like form: each paragraph's text, with the
+        ' pictures (file name and alternative text) and the picture bullets of its lists.
+        Public ReadOnly Property WordOpenXML As String
+            Get
+                Dim xml As New Text.StringBuilder("<pkg:package><w:body>")
+                For Each p As Paragraph In Paragraphs
+                    xml.Append("<w:p>")
+                    Dim list = p.Range.ListFormat.ListTemplate
+                    If list IsNot Nothing Then xml.Append("<w:numPr><w:ilvl w:val=""" & p.Range.ListFormat.ListLevelNumber & """/></w:numPr>" & list.OpenXml())
+                    For Each shape As InlineShape In p.Range.InlineShapes
+                        xml.Append(shape.OpenXml())
+                    Next
+                    xml.Append("<w:t>" & Security.SecurityElement.Escape(p.Range.Text) & "</w:t></w:p>")
+                Next
+                Return xml.Append("</w:body></pkg:package>").ToString()
+            End Get
+        End Property
+
+        ' Stand-in only (Word's proofing has no member for it): marks the range's characters as a
+        ' spelling error, as Word's spelling checker would. Typing over them removes the mark.
+        Public Sub StandInMarkSpellingError()
+            For i = Start To [End] - 1
+                Story.Props(i)("SpellingError") = True
+            Next
+        End Sub
+    End Class
+
+    ' A field: its result is the span of characters carrying its FieldData ("F").
+    <Serializable>
+    Friend Class FieldData
+        Public Code As String
+        Public Type As WdFieldType
+        Public MergeName As String
+    End Class
+
+    Public Class Fields
+        Implements IEnumerable
+        Private ReadOnly story As Story
+        Private ReadOnly items As List(Of Object)
+        Friend Sub New(story As Story, start As Integer, [end] As Integer)
+            Me.story = story
+            items = story.ValuesOf("F", start, [end])
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Field
+            Get
+                Return New Field(story, items(Index - 1))
+            End Get
+        End Property
+
+        ' Inserts a field whose code is Text (or Type's keyword); its result is computed for
+        ' SEQ, MERGEFIELD, PAGE, DATE and TIME fields.
+        Public Function Add(Range As Range, Optional Type As Object = Nothing, Optional Text As Object = Nothing, Optional PreserveFormatting As Object = Nothing) As Field
+            Dim t = If(Type Is Nothing, WdFieldType.wdFieldEmpty, CType(CInt(Type), WdFieldType))
+            Dim code = If(Text Is Nothing, "", CStr(Text)).Trim()
+            Dim keyword = code.Split(" "c)(0).ToUpperInvariant()
+            If t = WdFieldType.wdFieldEmpty Then
+                Select Case keyword
+                    Case "SEQ" : t = WdFieldType.wdFieldSequence
+                    Case "MERGEFIELD" : t = WdFieldType.wdFieldMergeField
+                    Case "PAGE" : t = WdFieldType.wdFieldPage
+                    Case "DATE" : t = WdFieldType.wdFieldDate
+                    Case "TIME" : t = WdFieldType.wdFieldTime
+                End Select
+            ElseIf keyword <> t.ToString().Substring(7).ToUpperInvariant() Then
+                code = t.ToString().Substring(7).ToUpperInvariant() & If(code = "", "", " " & code)
+            End If
+            Dim data As New FieldData With {.Code = " " & code & " ", .Type = t}
+            If t = WdFieldType.wdFieldMergeField Then data.MergeName = code.Split(" "c)(1)
+            Dim rs = Range.Story
+            Dim result As String
+            Select Case t
+                Case WdFieldType.wdFieldSequence
+                    Dim name = code.Split(" "c)(1)
+                    Dim n = rs.ValuesOf("F", 0, Range.Start).Cast(Of FieldData)().Count(Function(f) f.Type = WdFieldType.wdFieldSequence AndAlso f.Code.Split(" "c)(2) = name) + 1
+                    result = If(code.ToUpperInvariant().Contains("ROMAN"), Roman(n), CStr(n))
+                Case WdFieldType.wdFieldPage
+                    result = CStr(If(rs.Doc.MainStory Is rs, rs.Doc.PageOf(Range.Start), 1))
+                Case WdFieldType.wdFieldDate, WdFieldType.wdFieldTime
+                    result = DateTime.Now.ToString("yyyy/MM/dd")
+                Case Else
+                    result = " "
+            End Select
+            Show(rs, Range.Start, Range.End, result, data)
+            If data.MergeName IsNot Nothing Then rs.Doc.RefreshMergeFields()
+            Return New Field(rs, data)
+        End Function
+
+        Friend Shared Sub Show(story As Story, start As Integer, [end] As Integer, shown As String, data As FieldData)
+            If shown = "" Then shown = " "
+            story.Replace(start, [end], shown)
+            For i = start To start + shown.Length - 1
+                story.Props(i)("F") = data
+            Next
+        End Sub
+
+        Private Shared Function Roman(n As Integer) As String
+            Dim values = {1000, 900, 500, 400, 100, 90, 50, 40, 10, 9, 5, 4, 1}
+            Dim letters = {"M", "CM", "D", "CD", "C", "XC", "L", "XL", "X", "IX", "V", "IV", "I"}
+            Dim s = ""
+            For i = 0 To values.Length - 1
+                While n >= values(i)
+                    s &= letters(i) : n -= values(i)
+                End While
+            Next
+            Return s
+        End Function
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Field
+        Friend ReadOnly Story As Story
+        Friend ReadOnly Data As FieldData
+        Friend Sub New(story As Story, data As FieldData)
+            Me.Story = story
+            Me.Data = data
+        End Sub
+        Public ReadOnly Property Type As WdFieldType
+            Get
+                Return Data.Type
+            End Get
+        End Property
+        ' The field's code; as a range it stands where the field stands.
+        Public ReadOnly Property Code As Range
+            Get
+                Dim span = Story.SpanOf("F", Data)
+                Return New FieldCode(Story, span(0), span(1), Data)
+            End Get
+        End Property
+        Public ReadOnly Property Result As Range
+            Get
+                Dim span = Story.SpanOf("F", Data)
+                Return New Range(Story, span(0), span(1))
+            End Get
+        End Property
+        Public Sub Delete()
+            Dim span = Story.SpanOf("F", Data)
+            Story.Replace(span(0), span(1), "")
+        End Sub
+    End Class
+
+    Public Class FieldCode
+        Inherits Range
+        Private ReadOnly data As FieldData
+        Friend Sub New(story As Story, start As Integer, [end] As Integer, data As FieldData)
+            MyBase.New(story, start, [end])
+            Me.data = data
+        End Sub
+        Public Overrides Property Text As String
+            Get
+                Return data.Code
+            End Get
+            Set(value As String)
+                data.Code = value
+            End Set
+        End Property
+    End Class
+
+    <Serializable>
+    Public Class MailMerge
+        Private ReadOnly doc As Document
+        Private viewCodes As Integer = -1
+        Public Property MainDocumentType As WdMailMergeMainDocType = WdMailMergeMainDocType.wdNotAMergeDocument
+        Public ReadOnly Property DataSource As MailMergeDataSource
+        Friend Sub New(doc As Document)
+            Me.doc = doc
+            DataSource = New MailMergeDataSource(doc)
+        End Sub
+
+        Public Property ViewMailMergeFieldCodes As Integer
+            Get
+                Return viewCodes
+            End Get
+            Set(value As Integer)
+                viewCodes = value
+                doc.RefreshMergeFields()
+            End Set
+        End Property
+
+        Public ReadOnly Property Fields As MailMergeFields
+            Get
+                Return New MailMergeFields(doc)
+            End Get
+        End Property
+
+        Public Sub OpenDataSource(Name As String, Optional Format As Object = Nothing, Optional ConfirmConversions As Object = Nothing, Optional [ReadOnly] As Object = Nothing,
+                                  Optional LinkToSource As Object = Nothing, Optional AddToRecentFiles As Object = Nothing, Optional PasswordDocument As Object = Nothing,
+                                  Optional PasswordTemplate As Object = Nothing, Optional Revert As Object = Nothing, Optional WritePasswordDocument As Object = Nothing,
+                                  Optional WritePasswordTemplate As Object = Nothing, Optional Connection As Object = Nothing, Optional SQLStatement As Object = Nothing,
+                                  Optional SQLStatement1 As Object = Nothing, Optional OpenExclusive As Object = Nothing, Optional SubType As Object = Nothing)
+            DataSource.Name = Name
+            DataSource.QueryString = If(SQLStatement Is Nothing, "", CStr(SQLStatement))
+            If MainDocumentType = WdMailMergeMainDocType.wdNotAMergeDocument Then MainDocumentType = WdMailMergeMainDocType.wdFormLetters
+            doc.RefreshMergeFields()
+        End Sub
+    End Class
+
+    <Serializable>
+    Public Class MailMergeDataSource
+        Private ReadOnly doc As Document
+        Private ReadOnly records As New List(Of Dictionary(Of String, String))
+        Private current As Integer = 1
+        Public Property Name As String = ""
+        Public Property QueryString As String = ""
+        Friend Sub New(doc As Document)
+            Me.doc = doc
+        End Sub
+
+        Public ReadOnly Property RecordCount As Integer
+            Get
+                Return records.Count
+            End Get
+        End Property
+
+        ' Moves through the records: first, last, next, previous, or a record number.
+        Public Property ActiveRecord As WdMailMergeActiveRecord
+            Get
+                Return current
+            End Get
+            Set(value As WdMailMergeActiveRecord)
+                Select Case value
+                    Case WdMailMergeActiveRecord.wdFirstRecord : current = 1
+                    Case WdMailMergeActiveRecord.wdLastRecord : current = records.Count
+                    Case WdMailMergeActiveRecord.wdNextRecord : current = Math.Min(current + 1, records.Count)
+                    Case WdMailMergeActiveRecord.wdPreviousRecord : current = Math.Max(current - 1, 1)
+                    Case Else : If value > 0 Then current = Math.Min(CInt(value), records.Count)
+                End Select
+                doc.RefreshMergeFields()
+            End Set
+        End Property
+
+        ' Stand-in only (Word reads the records from the data source file, which this machine
+        ' cannot): adds a record given as pairs of field name and value.
+        Public Sub StandInAddRecord(ParamArray nameValuePairs() As String)
+            Dim record As New Dictionary(Of String, String)
+            For i = 0 To nameValuePairs.Length - 2 Step 2
+                record(nameValuePairs(i)) = nameValuePairs(i + 1)
+            Next
+            records.Add(record)
+            doc.RefreshMergeFields()
+        End Sub
+
+        Friend Function Value(fieldName As String) As String
+            If current < 1 OrElse current > records.Count OrElse Not records(current - 1).ContainsKey(fieldName) Then Return ""
+            Return records(current - 1)(fieldName)
+        End Function
+    End Class
+
+    Public Class MailMergeFields
+        Implements IEnumerable
+        Private ReadOnly doc As Document
+        Private ReadOnly items As List(Of FieldData)
+        Friend Sub New(doc As Document)
+            Me.doc = doc
+            items = doc.MainStory.ValuesOf("F", 0, doc.MainStory.Length).Cast(Of FieldData)().Where(Function(f) f.MergeName IsNot Nothing).ToList()
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Field
+            Get
+                Return New Field(doc.MainStory, items(Index - 1))
+            End Get
+        End Property
+        Public Function Add(Range As Range, Name As String) As Field
+            Return doc.Fields.Add(Range, WdFieldType.wdFieldMergeField, Name)
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
+        End Function
+    End Class
+
+    <Serializable>
+    Public Class Comment
+        Friend ReadOnly Story As Story
+        Friend ScopeStart As Integer, ScopeEnd As Integer
+        Private ReadOnly doc As Document
+        Public Property Author As String = ""
+        Friend Sub New(doc As Document, scope As Range, text As String)
+            Me.doc = doc
+            Story = New Story(doc, WdStoryType.wdCommentsStory, False)
+            Story.Replace(0, 0, text)
+            ScopeStart = scope.Start
+            ScopeEnd = scope.End
+        End Sub
+        Public ReadOnly Property Range As Range
+            Get
+                Return New Range(Story, 0, Story.Length)
+            End Get
+        End Property
+        Public ReadOnly Property Scope As Range
+            Get
+                Return New Range(doc.MainStory, ScopeStart, ScopeEnd)
+            End Get
+        End Property
+        Public Sub Delete()
+            doc.CommentList.Remove(Me)
+        End Sub
+    End Class
+
+    Public Class Comments
+        Implements IEnumerable
+        Private ReadOnly doc As Document
+        Friend Sub New(doc As Document)
+            Me.doc = doc
+        End Sub
+        Private Function Ordered() As List(Of Comment)
+            Return doc.CommentList.OrderBy(Function(c) c.ScopeStart).ToList()
+        End Function
+        Public ReadOnly Property Count As Integer
+            Get
+                Return doc.CommentList.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Comment
+            Get
+                Return Ordered()(Index - 1)
+            End Get
+        End Property
+        Public Function Add(Range As Range, Optional Text As Object = Nothing) As Comment
+            Dim c As New Comment(doc, Range, If(Text Is Nothing, "", CStr(Text)))
+            doc.CommentList.Add(c)
+            Return c
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Ordered().GetEnumerator()
+        End Function
+    End Class
+
+    ' An endnote: its reference mark is a Chr(2) in the text carrying the note ("EN").
+    <Serializable>
+    Public Class Endnote
+        Friend ReadOnly Story As Story
+        Private ReadOnly main As Story
+        Friend Sub New(main As Story, text As String)
+            Me.main = main
+            Story = New Story(main.Doc, WdStoryType.wdEndnotesStory, False)
+            Story.Replace(0, 0, text)
+        End Sub
+        Public ReadOnly Property Range As Range
+            Get
+                Return New Range(Story, 0, Story.Length)
+            End Get
+        End Property
+        Public ReadOnly Property Reference As Range
+            Get
+                Dim span = main.SpanOf("EN", Me)
+                Return New Range(main, span(0), span(1))
+            End Get
+        End Property
+        Public Sub Delete()
+            Reference.Delete()
+        End Sub
+    End Class
+
+    Public Class Endnotes
+        Implements IEnumerable
+        Private ReadOnly story As Story
+        Private ReadOnly items As List(Of Object)
+        Friend Sub New(story As Story)
+            Me.story = story
+            items = story.ValuesOf("EN", 0, story.Length)
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Endnote
+            Get
+                Return items(Index - 1)
+            End Get
+        End Property
+        ' Puts the reference mark at the end of the range.
+        Public Function Add(Range As Range, Optional Reference As Object = Nothing, Optional Text As Object = Nothing) As Endnote
+            Dim note As New Endnote(story, If(Text Is Nothing, "", CStr(Text)))
+            story.Replace(Range.End, Range.End, Chr(2))
+            story.Props(Range.End)("EN") = note
+            Return note
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+    End Class
+
+    ' A picture in the text: a "/" carrying its InlineShape ("IS").
+    <Serializable>
+    Public Class InlineShape
+        Friend Story As Story
+        Public Property Width As Single
+        Public Property Height As Single
+        Public Property ScaleWidth As Single = 100
+        Public Property ScaleHeight As Single = 100
+        Public Property LockAspectRatio As Integer = Microsoft.Office.Core.MsoTriState.msoTrue
+        Public Property AlternativeText As String = ""
+        Public Property Hyperlink As Hyperlink
+        Friend FileName As String = ""
+        Friend Function OpenXml() As String
+            Return "<pic:cNvPr name=""" & Security.SecurityElement.Escape(IO.Path.GetFileName(FileName)) & """ descr=""" & Security.SecurityElement.Escape(AlternativeText) & """/>"
+        End Function
+        Public ReadOnly Property Range As Range
+            Get
+                Dim span = Story.SpanOf("IS", Me)
+                Return New Range(Story, span(0), span(1))
+            End Get
+        End Property
+        Public Sub Delete()
+            Range.Delete()
+        End Sub
+    End Class
+
+    <Serializable>
+    Public Class Hyperlink
+        Public Property Address As String = ""
+        Public Property SubAddress As String = ""
+        Public Property TextToDisplay As String = ""
+    End Class
+
+    Public Class InlineShapes
+        Implements IEnumerable
+        Private ReadOnly range As Range
+        Private ReadOnly items As List(Of Object)
+        Friend Sub New(range As Range)
+            Me.range = range
+            items = range.Story.ValuesOf("IS", range.Start, range.End)
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As InlineShape
+            Get
+                Return items(Index - 1)
+            End Get
+        End Property
+        ' Puts the picture in place of the range (at the start of the range this collection is of
+        ' when none is given).
+        Public Function AddPicture(FileName As String, Optional LinkToFile As Object = Nothing, Optional SaveWithDocument As Object = Nothing, Optional Range As Object = Nothing) As InlineShape
+            Dim where As Range = If(Range, New Range(Me.range.Story, Me.range.Start, Me.range.Start))
+            Dim shape As New InlineShape With {.Story = where.Story, .FileName = FileName}
+            where.Story.Replace(where.Start, where.End, "/")
+            where.Story.Props(where.Start)("IS") = shape
+            Return shape
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+    End Class
+
+    <Serializable>
+    Public Class Shape
+        Private ReadOnly store As New PlainStore
+        Public Property Name As String = ""
+        Public Property Type As Integer
+        Public Property Left As Single
+        Public Property Top As Single
+        Public Property Width As Single
+        Public Property Height As Single
+        Public Property AlternativeText As String = ""
+        Public ReadOnly Property Fill As FillFormat
+            Get
+                Return New FillFormat(store, "Fill.")
+            End Get
+        End Property
+    End Class
+
+    <Serializable>
+    Public Class Shapes
+        Implements IEnumerable
+        Private ReadOnly items As New List(Of Shape)
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As Shape
+            Get
+                If TypeOf Index Is String Then Return items.First(Function(s) s.Name = CStr(Index))
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        Public Function AddShape(Type As Integer, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
+            Dim s As New Shape With {.Type = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Shape " & (items.Count + 1)}
+            items.Add(s)
+            Return s
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+    End Class
+
+    ' A list's numbering: its kind and, for each level, the number format ("%1." or the bullet
+    ' character) and number style.
+    <Serializable>
+    Public Class ListTemplate
+        Friend Type As WdListType
+        Public ReadOnly Property ListLevels As New ListLevels
+        Friend Sub New(type As WdListType)
+            Me.Type = type
+        End Sub
+        Friend Function OpenXml() As String
+            Dim xml = ""
+            For Each level In ListLevels.All()
+                If level.PictureFile <> "" Then xml &= "<w:numPicBullet><pic:cNvPr name=""" & Security.SecurityElement.Escape(IO.Path.GetFileName(level.PictureFile)) & """/></w:numPicBullet>"
+            Next
+            Return xml
+        End Function
+    End Class
+
+    <Serializable>
+    Public Class ListLevels
+        Private ReadOnly levels As New Dictionary(Of Integer, ListLevel)
+        Default Public ReadOnly Property Item(Index As Integer) As ListLevel
+            Get
+                If Not levels.ContainsKey(Index) Then levels(Index) = New ListLevel With {.NumberFormat = "%" & Index & "."}
+                Return levels(Index)
+            End Get
+        End Property
+        Friend Function All() As IEnumerable(Of ListLevel)
+            Return levels.Values
+        End Function
+    End Class
+
+    <Serializable>
+    Public Class ListLevel
+        Public Property NumberFormat As String = "%1."
+        Public Property NumberStyle As WdListNumberStyle = WdListNumberStyle.wdListNumberStyleArabic
+        Friend PictureFile As String = ""
+        ' A picture bullet: the level shows the picture of the file.
+        Public Function ApplyPictureBullet(FileName As String) As InlineShape
+            PictureFile = FileName
+            NumberStyle = WdListNumberStyle.wdListNumberStylePictureBullet
+            Return New InlineShape With {.FileName = FileName}
+        End Function
+    End Class
+
+    ' A paragraph in a list carries the list's id ("P.List") and its level ("P.ListLevel").
+    Public Class ListFormat
+        Private ReadOnly range As Range
+        Friend Sub New(range As Range)
+            Me.range = range
+        End Sub
+        Private ReadOnly Property Mark As Integer
+            Get
+                Return range.Story.MarkOf(range.Start)
+            End Get
+        End Property
+        Private ReadOnly Property ListId As Integer
+            Get
+                Dim v As Object = Nothing
+                Return If(range.Story.CharProps(Mark).TryGetValue("P.List", v), CInt(v), 0)
+            End Get
+        End Property
+        Public ReadOnly Property ListTemplate As ListTemplate
+            Get
+                Return If(ListId = 0, Nothing, range.Story.Doc.ListData(ListId))
+            End Get
+        End Property
+        Public ReadOnly Property ListType As WdListType
+            Get
+                If ListId = 0 Then Return WdListType.wdListNoNumbering
+                If ListTemplate.ListLevels(ListLevelNumber).PictureFile <> "" Then Return WdListType.wdListPictureBullet
+                Return ListTemplate.Type
+            End Get
+        End Property
+        Public Property ListLevelNumber As Integer
+            Get
+                Return If(ListId = 0, 0, CInt(range.Story.CharProps(Mark)("P.ListLevel")))
+            End Get
+            Set(value As Integer)
+                range.ParagraphFormat.Store.SetValue("P.ListLevel", value)
+            End Set
+        End Property
+        ' The paragraph's number among the list's paragraphs of its level.
+        Public ReadOnly Property ListValue As Integer
+            Get
+                If ListId = 0 Then Return 0
+                Dim story = range.Story, mine = Mark, level = ListLevelNumber, n = 0
+                For Each span In story.ParagraphSpans()
+                    Dim p = story.Props(span(1) - 1)
+                    If p.ContainsKey("P.List") AndAlso CInt(p("P.List")) = ListId AndAlso CInt(p("P.ListLevel")) = level Then n += 1
+                    If span(1) - 1 = mine Then Exit For
+                Next
+                Return n
+            End Get
+        End Property
+        Public ReadOnly Property ListString As String
+            Get
+                If ListId = 0 Then Return ""
+                Dim level = ListTemplate.ListLevels(ListLevelNumber)
+                Dim number = CStr(ListValue)
+                If level.NumberStyle = WdListNumberStyle.wdListNumberStyleArabicFullWidth Then number = StrConv(number, VbStrConv.Wide, 1041)
+                Return level.NumberFormat.Replace("%" & ListLevelNumber, number)
+            End Get
+        End Property
+
+        ' Makes the range's paragraphs one list numbered or bulleted by the template.
+        Public Sub ApplyListTemplate(ListTemplate As ListTemplate, Optional ContinuePreviousList As Object = Nothing, Optional ApplyTo As Object = Nothing, Optional DefaultListBehavior As Object = Nothing)
+            Dim doc = range.Story.Doc
+            Dim id = doc.NextId
+            doc.NextId += 1
+            doc.ListData(id) = Document.CloneData(ListTemplate)
+            range.ParagraphFormat.Store.SetValue("P.List", id)
+            range.ParagraphFormat.Store.SetValue("P.ListLevel", 1)
+        End Sub
+
+        Public Sub ApplyBulletDefault(Optional DefaultListBehavior As Object = Nothing)
+            Dim t As New ListTemplate(WdListType.wdListBullet)
+            t.ListLevels(1).NumberFormat = ChrW(&HF06C)
+            t.ListLevels(1).NumberStyle = WdListNumberStyle.wdListNumberStyleBullet
+            ApplyListTemplate(t)
+        End Sub
+
+        Public Sub ApplyNumberDefault(Optional DefaultListBehavior As Object = Nothing)
+            ApplyListTemplate(New ListTemplate(WdListType.wdListSimpleNumbering))
+        End Sub
+
+        Public Sub RemoveNumbers(Optional NumberType As Object = Nothing)
+            range.ParagraphFormat.Store.SetValue("P.List", 0)
+        End Sub
+    End Class
+
+    Partial Public Class Application
+        ' Stand-in note: a gallery's templates are new templates of the gallery's kind.
+        Public ReadOnly Property ListGalleries As ListGalleries
+            Get
+                Return New ListGalleries
+            End Get
+        End Property
+    End Class
+
+    Public Class ListGalleries
+        Default Public ReadOnly Property Item(Index As WdListGalleryType) As ListGallery
+            Get
+                Return New ListGallery(Index)
+            End Get
+        End Property
+    End Class
+
+    Public Class ListGallery
+        Private ReadOnly kind As WdListGalleryType
+        Friend Sub New(kind As WdListGalleryType)
+            Me.kind = kind
+        End Sub
+        Public Function ListTemplates(Index As Integer) As ListTemplate
+            Select Case kind
+                Case WdListGalleryType.wdBulletGallery : Return New ListTemplate(WdListType.wdListBullet)
+                Case WdListGalleryType.wdNumberGallery : Return New ListTemplate(WdListType.wdListSimpleNumbering)
+            End Select
+            Return New ListTemplate(WdListType.wdListOutlineNumbering)
+        End Function
+    End Class
+
+    Public Class Lists
+        Implements IEnumerable
+        Private ReadOnly story As Story
+        Private ReadOnly ids As New List(Of Integer)
+        Friend Sub New(story As Story)
+            Me.story = story
+            For Each span In story.ParagraphSpans()
+                Dim v As Object = Nothing
+                If story.Props(span(1) - 1).TryGetValue("P.List", v) AndAlso CInt(v) <> 0 AndAlso Not ids.Contains(CInt(v)) Then ids.Add(CInt(v))
+            Next
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return ids.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As List
+            Get
+                Return New List(story, ids(Index - 1))
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
+        End Function
+    End Class
+
+    Public Class List
+        Private ReadOnly story As Story
+        Private ReadOnly id As Integer
+        Friend Sub New(story As Story, id As Integer)
+            Me.story = story
+            Me.id = id
+        End Sub
+        Public ReadOnly Property ListParagraphs As ListParagraphs
+            Get
+                Return New ListParagraphs(story, id)
+            End Get
+        End Property
+        Public ReadOnly Property Range As Range
+            Get
+                Dim paragraphs = ListParagraphs
+                Return New Range(story, paragraphs(1).Range.Start, paragraphs(paragraphs.Count).Range.End)
+            End Get
+        End Property
+    End Class
+
+    ' The paragraphs of one list, or of every list when no list is named.
+    Public Class ListParagraphs
+        Implements IEnumerable
+        Private ReadOnly story As Story
+        Private ReadOnly spans As New List(Of Integer())
+        Friend Sub New(story As Story, id As Object)
+            Me.story = story
+            For Each span In story.ParagraphSpans()
+                Dim v As Object = Nothing
+                If story.Props(span(1) - 1).TryGetValue("P.List", v) AndAlso CInt(v) <> 0 AndAlso (id Is Nothing OrElse CInt(v) = CInt(id)) Then spans.Add(span)
+            Next
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return spans.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Paragraph
+            Get
+                Return New Paragraph(New Range(story, spans(Index - 1)(0), spans(Index - 1)(1)))
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
+        End Function
+    End Class
+
+    ' A table of contents: its entries are paragraphs made from the headings of the chosen levels
+    ' ("text" Chr(9) page), carrying the table ("TOC").
+    <Serializable>
+    Public Class TableOfContents
+        Friend Story As Story
+        Public Property UpperHeadingLevel As Integer = 1
+        Public Property LowerHeadingLevel As Integer = 3
+        Public Property TabLeader As WdTabLeader = WdTabLeader.wdTabLeaderDots
+        Public Property RightAlignPageNumbers As Boolean = True
+        Public Property IncludePageNumbers As Boolean = True
+        Public ReadOnly Property Range As Range
+            Get
+                Dim span = Story.SpanOf("TOC", Me)
+                Return New Range(Story, span(0), span(1))
+            End Get
+        End Property
+
+        ' Makes the entries anew from the headings outside the table.
+        Public Sub Update()
+            Dim span = Story.SpanOf("TOC", Me)
+            Dim entries = ""
+            Dim doc = Story.Doc
+            For Each p As Paragraph In doc.Paragraphs
+                Dim r = p.Range
+                If r.Start >= span(0) AndAlso r.Start < span(1) Then Continue For
+                If p.OutlineLevel >= UpperHeadingLevel AndAlso p.OutlineLevel <= LowerHeadingLevel Then
+                    Dim page = doc.PageOf(r.Start)
+                    entries &= r.Text.TrimEnd(vbCr, Chr(12)) & If(IncludePageNumbers, vbTab & page, "") & vbCr
+                End If
+            Next
+            If entries = "" Then entries = "目次項目が見つかりません。" & vbCr
+            Story.Replace(span(0), span(1), entries)
+            For i = span(0) To span(0) + entries.Length - 1
+                Story.Props(i)("TOC") = Me
+            Next
+        End Sub
+
+        Public Sub Delete()
+            Range.Delete()
+        End Sub
+    End Class
+
+    Public Class TablesOfContents
+        Implements IEnumerable
+        Private ReadOnly doc As Document
+        Private ReadOnly items As List(Of Object)
+        Friend Sub New(doc As Document)
+            Me.doc = doc
+            items = doc.MainStory.ValuesOf("TOC", 0, doc.MainStory.Length)
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As TableOfContents
+            Get
+                Return items(Index - 1)
+            End Get
+        End Property
+        Public Function Add(Range As Range, Optional UseHeadingStyles As Object = Nothing, Optional UpperHeadingLevel As Object = Nothing, Optional LowerHeadingLevel As Object = Nothing,
+                            Optional UseFields As Object = Nothing, Optional TableID As Object = Nothing, Optional RightAlignPageNumbers As Object = Nothing,
+                            Optional IncludePageNumbers As Object = Nothing) As TableOfContents
+            Dim toc As New TableOfContents With {.Story = doc.MainStory}
+            If UpperHeadingLevel IsNot Nothing Then toc.UpperHeadingLevel = CInt(UpperHeadingLevel)
+            If LowerHeadingLevel IsNot Nothing Then toc.LowerHeadingLevel = CInt(LowerHeadingLevel)
+            If RightAlignPageNumbers IsNot Nothing Then toc.RightAlignPageNumbers = CBool(RightAlignPageNumbers)
+            If IncludePageNumbers IsNot Nothing Then toc.IncludePageNumbers = CBool(IncludePageNumbers)
+            doc.MainStory.Replace(Range.Start, Range.End, vbCr)
+            doc.MainStory.Props(Range.Start)("TOC") = toc
+            toc.Update()
+            Return toc
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+    End Class
+
+    ' The runs of characters marked as spelling errors.
+    Public Class ProofreadingErrors
+        Implements IEnumerable
+        Private ReadOnly items As New List(Of Range)
+        Friend Sub New(range As Range)
+            Dim story = range.Story, s = -1
+            For i = range.Start To range.End
+                Dim marked = i < range.End AndAlso story.Props(i).ContainsKey("SpellingError")
+                If marked AndAlso s < 0 Then s = i
+                If Not marked AndAlso s >= 0 Then items.Add(New Range(story, s, i)) : s = -1
+            Next
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Range
+            Get
+                Return items(Index - 1)
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+    End Class
+
+End Namespace
