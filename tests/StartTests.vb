@@ -1,0 +1,71 @@
+' The start's own routine, run on one question as the program runs it.
+Public Class StartTests
+    Implements IDisposable
+
+    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "word2010-start-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly output As New StringWriter()
+
+    Public Sub New()
+        Directory.CreateDirectory(folder)
+        MyApp = New Word.Application()
+        SourceDir = folder & Path.DirectorySeparatorChar
+        LoadExams()
+        Console.SetOut(output)
+        Console.SetIn(New StringReader(vbLf & vbLf))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Console.SetOut(New StreamWriter(Console.OpenStandardOutput()) With {.AutoFlush = True})
+        Directory.Delete(folder, True)
+    End Sub
+
+    ' Exam 1 question 8 on the document the learner leaves: B5 landscape, a 54 pt left margin,
+    ' 授業 replaced by レッスン three times.
+    Private Sub SaveQuestion8(solved As Boolean)
+        Dim doc = NewDoc("授業の案内", "授業は毎週あります。", "授業の申し込み")
+        If solved Then
+            doc.PageSetup.PaperSize = Word.WdPaperSize.wdPaperB5
+            doc.PageSetup.Orientation = Word.WdOrientation.wdOrientLandscape
+            doc.PageSetup.LeftMargin = 54
+            doc.Content.Find.Execute(FindText:="授業", ReplaceWith:="レッスン", Replace:=Word.WdReplace.wdReplaceAll)
+        End If
+        doc.SaveAs(SourceDir & "w01-08.docx")
+        doc.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Solved_question_prints_passes_and_points()
+        SaveQuestion8(True)
+        Dim won, possible As Integer
+        RunQuestion(0, 7, won, possible)
+        Dim text = output.ToString()
+        Assert.Contains("w01-08.docx", text)
+        Assert.Contains(ShikenInfo(0, 7).QuestionInfo(1).Question, text)
+        Assert.Contains("設問1 ○", text)
+        Assert.Contains("設問2 ○", text)
+        Assert.Equal(2, won)
+        Assert.Equal(2, possible)
+        Assert.Equal(0, MyApp.Documents.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Untouched_question_prints_failures()
+        SaveQuestion8(False)
+        Dim won, possible As Integer
+        RunQuestion(0, 7, won, possible)
+        Assert.Contains("設問1 ×", output.ToString())
+        Assert.Contains("設問2 ×", output.ToString())
+        Assert.Equal(0, won)
+        Assert.Equal(2, possible)
+    End Sub
+
+    <Fact>
+    Public Sub Document_that_cannot_be_opened_is_reported_and_graded_as_failed()
+        File.WriteAllText(SourceDir & "w01-08.docx", "not a document")
+        Dim won, possible As Integer
+        RunQuestion(0, 7, won, possible)
+        Assert.Contains("文書を開けません", output.ToString())
+        Assert.Contains("設問1 ×", output.ToString())
+        Assert.Equal(0, won)
+    End Sub
+End Class
