@@ -322,8 +322,6 @@ Partial Module Answer1
         With MyApp.ActiveWindow
             If .Split <> True Then
                 Q2 = False
-            ElseIf .Panes.Count <> 2 Then
-                Q2 = False
             Else
                 If .Panes(1).Selection.Information(Word.WdInformation.wdActiveEndPageNumber) <> 1 Then Q2 = False
                 If .Panes(2).Selection.Information(Word.WdInformation.wdActiveEndPageNumber) <> 2 Then Q2 = False

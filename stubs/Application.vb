@@ -44,6 +44,12 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub Quit(Optional SaveChanges As Object = Nothing, Optional OriginalFormat As Object = Nothing, Optional RouteDocument As Object = Nothing)
             Documents.Close(SaveChanges)
         End Sub
+
+        Public ReadOnly Property SmartArtLayouts As Microsoft.Office.Core.SmartArtLayouts
+            Get
+                Return New Microsoft.Office.Core.SmartArtLayouts
+            End Get
+        End Property
     End Class
 
     Public Class Documents
@@ -140,13 +146,26 @@ Namespace Microsoft.Office.Interop.Word
         End Property
 
         Public Function Panes(Index As Integer) As Pane
-            Return New Pane(Doc)
+            Return New Pane(Doc) With {.Window = Me, .PaneIndex = Index}
         End Function
 
         Public ReadOnly Property ActivePane As Pane
             Get
                 Return New Pane(Doc)
             End Get
+        End Property
+
+        ' A split window has a second pane with its own insertion point.
+        Friend SecondSelection As Selection
+        Private isSplit As Boolean
+        Public Property Split As Boolean
+            Get
+                Return isSplit
+            End Get
+            Set(value As Boolean)
+                isSplit = value
+                If Not value Then SecondSelection = Nothing
+            End Set
         End Property
     End Class
 
@@ -175,6 +194,19 @@ Namespace Microsoft.Office.Interop.Word
         Public ReadOnly Property Pages As Pages
             Get
                 Return New Pages(doc.PageOf(doc.MainStory.Length))
+            End Get
+        End Property
+
+        Friend Window As Window
+        Friend PaneIndex As Integer = 1
+        ' The first pane's insertion point is the window's; a split window's second pane has its own.
+        Public ReadOnly Property Selection As Selection
+            Get
+                Dim w = If(Window, doc.ActiveWindow)
+                If PaneIndex <= 1 Then Return w.Selection
+                If Not w.Split OrElse PaneIndex > 2 Then Throw New COMException("The requested member of the collection does not exist.")
+                If w.SecondSelection Is Nothing Then w.SecondSelection = New Selection(doc.MainStory)
+                Return w.SecondSelection
             End Get
         End Property
     End Class

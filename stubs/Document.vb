@@ -139,6 +139,7 @@ Namespace Microsoft.Office.Interop.Word
             Dim path = LocalPath(If(FileName Is Nothing, documentName, CStr(FileName)))
             If IO.Path.GetExtension(path) = "" Then path &= ".docx"
             If Password IsNot Nothing Then Me.Password = CStr(Password)
+            If FileFormat IsNot Nothing Then savedFormat = CInt(FileFormat)
             SetFile(path)
             Write(path)
         End Sub
@@ -193,6 +194,33 @@ Namespace Microsoft.Office.Interop.Word
                 If position < sections(i).Range.End Then Return sections(i)
             Next
             Return sections(sections.Count)
+        End Function
+
+        Public Property Final As Boolean
+        Private savedFormat As Integer = WdSaveFormat.wdFormatXMLDocument
+        Private themeName As String = "Office Theme"
+
+        ' The format the document was last saved in (SaveAs's FileFormat).
+        Public ReadOnly Property SaveFormat As Integer
+            Get
+                Return savedFormat
+            End Get
+        End Property
+
+        Public ReadOnly Property Hyperlinks As Hyperlinks
+            Get
+                Return Content.Hyperlinks
+            End Get
+        End Property
+
+        ' Stand-in note: no theme file is read; the theme takes the name of the file applied.
+        Public Sub ApplyDocumentTheme(FileName As String)
+            themeName = IO.Path.GetFileNameWithoutExtension(LocalPath(FileName))
+        End Sub
+
+        ' The theme part of the document's Open XML.
+        Friend Function ThemePart() As String
+            Return "<pkg:part pkg:name=""/word/theme/theme1.xml""><pkg:xmlData><a:theme xmlns:a=""http://schemas.openxmlformats.org/drawingml/2006/main"" name=""" & Security.SecurityElement.Escape(themeName) & """/></pkg:xmlData></pkg:part>"
         End Function
     End Class
 

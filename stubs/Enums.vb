@@ -188,6 +188,7 @@ Namespace Microsoft.Office.Interop.Word
         wdFootnotesStory = 2
         wdEndnotesStory = 3
         wdCommentsStory = 4
+        wdTextFrameStory = 5
         wdEvenPagesHeaderStory = 6
         wdPrimaryHeaderStory = 7
         wdEvenPagesFooterStory = 8
@@ -305,6 +306,7 @@ Namespace Microsoft.Office.Interop.Word
         wdFormatText = 2
         wdFormatRTF = 6
         wdFormatHTML = 8
+        wdFormatWebArchive = 9
         wdFormatDocument97 = 0
         wdFormatXMLDocument = 12
         wdFormatDocumentDefault = 16
@@ -332,5 +334,93 @@ Namespace Microsoft.Office.Interop.Word
         wdAlignParagraphRight = 2
         wdAlignParagraphJustify = 3
         wdAlignParagraphDistribute = 4
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Interop.Word
+    Public Enum WdInlineShapeType
+        wdInlineShapeEmbeddedOLEObject = 1
+        wdInlineShapeLinkedOLEObject = 2
+        wdInlineShapePicture = 3
+        wdInlineShapeLinkedPicture = 4
+        wdInlineShapeSmartArt = 15
+    End Enum
+    Public Enum WdTabAlignment
+        wdAlignTabLeft = 0
+        wdAlignTabCenter = 1
+        wdAlignTabRight = 2
+        wdAlignTabDecimal = 3
+        wdAlignTabBar = 4
+        wdAlignTabList = 6
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Core
+    Public Enum MsoVerticalAnchor
+        msoVerticalAnchorMixed = -2
+        msoAnchorTop = 1
+        msoAnchorTopBaseline = 2
+        msoAnchorMiddle = 3
+        msoAnchorBottom = 4
+        msoAnchorBottomBaseLine = 5
+    End Enum
+    Public Enum MsoShapeType
+        msoShapeTypeMixed = -2
+        msoAutoShape = 1
+        msoPicture = 13
+        msoTextEffect = 15
+        msoTextBox = 17
+        msoSmartArt = 24
+    End Enum
+    Public Enum MsoTextOrientation
+        msoTextOrientationHorizontal = 1
+        msoTextOrientationUpward = 2
+        msoTextOrientationDownward = 3
+        msoTextOrientationVerticalFarEast = 4
+    End Enum
+    Public Enum MsoPresetTextEffect
+        msoTextEffect1 = 0
+        msoTextEffect2 = 1
+    End Enum
+    Public Enum MsoPictureEffectType
+        msoEffectNone = 0
+        msoEffectBackgroundRemoval = 1
+        msoEffectBlur = 2
+        msoEffectBrightnessContrast = 3
+        msoEffectCement = 4
+        msoEffectCrisscrossEtching = 5
+        msoEffectChalkSketch = 6
+        msoEffectColorTemperature = 7
+        msoEffectCutout = 8
+        msoEffectFilmGrain = 9
+        msoEffectGlass = 10
+        msoEffectGlowDiffused = 11
+        msoEffectGlowEdges = 12
+        msoEffectLightScreen = 13
+        msoEffectLineDrawing = 14
+        msoEffectMarker = 15
+        msoEffectMosiaicBubbles = 16
+        msoEffectPaintBrush = 17
+        msoEffectPaintStrokes = 18
+        msoEffectPastelsSmooth = 19
+        msoEffectPencilGrayscale = 20
+        msoEffectPencilSketch = 21
+        msoEffectPhotocopy = 22
+        msoEffectPlasticWrap = 23
+        msoEffectSaturation = 24
+        msoEffectSharpenSoften = 25
+        msoEffectTexturizer = 26
+        msoEffectWatercolorSponge = 27
+    End Enum
+    Public Enum MsoSmartArtNodePosition
+        msoSmartArtNodeDefault = 1
+        msoSmartArtNodeAfter = 2
+        msoSmartArtNodeBefore = 3
+        msoSmartArtNodeAbove = 4
+        msoSmartArtNodeBelow = 5
+    End Enum
+    Public Enum MsoSmartArtNodeType
+        msoSmartArtNodeTypeDefault = 1
+        msoSmartArtNodeTypeAssistant = 2
     End Enum
 End Namespace

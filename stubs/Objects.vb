@@ -62,7 +62,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public ReadOnly Property WordOpenXML As String
             Get
-                Return Content.WordOpenXML
+                Return Content.WordOpenXML.Replace("</pkg:package>", ThemePart() & "</pkg:package>")
             End Get
         End Property
 
@@ -210,7 +210,7 @@ Namespace Microsoft.Office.Interop.Word
             Next
         End Sub
 
-        Private Shared Function Roman(n As Integer) As String
+        Friend Shared Function Roman(n As Integer) As String
             Dim values = {1000, 900, 500, 400, 100, 90, 50, 40, 10, 9, 5, 4, 1}
             Dim letters = {"M", "CM", "D", "CD", "C", "XC", "L", "XL", "X", "IX", "V", "IV", "I"}
             Dim s = ""
@@ -528,6 +528,25 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub Delete()
             Range.Delete()
         End Sub
+
+        Public Property Type As WdInlineShapeType = WdInlineShapeType.wdInlineShapePicture
+        Private ReadOnly fillStore As New PlainStore
+        Public ReadOnly Property Fill As FillFormat
+            Get
+                Return New FillFormat(fillStore, "Fill.")
+            End Get
+        End Property
+        ' Word 2010 adds SmartArt only as a floating shape.
+        Public ReadOnly Property HasSmartArt As Integer
+            Get
+                Return Microsoft.Office.Core.MsoTriState.msoFalse
+            End Get
+        End Property
+        Public ReadOnly Property SmartArt As Microsoft.Office.Core.SmartArt
+            Get
+                Throw New COMException("This member can only be accessed for a SmartArt object.")
+            End Get
+        End Property
     End Class
 
     <Serializable>
@@ -535,6 +554,20 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Address As String = ""
         Public Property SubAddress As String = ""
         Public Property TextToDisplay As String = ""
+
+        ' A hyperlink in the text: the characters carrying it ("HL").
+        Friend Story As Story
+        Public ReadOnly Property Range As Range
+            Get
+                Dim span = Story.SpanOf("HL", Me)
+                Return New Range(Story, span(0), span(1))
+            End Get
+        End Property
+        Public Sub Delete()
+            For i = 0 To Story.Length - 1
+                If Story.Props(i).ContainsKey("HL") AndAlso Story.Props(i)("HL") Is Me Then Story.Props(i).Remove("HL")
+            Next
+        End Sub
     End Class
 
     Public Class InlineShapes
@@ -584,6 +617,36 @@ Namespace Microsoft.Office.Interop.Word
                 Return New FillFormat(store, "Fill.")
             End Get
         End Property
+
+        Friend TextStory As Story
+        Friend AnchorRange As Range
+        Friend TextAnchor As Integer = Microsoft.Office.Core.MsoVerticalAnchor.msoAnchorMiddle
+        Friend SmartArtData As Microsoft.Office.Core.SmartArt
+        Public Property Rotation As Single
+        Public ReadOnly Property Shadow As New ShadowFormat
+        Public ReadOnly Property TextEffect As New TextEffectFormat
+        Public ReadOnly Property TextFrame As TextFrame
+            Get
+                Return New TextFrame(Me)
+            End Get
+        End Property
+        ' The range the shape is anchored to, when it was given one.
+        Public ReadOnly Property Anchor As Range
+            Get
+                Return AnchorRange
+            End Get
+        End Property
+        Public ReadOnly Property HasSmartArt As Integer
+            Get
+                Return If(SmartArtData Is Nothing, Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoTriState.msoTrue)
+            End Get
+        End Property
+        Public ReadOnly Property SmartArt As Microsoft.Office.Core.SmartArt
+            Get
+                If SmartArtData Is Nothing Then Throw New COMException("This member can only be accessed for a SmartArt object.")
+                Return SmartArtData
+            End Get
+        End Property
     End Class
 
     <Serializable>
@@ -608,6 +671,31 @@ Namespace Microsoft.Office.Interop.Word
         End Function
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
+        End Function
+
+        Private Function AddOf(type As Integer, left As Single, top As Single, width As Single, height As Single, anchor As Object, name As String) As Shape
+            Dim s As New Shape With {.Type = type, .Left = left, .Top = top, .Width = width, .Height = height, .Name = name & " " & (items.Count + 1), .AnchorRange = TryCast(anchor, Range)}
+            items.Add(s)
+            Return s
+        End Function
+        Public Function AddTextbox(Orientation As Microsoft.Office.Core.MsoTextOrientation, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
+            Dim s = AddOf(Microsoft.Office.Core.MsoShapeType.msoTextBox, Left, Top, Width, Height, Anchor, "Text Box")
+            s.TextAnchor = Microsoft.Office.Core.MsoVerticalAnchor.msoAnchorTop
+            Return s
+        End Function
+        Public Function AddTextEffect(PresetTextEffect As Microsoft.Office.Core.MsoPresetTextEffect, Text As String, FontName As String, FontSize As Single, FontBold As Microsoft.Office.Core.MsoTriState,
+                                      FontItalic As Microsoft.Office.Core.MsoTriState, Left As Single, Top As Single, Optional Anchor As Object = Nothing) As Shape
+            Dim s = AddOf(Microsoft.Office.Core.MsoShapeType.msoTextEffect, Left, Top, 0, 0, Anchor, "WordArt")
+            s.TextEffect.Text = Text
+            s.TextEffect.FontName = FontName
+            s.TextEffect.FontSize = FontSize
+            Return s
+        End Function
+        Public Function AddSmartArt(Layout As Microsoft.Office.Core.SmartArtLayout, Optional Left As Object = Nothing, Optional Top As Object = Nothing, Optional Width As Object = Nothing,
+                                    Optional Height As Object = Nothing, Optional Anchor As Object = Nothing) As Shape
+            Dim s = AddOf(Microsoft.Office.Core.MsoShapeType.msoSmartArt, If(Left Is Nothing, 0!, CSng(Left)), If(Top Is Nothing, 0!, CSng(Top)), If(Width Is Nothing, 0!, CSng(Width)), If(Height Is Nothing, 0!, CSng(Height)), Anchor, "Diagram")
+            s.SmartArtData = New Microsoft.Office.Core.SmartArt(Layout)
+            Return s
         End Function
     End Class
 
@@ -712,6 +800,8 @@ Namespace Microsoft.Office.Interop.Word
                 Dim level = ListTemplate.ListLevels(ListLevelNumber)
                 Dim number = CStr(ListValue)
                 If level.NumberStyle = WdListNumberStyle.wdListNumberStyleArabicFullWidth Then number = StrConv(number, VbStrConv.Wide, 1041)
+                If level.NumberStyle = WdListNumberStyle.wdListNumberStyleUppercaseRoman Then number = Fields.Roman(ListValue)
+                If level.NumberStyle = WdListNumberStyle.wdListNumberStyleLowercaseRoman Then number = Fields.Roman(ListValue).ToLowerInvariant()
                 Return level.NumberFormat.Replace("%" & ListLevelNumber, number)
             End Get
         End Property
@@ -949,6 +1039,292 @@ Namespace Microsoft.Office.Interop.Word
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
         End Function
+    End Class
+
+    ' The text of a shape: its own story, and where that text sits vertically.
+    Public Class TextFrame
+        Private ReadOnly shape As Shape
+        Friend Sub New(shape As Shape)
+            Me.shape = shape
+        End Sub
+        Public ReadOnly Property TextRange As Range
+            Get
+                If shape.TextStory Is Nothing Then shape.TextStory = New Story(Nothing, WdStoryType.wdTextFrameStory, True)
+                Return New Range(shape.TextStory, 0, shape.TextStory.Length)
+            End Get
+        End Property
+        Public ReadOnly Property HasText As Integer
+            Get
+                Return If(shape.TextStory IsNot Nothing AndAlso shape.TextStory.Length > 1, -1, 0)
+            End Get
+        End Property
+        Public Property VerticalAnchor As Microsoft.Office.Core.MsoVerticalAnchor
+            Get
+                Return shape.TextAnchor
+            End Get
+            Set(value As Microsoft.Office.Core.MsoVerticalAnchor)
+                shape.TextAnchor = value
+            End Set
+        End Property
+    End Class
+
+    <Serializable>
+    Public Class ShadowFormat
+        Public Property Visible As Integer = Microsoft.Office.Core.MsoTriState.msoFalse
+        Public Property OffsetX As Single
+        Public Property OffsetY As Single
+    End Class
+
+    <Serializable>
+    Public Class TextEffectFormat
+        Public Property Text As String = ""
+        Public Property FontName As String = ""
+        Public Property FontSize As Single
+    End Class
+
+    Public Class Hyperlinks
+        Implements IEnumerable
+        Private ReadOnly range As Range
+        Private ReadOnly items As List(Of Object)
+        Friend Sub New(range As Range)
+            Me.range = range
+            items = range.Story.ValuesOf("HL", range.Start, range.End)
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As Hyperlink
+            Get
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        ' Links the anchor's text (replaced by TextToDisplay when given).
+        Public Function Add(Anchor As Object, Optional Address As Object = Nothing, Optional SubAddress As Object = Nothing, Optional ScreenTip As Object = Nothing,
+                            Optional TextToDisplay As Object = Nothing, Optional Target As Object = Nothing) As Hyperlink
+            Dim where = DirectCast(Anchor, Range)
+            If TextToDisplay IsNot Nothing Then where.Text = CStr(TextToDisplay)
+            Dim link As New Hyperlink With {.Address = If(Address Is Nothing, "", CStr(Address)), .SubAddress = If(SubAddress Is Nothing, "", CStr(SubAddress)), .TextToDisplay = where.Text, .Story = where.Story}
+            For i = where.Start To where.End - 1
+                where.Story.Props(i)("HL") = link
+            Next
+            Return link
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+    End Class
+
+End Namespace
+
+' The Office types behind picture effects and SmartArt.
+Namespace Microsoft.Office.Core
+
+    <Serializable>
+    Public Class PictureEffect
+        Public Property Type As MsoPictureEffectType
+    End Class
+
+    Public Class PictureEffects
+        Implements IEnumerable
+        Private ReadOnly items As List(Of PictureEffect)
+        Friend Sub New(items As List(Of PictureEffect))
+            Me.items = items
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As PictureEffect
+            Get
+                Return items(Index - 1)
+            End Get
+        End Property
+        ' Position -1 (the default) puts the effect last.
+        Public Function Insert(EffectType As MsoPictureEffectType, Optional Position As Integer = -1) As PictureEffect
+            Dim effect As New PictureEffect With {.Type = EffectType}
+            items.Insert(If(Position < 1 OrElse Position > items.Count, items.Count, Position - 1), effect)
+            Return effect
+        End Function
+        Public Sub Delete(Optional Index As Integer = -1)
+            items.RemoveAt(If(Index < 1, items.Count, Index) - 1)
+        End Sub
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+    End Class
+
+    ' Stand-in note: a layout is only its number in the gallery.
+    <Serializable>
+    Public Class SmartArtLayout
+        Public ReadOnly Property Id As String
+        Friend Sub New(id As String)
+            Me.Id = id
+        End Sub
+    End Class
+
+    Public Class SmartArtLayouts
+        Default Public ReadOnly Property Item(Index As Object) As SmartArtLayout
+            Get
+                Return New SmartArtLayout(CStr(Index))
+            End Get
+        End Property
+    End Class
+
+    ' A SmartArt graphic's data model: a tree of nodes, first-level nodes at the top.
+    <Serializable>
+    Public Class SmartArt
+        Friend ReadOnly Roots As New List(Of SmartArtNode)
+        Public ReadOnly Property Layout As SmartArtLayout
+        Friend Sub New(layout As SmartArtLayout)
+            Me.Layout = layout
+        End Sub
+        ' Every node, each before the nodes below it.
+        Public ReadOnly Property AllNodes As SmartArtNodes
+            Get
+                Dim all As New List(Of SmartArtNode)
+                Dim visit As Action(Of List(Of SmartArtNode)) = Sub(level)
+                                                                    For Each n In level
+                                                                        all.Add(n)
+                                                                        visit(n.Children)
+                                                                    Next
+                                                                End Sub
+                visit(Roots)
+                Return New SmartArtNodes(Me, Nothing, all)
+            End Get
+        End Property
+        Public ReadOnly Property Nodes As SmartArtNodes
+            Get
+                Return New SmartArtNodes(Me, Nothing, Roots.ToList())
+            End Get
+        End Property
+    End Class
+
+    Public Class SmartArtNodes
+        Implements IEnumerable
+        Private ReadOnly art As SmartArt
+        Private ReadOnly parent As SmartArtNode
+        Private ReadOnly items As List(Of SmartArtNode)
+        Friend Sub New(art As SmartArt, parent As SmartArtNode, items As List(Of SmartArtNode))
+            Me.art = art
+            Me.parent = parent
+            Me.items = items
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As SmartArtNode
+            Get
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        ' A new node, last of the nodes under this collection's parent (first-level for AllNodes).
+        Public Function Add() As SmartArtNode
+            Dim node As New SmartArtNode(art, parent)
+            If parent Is Nothing Then art.Roots.Add(node) Else parent.Children.Add(node)
+            Return node
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+    End Class
+
+    <Serializable>
+    Public Class SmartArtNode
+        Friend ReadOnly Art As SmartArt
+        Friend Parent As SmartArtNode
+        Friend ReadOnly Children As New List(Of SmartArtNode)
+        Friend Text As String = ""
+        Friend Sub New(art As SmartArt, parent As SmartArtNode)
+            Me.Art = art
+            Me.Parent = parent
+        End Sub
+        Private ReadOnly Property Siblings As List(Of SmartArtNode)
+            Get
+                Return If(Parent Is Nothing, Art.Roots, Parent.Children)
+            End Get
+        End Property
+        Public ReadOnly Property Level As Integer
+            Get
+                Return If(Parent Is Nothing, 1, Parent.Level + 1)
+            End Get
+        End Property
+        Public ReadOnly Property Nodes As SmartArtNodes
+            Get
+                Return New SmartArtNodes(Art, Me, Children.ToList())
+            End Get
+        End Property
+        Public ReadOnly Property TextFrame2 As TextFrame2
+            Get
+                Return New TextFrame2(Me)
+            End Get
+        End Property
+        ' Below: the last node under this one; Above: a node between this one and its parent;
+        ' Before or After (the default): a node beside this one.
+        Public Function AddNode(Optional Position As MsoSmartArtNodePosition = MsoSmartArtNodePosition.msoSmartArtNodeDefault, Optional Type As MsoSmartArtNodeType = MsoSmartArtNodeType.msoSmartArtNodeTypeDefault) As SmartArtNode
+            Select Case Position
+                Case MsoSmartArtNodePosition.msoSmartArtNodeBelow
+                    Dim child As New SmartArtNode(Art, Me)
+                    Children.Add(child)
+                    Return child
+                Case MsoSmartArtNodePosition.msoSmartArtNodeAbove
+                    Dim above As New SmartArtNode(Art, Parent)
+                    Siblings(Siblings.IndexOf(Me)) = above
+                    above.Children.Add(Me)
+                    Parent = above
+                    Return above
+                Case Else
+                    Dim beside As New SmartArtNode(Art, Parent)
+                    Siblings.Insert(Siblings.IndexOf(Me) + If(Position = MsoSmartArtNodePosition.msoSmartArtNodeBefore, 0, 1), beside)
+                    Return beside
+            End Select
+        End Function
+        ' The nodes below a deleted node move up into its place.
+        Public Sub Delete()
+            Dim at = Siblings.IndexOf(Me)
+            Siblings.RemoveAt(at)
+            For Each child In Children
+                child.Parent = Parent
+            Next
+            Siblings.InsertRange(at, Children)
+            Children.Clear()
+        End Sub
+    End Class
+
+    Public Class TextFrame2
+        Private ReadOnly node As SmartArtNode
+        Friend Sub New(node As SmartArtNode)
+            Me.node = node
+        End Sub
+        Public ReadOnly Property TextRange As TextRange2
+            Get
+                Return New TextRange2(node)
+            End Get
+        End Property
+        Public ReadOnly Property HasText As MsoTriState
+            Get
+                Return If(node.Text = "", MsoTriState.msoFalse, MsoTriState.msoTrue)
+            End Get
+        End Property
+    End Class
+
+    Public Class TextRange2
+        Private ReadOnly node As SmartArtNode
+        Friend Sub New(node As SmartArtNode)
+            Me.node = node
+        End Sub
+        Public Property Text As String
+            Get
+                Return node.Text
+            End Get
+            Set(value As String)
+                node.Text = value
+            End Set
+        End Property
     End Class
 
 End Namespace

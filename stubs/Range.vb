@@ -155,6 +155,31 @@ Namespace Microsoft.Office.Interop.Word
             End Select
             Return WdConstants.wdUndefined
         End Function
+
+        ' Highlighting and fit-text width belong to characters, like the font.
+        Public Property HighlightColorIndex As WdColorIndex
+            Get
+                Return New CharStore(Me).GetValue("HighlightColorIndex", WdColorIndex.wdNoHighlight)
+            End Get
+            Set(value As WdColorIndex)
+                Call New CharStore(Me).SetValue("HighlightColorIndex", value)
+            End Set
+        End Property
+
+        Public Property FitTextWidth As Single
+            Get
+                Return New CharStore(Me).GetValue("FitTextWidth", 0!)
+            End Get
+            Set(value As Single)
+                Call New CharStore(Me).SetValue("FitTextWidth", value)
+            End Set
+        End Property
+
+        Public ReadOnly Property Hyperlinks As Hyperlinks
+            Get
+                Return New Hyperlinks(Me)
+            End Get
+        End Property
     End Class
 
     Public Class Find
@@ -350,6 +375,18 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub TwoColorGradient(Style As Integer, [Variant] As Integer)
             store.SetValue(prefix & "Type", Microsoft.Office.Core.MsoFillType.msoFillGradient)
         End Sub
+
+        ' The picture effects of a picture's fill, in order.
+        Public ReadOnly Property PictureEffects As Microsoft.Office.Core.PictureEffects
+            Get
+                Dim list = TryCast(store.GetValue(prefix & "PictureEffects", Nothing), List(Of Microsoft.Office.Core.PictureEffect))
+                If list Is Nothing Then
+                    list = New List(Of Microsoft.Office.Core.PictureEffect)
+                    store.SetValue(prefix & "PictureEffects", list)
+                End If
+                Return New Microsoft.Office.Core.PictureEffects(list)
+            End Get
+        End Property
     End Class
 
     Public Class ColorFormat
@@ -584,7 +621,7 @@ Namespace Microsoft.Office.Interop.Word
                 Return New Style(CStr(name))
             End Get
             Set(value As Object)
-                SetP("Style", Style.NameFrom(value))
+                SetP("Style", Global.Microsoft.Office.Interop.Word.Style.NameFrom(value))
             End Set
         End Property
 
@@ -598,6 +635,21 @@ Namespace Microsoft.Office.Interop.Word
             Set(value As WdOutlineLevel)
                 SetP("OutlineLevel", value)
             End Set
+        End Property
+
+        Public Property CharacterUnitRightIndent As Single
+            Get
+                Return GetP("CharacterUnitRightIndent", 0!)
+            End Get
+            Set(value As Single)
+                SetP("CharacterUnitRightIndent", value)
+            End Set
+        End Property
+
+        Public ReadOnly Property TabStops As TabStops
+            Get
+                Return New TabStops(Owner)
+            End Get
         End Property
     End Class
 
@@ -674,6 +726,56 @@ Namespace Microsoft.Office.Interop.Word
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
         End Function
+    End Class
+
+    ' The tab stops of the paragraphs a range touches, held on each paragraph's mark ("P.TabStops")
+    ' in order of position; read from the first of them.
+    Public Class TabStops
+        Implements IEnumerable
+        Private ReadOnly range As Range
+        Friend Sub New(range As Range)
+            Me.range = range
+        End Sub
+        Private Function Marks() As List(Of Integer)
+            Return range.Story.ParagraphSpans().Where(Function(p) p(1) > range.Start AndAlso (p(0) < range.End OrElse p(0) = range.Start)).Select(Function(p) p(1) - 1).ToList()
+        End Function
+        Private Function StopsAt(mark As Integer) As TabStop()
+            Dim v As Object = Nothing
+            Return If(range.Story.CharProps(mark).TryGetValue("P.TabStops", v), DirectCast(v, TabStop()), New TabStop() {})
+        End Function
+        Public ReadOnly Property Count As Integer
+            Get
+                Return StopsAt(Marks()(0)).Length
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As TabStop
+            Get
+                Return StopsAt(Marks()(0))(CInt(Index) - 1)
+            End Get
+        End Property
+        Public Function Add(Position As Single, Optional Alignment As Object = Nothing, Optional Leader As Object = Nothing) As TabStop
+            For Each mark In Marks()
+                Dim stops = StopsAt(mark).Where(Function(t) t.Position <> Position).ToList()
+                stops.Add(New TabStop With {.Position = Position, .Alignment = If(Alignment Is Nothing, WdTabAlignment.wdAlignTabLeft, CInt(Alignment)), .Leader = If(Leader Is Nothing, WdTabLeader.wdTabLeaderSpaces, CInt(Leader))})
+                range.Story.Props(mark)("P.TabStops") = stops.OrderBy(Function(t) t.Position).ToArray()
+            Next
+            Return StopsAt(Marks()(0)).First(Function(t) t.Position = Position)
+        End Function
+        Public Sub ClearAll()
+            For Each mark In Marks()
+                range.Story.Props(mark).Remove("P.TabStops")
+            Next
+        End Sub
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return StopsAt(Marks()(0)).GetEnumerator()
+        End Function
+    End Class
+
+    <Serializable>
+    Public Class TabStop
+        Public Property Position As Single
+        Public Property Alignment As WdTabAlignment
+        Public Property Leader As WdTabLeader
     End Class
 
 End Namespace

@@ -641,7 +641,7 @@ Public Class Exam1Tests
             {10, Function() Doc110(False)}, {11, Function() Doc111(False)}, {12, Function() Doc112(False)},
             {13, Function() Doc113(False)}, {18, Function() Doc118(False)}}
         For Each c In cases
-            Dim d = c.Value()
+            Dim d = c.Value.Invoke()
             d.SaveAs(Path.Combine(Path.GetTempPath(), "w01-untouched.docx"))
             Grade(1, c.Key)
             Expect(False, False, "1" & c.Key.ToString("00") & " untouched")
