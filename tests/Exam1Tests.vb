@@ -6,9 +6,10 @@ Public Class Exam1Tests
 
     ' ---- documents in the state the learner's work leaves (solved:=False: the question as given)
 
-    Private Shared Sub Expect(q1 As Boolean, q2 As Boolean, what As String)
-        Assert.True(q1 = Q1, what & ": Q1 is " & Q1)
-        Assert.True(q2 = Q2, what & ": Q2 is " & Q2)
+    ' The names differ from the globals Q1 and Q2, which VB would not tell apart by case.
+    Private Shared Sub Expect(task1 As Boolean, task2 As Boolean, what As String)
+        Assert.True(task1 = Q1, what & ": Q1 is " & Q1)
+        Assert.True(task2 = Q2, what & ": Q2 is " & Q2)
     End Sub
 
     Private Shared Function Filler(count As Integer, text As String) As String()
@@ -219,14 +220,16 @@ Public Class Exam1Tests
         Return d
     End Function
 
+    ' Kept small: the stand-in's saved form takes some 350 bytes a character, and the saved
+    ' document may not pass 80000 bytes.
     Private Shared Function Doc117() As Word.Document
-        Dim d = NewDoc("動物園のご案内", "", "■営業時間", "", "以上")
+        Dim d = NewDoc("ご案内", "", "■営業時間", "")
         For i = 1 To 3
             d.Shapes.AddShape(1, 40, 100 * i, 100, 80)
         Next
-        d.Tables.Add(d.Paragraphs(2).Range, 2, 2)
-        Dim t = d.Tables.Add(d.Paragraphs(d.Paragraphs.Count - 1).Range, 3, 2)
-        Dim cells = {"３月～１０月", "９：００～１７：００", "１１月", "９：３０～１６：３０", "１２月～１月", "１０：００～１６：００"}
+        d.Tables.Add(d.Paragraphs(2).Range, 1, 1)
+        Dim t = d.Tables.Add(d.Paragraphs(d.Paragraphs.Count).Range, 3, 2)
+        Dim cells = {"３月", "９：００", "４月", "９：００", "１月", "１０：００"}
         For k = 0 To 5
             t.Cell(k \ 2 + 1, k Mod 2 + 1).Range.InsertBefore(cells(k))
         Next
