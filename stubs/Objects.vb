@@ -691,6 +691,10 @@ Namespace Microsoft.Office.Interop.Word
             s.TextEffect.FontSize = FontSize
             Return s
         End Function
+        Public Function AddPicture(FileName As String, Optional LinkToFile As Object = Nothing, Optional SaveWithDocument As Object = Nothing, Optional Left As Object = Nothing,
+                                   Optional Top As Object = Nothing, Optional Width As Object = Nothing, Optional Height As Object = Nothing, Optional Anchor As Object = Nothing) As Shape
+            Return AddOf(Microsoft.Office.Core.MsoShapeType.msoPicture, If(Left Is Nothing, 0!, CSng(Left)), If(Top Is Nothing, 0!, CSng(Top)), If(Width Is Nothing, 0!, CSng(Width)), If(Height Is Nothing, 0!, CSng(Height)), Anchor, "Picture")
+        End Function
         Public Function AddSmartArt(Layout As Microsoft.Office.Core.SmartArtLayout, Optional Left As Object = Nothing, Optional Top As Object = Nothing, Optional Width As Object = Nothing,
                                     Optional Height As Object = Nothing, Optional Anchor As Object = Nothing) As Shape
             Dim s = AddOf(Microsoft.Office.Core.MsoShapeType.msoSmartArt, If(Left Is Nothing, 0!, CSng(Left)), If(Top Is Nothing, 0!, CSng(Top)), If(Width Is Nothing, 0!, CSng(Width)), If(Height Is Nothing, 0!, CSng(Height)), Anchor, "Diagram")

@@ -435,8 +435,12 @@ Public Class Exam1Tests
         Doc113(secondLevel:=2)
         Grade(1, 13)
         Expect(False, True, "113 two deleted")
+        Dim d = Doc113()
+        d.Shapes(1).SmartArt.AllNodes(1).AddNode(MsoSmartArtNodePosition.msoSmartArtNodeAfter).TextFrame2.TextRange.Text = "インターネット"
+        Grade(1, 13)
+        Expect(False, True, "113 two first-level shapes")
         ' The art effect on one picture only.
-        Dim d = Doc107()
+        d = Doc107()
         d.InlineShapes(1).Fill.PictureEffects.Insert(MsoPictureEffectType.msoEffectPastelsSmooth)
         Grade(1, 7)
         Expect(False, True, "107 two pictures")
@@ -516,7 +520,10 @@ Public Class Exam1Tests
         Dim d = Doc101()
         Caret(d, d.Paragraphs(4).Range.Start + 2)
         Grade(1, 1)
-        Expect(False, True, "101 caret away")
+        Expect(False, True, "101 caret below")
+        Caret(d, 0)
+        Grade(1, 1)
+        Expect(False, True, "101 caret above")
         d = Doc101()
         d.Paragraphs(2).Range.InlineShapes.AddPicture("flow.png")
         Grade(1, 1)
@@ -538,6 +545,10 @@ Public Class Exam1Tests
         d.Paragraphs(4).Range.HighlightColorIndex = Word.WdColorIndex.wdTurquoise
         Grade(1, 6)
         Expect(False, True, "106 next line too")
+        d.Paragraphs(4).Range.HighlightColorIndex = Word.WdColorIndex.wdNoHighlight
+        d.Paragraphs(2).Range.HighlightColorIndex = Word.WdColorIndex.wdTurquoise
+        Grade(1, 6)
+        Expect(False, True, "106 line before too")
         d = Doc106(False)
         FindRange(d, "誤記内容　下表のとおり").HighlightColorIndex = Word.WdColorIndex.wdTurquoise
         d.SaveAs(Path.Combine(Path.GetTempPath(), "w01-06.docx"))
@@ -551,6 +562,21 @@ Public Class Exam1Tests
         d.ActiveWindow.Panes(2).Selection.SetRange(2, 2)
         Grade(1, 7)
         Expect(False, False, "107 page 1")
+        d = Doc107()
+        d.ActiveWindow.Panes(1).Selection.SetRange(FindRange(d, "春").Start, FindRange(d, "春").Start)
+        Grade(1, 7)
+        Expect(True, False, "107 upper pane on page 2")
+        ' A floating photo counts by the page of its anchor.
+        d = Doc107(False)
+        Dim floating = d.Shapes.AddPicture("flower.jpg", Anchor:=d.Paragraphs(1).Range)
+        floating.Fill.PictureEffects.Insert(MsoPictureEffectType.msoEffectPastelsSmooth)
+        Grade(1, 7)
+        Expect(False, False, "107 floating photo on page 1")
+        d = Doc107(False)
+        floating = d.Shapes.AddPicture("flower.jpg", Anchor:=d.Paragraphs(5).Range)
+        floating.Fill.PictureEffects.Insert(MsoPictureEffectType.msoEffectPastelsSmooth)
+        Grade(1, 7)
+        Expect(True, False, "107 floating photo on page 2")
         ' The paragraph under the title; the web page in the Documents folder.
         d = Doc109(False)
         d.Paragraphs(4).CharacterUnitLeftIndent = 2
@@ -558,12 +584,26 @@ Public Class Exam1Tests
         d.SaveAs(Path.Combine(Path.GetTempPath(), "w01-09.mht"), Word.WdSaveFormat.wdFormatWebArchive)
         Grade(1, 9)
         Expect(False, False, "109 wrong paragraph and folder")
+        Try
+            d = Doc109()
+            d.Paragraphs(1).CharacterUnitLeftIndent = 2
+            d.SaveAs(GetFolderPath(5) & "\w01-09a.mht", Word.WdSaveFormat.wdFormatWebArchive)
+            Grade(1, 9)
+            Expect(False, False, "109 title indented, other name")
+        Finally
+            File.Delete(Local(WebPage))
+            File.Delete(Local(GetFolderPath(5) & "\w01-09a.mht"))
+        End Try
         ' The link on 弊社のWebサイト only.
         d = Doc110()
         d.Hyperlinks(1).Delete()
         d.Hyperlinks.Add(FindRange(d, "新商品"), "http://www.meron.xxx.jp/")
         Grade(1, 10)
         Expect(False, True, "110 other text")
+        d = Doc110(False)
+        d.Hyperlinks.Add(FindRange(d, "弊社のWebサイトを"), "http://www.meron.xxx.jp/")
+        Grade(1, 10)
+        Expect(False, False, "110 link beyond the text")
         ' The shadow on the bottom text box.
         d = Doc111(False)
         d.Comments(2).Delete()
@@ -573,6 +613,12 @@ Public Class Exam1Tests
         d.Shapes(2).TextFrame.VerticalAnchor = MsoVerticalAnchor.msoAnchorMiddle
         Grade(1, 11)
         Expect(True, False, "111 top box")
+        ' The sort leaves the heading row on top.
+        d = Doc112()
+        FindRange(d, "商品名").Text = "アイス"
+        FindRange(d, "チーズケーキ").Text = "商品名"
+        Grade(1, 12)
+        Expect(False, True, "112 heading row sorted in")
         ' The tab in the five lines, not in the heading.
         d = Doc118()
         d.Paragraphs(10).TabStops.Add(210, Word.WdTabAlignment.wdAlignTabLeft, Word.WdTabLeader.wdTabLeaderDots)
@@ -634,6 +680,60 @@ Public Class Exam1Tests
         d.ActiveWindow.Panes(2).Selection.SetRange(0, 0)
         Grade(1, 7)
         Expect(True, False, "107 lower pane on page 1")
+    End Sub
+
+    <Fact>
+    Public Sub Half_done_tasks_fail()
+        Dim d = Doc101()
+        MyApp.CommandBars("Navigation").Visible = False
+        Grade(1, 1)
+        Expect(False, True, "101 pane closed")
+        d = Doc105(False)
+        d.Shapes(2).TextFrame.TextRange.Font.Size = 18
+        d.Shapes(2).TextFrame.VerticalAnchor = MsoVerticalAnchor.msoAnchorTop
+        Grade(1, 5)
+        Expect(False, False, "105 no text")
+        d = Doc106()
+        d.ActiveWindow.View.Type = Word.WdViewType.wdPrintView
+        Grade(1, 6)
+        Expect(True, False, "106 post not in Web Layout")
+        d = MyApp.Documents.Add()
+        d.ActiveWindow.View.Type = Word.WdViewType.wdWebView
+        Grade(1, 6)
+        Expect(False, False, "106 empty post")
+        Try
+            d = Doc109()
+            d.Paragraphs(3).CharacterUnitRightIndent = 0
+            File.Delete(Local(WebPage))
+            Grade(1, 9)
+            Expect(False, False, "109 left indent only, file gone")
+            d.Paragraphs(3).CharacterUnitRightIndent = 2
+            d.Paragraphs(3).CharacterUnitLeftIndent = 0
+            Grade(1, 9)
+            Expect(False, False, "109 right indent only")
+        Finally
+            File.Delete(Local(WebPage))
+        End Try
+        d = Doc111()
+        d.Shapes(1).Shadow.Visible = MsoTriState.msoFalse
+        Grade(1, 11)
+        Expect(True, False, "111 shadow hidden")
+        d.Shapes(1).Shadow.Visible = MsoTriState.msoTrue
+        d.Shapes(1).Shadow.OffsetY = -2.1
+        Grade(1, 11)
+        Expect(True, False, "111 shadow up left")
+        d.Shapes(1).Shadow.OffsetY = 2.1
+        d.Shapes(1).TextFrame.VerticalAnchor = MsoVerticalAnchor.msoAnchorTop
+        Grade(1, 11)
+        Expect(True, False, "111 text at the top")
+        d = Doc112()
+        d.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Shapes(1).TextEffect.Text = "社外秘"
+        Grade(1, 12)
+        Expect(True, False, "112 社外秘 1")
+        d = Doc113()
+        d.Shapes(1).SmartArt.AllNodes(1).TextFrame2.TextRange.Text = "ネットワーク"
+        Grade(1, 13)
+        Expect(False, True, "113 other text")
     End Sub
 
     <Fact>
