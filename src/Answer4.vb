@@ -261,6 +261,132 @@ Partial Module Answer4
             If NumeberedPage <> 7 Then Q2 = False
         End With
     End Function
+    Private Function CheckQ404() As Boolean
+        On Error Resume Next
+        Q1 = True
+        Dim i As Integer
+        Dim intStart As Integer
+        Dim intEnd As Integer
+        Dim intShape As Integer
+        Dim strBuff As String
+        '問題1　タブ位置
+        With MyApp.ActiveDocument.Paragraphs
+            ' The menu runs from the daily-lunch paragraph to the healthy-lunch paragraph. A
+            ' heading that is not found leaves intEnd at Count + 1.
+            For intStart = 1 To .Count
+                If .Item(intStart).Range.Find.Execute("＊日替わりランチ") = True Then Exit For
+            Next
+            For intEnd = intStart To .Count
+                If .Item(intEnd).Range.Find.Execute("＊ヘルシーランチ") = True Then Exit For
+            Next
+            If intEnd > .Count Then Q1 = False
+            ' Each menu paragraph keeps a single tab stop, right-aligned at 34 characters: 357 pt
+            ' at the 10.5 pt body font, within half a character of the ruler mark.
+            For i = intStart To intEnd
+                With .Item(i).TabStops
+                    If .Count <> 1 Then Q1 = False
+                    If .Item(1).Alignment <> WdTabAlignment.wdAlignTabRight Then Q1 = False
+                    If ValueCheckWithError(.Item(1).Position, 357, 5.25) = False Then Q1 = False
+                End With
+            Next
+        End With
+        Q2 = True
+        '問題2　テキストボックスの折り返し
+        intShape = 0
+        With MyApp.ActiveDocument.Shapes
+            ' The text box is recognised by its text.
+            For i = 1 To .Count
+                strBuff = ""
+                strBuff = .Item(i).TextFrame.TextRange.Text
+                If InStr(strBuff, "ドリンクは") > 0 Then
+                    intShape = i
+                    Exit For
+                End If
+            Next
+            If intShape = 0 Then Q2 = False
+            If .Item(intShape).WrapFormat.Type <> WdWrapType.wdWrapTopBottom Then Q2 = False
+        End With
+    End Function
+    Private Function CheckQ405() As Boolean
+        On Error Resume Next
+        Q1 = True
+        Dim i As Integer
+        Dim intFound As Integer
+        Dim intOther As Integer
+        Dim strBuff As String
+        '問題1　フッターの挿入
+        strBuff = ""
+        strBuff = MyApp.ActiveDocument.Sections.Item(1).Footers.Item(WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Text
+        ' The built-in footer's text placeholder must have been replaced by the name.
+        If InStr(strBuff, "自然の家") = 0 Then Q1 = False
+        If InStr(strBuff, "[テキストを入力]") > 0 Then Q1 = False
+        Q2 = True
+        '問題2　校閲者の絞り込み
+        intFound = 0
+        intOther = 0
+        With MyApp.ActiveWindow.View
+            If .ShowComments <> True Then Q2 = False
+            ' Only the reviewer 谷本 stays shown; every other reviewer is hidden.
+            For i = 1 To .Reviewers.Count
+                strBuff = ""
+                strBuff = .Reviewers.Item(i).Name
+                If InStr(strBuff, "谷本") > 0 Then
+                    intFound = intFound + 1
+                    If .Reviewers.Item(i).Visible <> True Then Q2 = False
+                Else
+                    intOther = intOther + 1
+                    If .Reviewers.Item(i).Visible <> False Then Q2 = False
+                End If
+            Next
+        End With
+        If intFound <> 1 Or intOther = 0 Then Q2 = False
+    End Function
+    Private Function CheckQ406() As Boolean
+        On Error Resume Next
+        Q1 = True
+        Dim i As Integer
+        Dim intShape As Integer
+        Dim strBuff As String
+        '問題1　ワードアート
+        intShape = 0
+        With MyApp.ActiveDocument.Shapes
+            For i = 1 To .Count
+                strBuff = ""
+                strBuff = .Item(i).TextFrame.TextRange.Text
+                If InStr(strBuff, "ブルームガーデン") > 0 Then
+                    intShape = i
+                    Exit For
+                End If
+            Next
+            If intShape = 0 Then Q1 = False
+            ' The WordArt holds the new name and nothing else.
+            If Replace(strBuff, vbCr, "") <> "ブルームガーデン" Then Q1 = False
+            ' Fill - Accent 2 with a double (thin-thin) outline in Accent 2.
+            With .Item(intShape).TextFrame.TextRange.Font
+                If .Fill.Visible <> True Then Q1 = False
+                If .Fill.ForeColor.ObjectThemeColor <> WdThemeColorIndex.wdThemeColorAccent2 Then Q1 = False
+                If .Line.Visible <> True Then Q1 = False
+                If .Line.ForeColor.ObjectThemeColor <> WdThemeColorIndex.wdThemeColorAccent2 Then Q1 = False
+                If .Line.Style <> Microsoft.Office.Core.MsoLineStyle.msoLineThinThin Then Q1 = False
+            End With
+        End With
+        Q2 = True
+        '問題2　テキストボックスの縦書き
+        intShape = 0
+        With MyApp.ActiveDocument.Shapes
+            For i = 1 To .Count
+                strBuff = ""
+                strBuff = .Item(i).TextFrame.TextRange.Text
+                If InStr(strBuff, "6つのガーデン") > 0 Then
+                    intShape = i
+                    Exit For
+                End If
+            Next
+            If intShape = 0 Then Q2 = False
+            ' 縦書き is the East Asian vertical orientation.
+            If .Item(intShape).TextFrame.Orientation <> Microsoft.Office.Core.MsoTextOrientation.msoTextOrientationVerticalFarEast Then Q2 = False
+        End With
+    End Function
     Private Function CheckQ407() As Boolean
         On Error Resume Next
         Q1 = True
@@ -343,6 +469,29 @@ errorline:
             If ValueCheckWithError(MyApp.ActiveDocument.Sections(1).PageSetup.FooterDistance, 28.35, 2) = False Then Q2 = False
         End With
     End Function
+    Private Function CheckQ409() As Boolean
+        On Error Resume Next
+        Q1 = True
+        Dim strBuff As String
+        Dim intBuff As Integer
+        '問題1　タブ文字の置換
+        strBuff = vbTab
+        strBuff = MyApp.ActiveDocument.Content.Text
+        ' Every tab became a paragraph mark, so no tab is left in the text.
+        If InStr(strBuff, vbTab) > 0 Then Q1 = False
+        Q2 = True
+        '問題2　見出し1の行頭文字
+        ' The style is matched by its Japanese local name, like the Heading 1 check of w04-08.
+        strBuff = ""
+        intBuff = -1
+        With MyApp.ActiveDocument.Styles.Item("見出し 1").ListTemplate.ListLevels.Item(1)
+            strBuff = .NumberFormat
+            intBuff = .NumberStyle
+        End With
+        If intBuff <> WdListNumberStyle.wdListNumberStyleBullet Then Q2 = False
+        ' The bullet library's ◆ is the Wingdings character &HF075; a typed ◆ also shows it.
+        If strBuff <> ChrW(&HF075) And strBuff <> "◆" Then Q2 = False
+    End Function
     Private Function CheckQ410() As Boolean
         On Error Resume Next
         Q1 = True
@@ -399,6 +548,41 @@ errorline:
                 Q2 = False
             End If
         End With
+    End Function
+    Private Function CheckQ412() As Boolean
+        On Error Resume Next
+        Q1 = True
+        Dim i As Integer
+        Dim intLink As Integer
+        Dim strBuff As String
+        Dim strSearch As String
+        '問題1　表の配置
+        With MyApp.ActiveDocument
+            If .Tables.Count = 0 Then Q1 = False
+            ' The first table sits on page 1.
+            With .Tables.Item(1).Rows
+                If .Alignment <> WdRowAlignment.wdAlignRowRight Then Q1 = False
+                If .WrapAroundText <> True Then Q1 = False
+            End With
+        End With
+        Q2 = True
+        '問題2　ハイパーリンク
+        strSearch = "★ポイントカード使用上のご注意はこちら★"
+        intLink = 0
+        With MyApp.ActiveDocument.Hyperlinks
+            For i = 1 To .Count
+                strBuff = ""
+                strBuff = .Item(i).Range.Text
+                If InStr(strBuff, strSearch) > 0 Then
+                    intLink = intLink + 1
+                    ' A link to a heading stays in the document and targets the heading's
+                    ' bookmark, whose name carries the heading text.
+                    If .Item(i).Address <> "" Then Q2 = False
+                    If InStr(.Item(i).SubAddress, "ポイントカード使用上の注意") = 0 Then Q2 = False
+                End If
+            Next
+        End With
+        If intLink <> 1 Then Q2 = False
     End Function
 
     Private Function CheckQ413() As Boolean
@@ -613,6 +797,25 @@ errorline:
                 If .Paragraphs(4).Range.Text.IndexOf("利用条件" & Chr(9)) < 0 Then Q2 = False
             End If
         End With
+    End Function
+
+    Private Function CheckQ418() As Boolean
+        On Error Resume Next
+        Q1 = True
+        Dim strOpenXML As String
+        Dim strFile As String
+        '問題1　テーマのフォントと効果
+        strOpenXML = ""
+        strOpenXML = MyApp.ActiveDocument.WordOpenXML
+        ' The theme part names its font scheme and its effect (format) scheme. The galleries
+        ' show Angles as アングル and Straw as ストロー.
+        If strOpenXML.IndexOf("<a:fontScheme name=""Angles""") < 0 And strOpenXML.IndexOf("<a:fontScheme name=""アングル""") < 0 Then Q1 = False
+        If strOpenXML.IndexOf("<a:fmtScheme name=""Straw""") < 0 And strOpenXML.IndexOf("<a:fmtScheme name=""ストロー""") < 0 Then Q1 = False
+        Q2 = True
+        '問題2　テーマの保存
+        ' The default folder for themes is Document Themes under the user templates folder.
+        strFile = MyApp.Options.DefaultFilePath(WdDefaultFilePath.wdUserTemplatesPath) & "\Document Themes\チラシ用.thmx"
+        If FileExist(strFile) = False Then Q2 = False
     End Function
 
     Private Function CheckQ419() As Boolean
