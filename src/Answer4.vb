@@ -311,8 +311,7 @@ Partial Module Answer4
         On Error Resume Next
         Q1 = True
         Dim i As Integer
-        Dim intFound As Integer
-        Dim intOther As Integer
+        Dim intVisible As Integer
         Dim strBuff As String
         '問題1　フッターの挿入
         strBuff = ""
@@ -322,24 +321,18 @@ Partial Module Answer4
         If InStr(strBuff, "[テキストを入力]") > 0 Then Q1 = False
         Q2 = True
         '問題2　校閲者の絞り込み
-        intFound = 0
-        intOther = 0
+        intVisible = 0
         With MyApp.ActiveWindow.View
             If .ShowComments <> True Then Q2 = False
-            ' Only the reviewer 谷本 stays shown; every other reviewer is hidden.
+            ' A reviewer has no name to read, so 谷本 is taken by name and must be the only one of
+            ' the document's reviewers still shown.
+            If .Reviewers.Item("谷本").Visible <> True Then Q2 = False
             For i = 1 To .Reviewers.Count
-                strBuff = ""
-                strBuff = .Reviewers.Item(i).Name
-                If InStr(strBuff, "谷本") > 0 Then
-                    intFound = intFound + 1
-                    If .Reviewers.Item(i).Visible <> True Then Q2 = False
-                Else
-                    intOther = intOther + 1
-                    If .Reviewers.Item(i).Visible <> False Then Q2 = False
-                End If
+                If .Reviewers.Item(i).Visible = True Then intVisible = intVisible + 1
             Next
+            If .Reviewers.Count < 2 Then Q2 = False
         End With
-        If intFound <> 1 Or intOther = 0 Then Q2 = False
+        If intVisible <> 1 Then Q2 = False
     End Function
     Private Function CheckQ406() As Boolean
         On Error Resume Next
