@@ -131,6 +131,7 @@ Namespace Microsoft.Office.Interop.Word
         Friend Sub New(doc As Document)
             Me.Doc = doc
             Selection = New Selection(doc.MainStory)
+            View.Doc = doc
         End Sub
 
         Public ReadOnly Property Document As Document
@@ -159,6 +160,14 @@ Namespace Microsoft.Office.Interop.Word
         Public Property RevisionsMode As WdRevisionsMode = WdRevisionsMode.wdBalloonRevisions
         Public Property ShowFieldCodes As Boolean
         Public Property Zoom As New Zoom
+        ' The document shown, whose comments' authors are the reviewers; the hidden ones by name.
+        Friend Doc As Document
+        Friend ReadOnly HiddenReviewers As New List(Of String)
+        Public ReadOnly Property Reviewers As Reviewers
+            Get
+                Return New Reviewers(Me)
+            End Get
+        End Property
     End Class
 
     <Serializable>
@@ -253,4 +262,51 @@ Namespace Microsoft.Office.Interop.Word
         End Property
     End Class
 
+
+    ' The reviewers of the document shown: the authors of its comments, in order of the comments.
+    Public Class Reviewers
+        Implements IEnumerable
+        Private ReadOnly view As View
+        Private ReadOnly names As List(Of String)
+        Friend Sub New(view As View)
+            Me.view = view
+            names = If(view.Doc Is Nothing, New List(Of String), view.Doc.CommentList.Select(Function(c) c.Author).Distinct().ToList())
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return names.Count
+            End Get
+        End Property
+        ' A reviewer by number or by name; one who is not a reviewer of the document is an error.
+        Default Public ReadOnly Property Item(Index As Object) As Reviewer
+            Get
+                If TypeOf Index Is String Then
+                    If Not names.Contains(CStr(Index)) Then Throw New COMException("The requested member of the collection does not exist.")
+                    Return New Reviewer(view, CStr(Index))
+                End If
+                Return New Reviewer(view, names(CInt(Index) - 1))
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return names.Select(Function(n) New Reviewer(view, n)).GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Reviewer
+        Private ReadOnly view As View
+        Private ReadOnly name As String
+        Friend Sub New(view As View, name As String)
+            Me.view = view
+            Me.name = name
+        End Sub
+        Public Property Visible As Boolean
+            Get
+                Return Not view.HiddenReviewers.Contains(name)
+            End Get
+            Set(value As Boolean)
+                view.HiddenReviewers.Remove(name)
+                If Not value Then view.HiddenReviewers.Add(name)
+            End Set
+        End Property
+    End Class
 End Namespace

@@ -194,6 +194,29 @@ Namespace Microsoft.Office.Interop.Word
             Next
             Return sections(sections.Count)
         End Function
+
+        ' The list formatting of styles, by local name (Style.LinkToListTemplate).
+        Friend ReadOnly StyleLists As New Dictionary(Of String, ListTemplate)
+        Private ReadOnly theme As New Microsoft.Office.Core.OfficeTheme
+
+        Public ReadOnly Property Styles As Styles
+            Get
+                Return New Styles(Me)
+            End Get
+        End Property
+
+        Public ReadOnly Property DocumentTheme As Microsoft.Office.Core.OfficeTheme
+            Get
+                Return theme
+            End Get
+        End Property
+
+        ' The theme part of the document's Open XML: the names of its font and effect schemes.
+        Friend Function ThemeXml() As String
+            Return "<pkg:part pkg:name=""/word/theme/theme1.xml""><a:theme name=""Office Theme""><a:themeElements><a:fontScheme name=""" &
+                Security.SecurityElement.Escape(theme.ThemeFontScheme.Name) & """/><a:fmtScheme name=""" & Security.SecurityElement.Escape(theme.ThemeEffectScheme.Name) &
+                """/></a:themeElements></a:theme></pkg:part>"
+        End Function
     End Class
 
     Public Class DocumentProperties
@@ -514,4 +537,30 @@ Namespace Microsoft.Office.Interop.Word
         End Property
     End Class
 
+End Namespace
+
+Namespace Microsoft.Office.Core
+    ' A document's theme. Loading a scheme file takes the scheme's name from the file's name, as
+    ' Word's own scheme files are named after their schemes (Theme Fonts\Angles.xml ...).
+    <Serializable>
+    Public Class OfficeTheme
+        Public ReadOnly Property ThemeFontScheme As New ThemeFontScheme
+        Public ReadOnly Property ThemeEffectScheme As New ThemeEffectScheme
+    End Class
+
+    <Serializable>
+    Public Class ThemeFontScheme
+        Friend Name As String = "Office"
+        Public Sub Load(FileName As String)
+            Name = IO.Path.GetFileNameWithoutExtension(FileName.Replace("\"c, "/"c))
+        End Sub
+    End Class
+
+    <Serializable>
+    Public Class ThemeEffectScheme
+        Friend Name As String = "Office"
+        Public Sub Load(FileName As String)
+            Name = IO.Path.GetFileNameWithoutExtension(FileName.Replace("\"c, "/"c))
+        End Sub
+    End Class
 End Namespace

@@ -194,6 +194,7 @@ Namespace Microsoft.Office.Interop.Word
         wdPrimaryFooterStory = 9
         wdFirstPageHeaderStory = 10
         wdFirstPageFooterStory = 11
+        wdTextFrameStory = 5
     End Enum
     Public Enum WdTabLeader
         wdTabLeaderSpaces = 0
@@ -332,5 +333,81 @@ Namespace Microsoft.Office.Interop.Word
         wdAlignParagraphRight = 2
         wdAlignParagraphJustify = 3
         wdAlignParagraphDistribute = 4
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Interop.Word
+    Public Enum WdTabAlignment
+        wdAlignTabLeft = 0
+        wdAlignTabCenter = 1
+        wdAlignTabRight = 2
+        wdAlignTabDecimal = 3
+        wdAlignTabBar = 4
+        wdAlignTabList = 6
+    End Enum
+    Public Enum WdWrapType
+        wdWrapSquare = 0
+        wdWrapTight = 1
+        wdWrapThrough = 2
+        wdWrapNone = 3
+        wdWrapTopBottom = 4
+        wdWrapBehind = 5
+        wdWrapFront = 3
+        wdWrapInline = 7
+    End Enum
+    Public Enum WdRowAlignment
+        wdAlignRowLeft = 0
+        wdAlignRowCenter = 1
+        wdAlignRowRight = 2
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Core
+    Public Enum MsoLineStyle
+        msoLineStyleMixed = -2
+        msoLineSingle = 1
+        msoLineThinThin = 2
+        msoLineThinThick = 3
+        msoLineThickThin = 4
+        msoLineThickBetweenThin = 5
+    End Enum
+    Public Enum MsoTextOrientation
+        msoTextOrientationMixed = -2
+        msoTextOrientationHorizontal = 1
+        msoTextOrientationUpward = 2
+        msoTextOrientationDownward = 3
+        msoTextOrientationVerticalFarEast = 4
+        msoTextOrientationVertical = 5
+        msoTextOrientationHorizontalRotatedFarEast = 6
+    End Enum
+    Public Enum MsoPictureEffectType
+        msoEffectNone = 0
+        msoEffectBackgroundRemoval = 1
+        msoEffectBlur = 2
+        msoEffectBrightnessContrast = 3
+        msoEffectCement = 4
+        msoEffectCrisscrossEtching = 5
+        msoEffectChalkSketch = 6
+        msoEffectColorTemperature = 7
+        msoEffectCutout = 8
+        msoEffectFilmGrain = 9
+        msoEffectGlass = 10
+        msoEffectGlowDiffused = 11
+        msoEffectGlowEdges = 12
+        msoEffectLightScreen = 13
+        msoEffectLineDrawing = 14
+        msoEffectMarker = 15
+        msoEffectMosiaicBubbles = 16
+        msoEffectPaintBrush = 17
+        msoEffectPaintStrokes = 18
+        msoEffectPastelsSmooth = 19
+        msoEffectPencilGrayscale = 20
+        msoEffectPencilSketch = 21
+        msoEffectPhotocopy = 22
+        msoEffectPlasticWrap = 23
+        msoEffectSaturation = 24
+        msoEffectSharpenSoften = 25
+        msoEffectTexturizer = 26
+        msoEffectWatercolorSponge = 27
     End Enum
 End Namespace

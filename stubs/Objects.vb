@@ -76,6 +76,12 @@ Namespace Microsoft.Office.Interop.Word
                 Fields.Show(MainStory, span(0), span(1), shown, data)
             Next
         End Sub
+
+        Public ReadOnly Property Hyperlinks As Hyperlinks
+            Get
+                Return Content.Hyperlinks
+            End Get
+        End Property
     End Class
 
     Partial Public Class Range
@@ -124,7 +130,7 @@ Namespace Microsoft.Office.Interop.Word
                     Next
                     xml.Append("<w:t>" & Security.SecurityElement.Escape(p.Range.Text) & "</w:t></w:p>")
                 Next
-                Return xml.Append("</w:body></pkg:package>").ToString()
+                Return xml.Append("</w:body>" & If(Story.Doc Is Nothing, "", Story.Doc.ThemeXml()) & "</pkg:package>").ToString()
             End Get
         End Property
 
@@ -135,6 +141,12 @@ Namespace Microsoft.Office.Interop.Word
                 Story.Props(i)("SpellingError") = True
             Next
         End Sub
+
+        Public ReadOnly Property Hyperlinks As Hyperlinks
+            Get
+                Return New Hyperlinks(Story, Start, [End])
+            End Get
+        End Property
     End Class
 
     ' A field: its result is the span of characters carrying its FieldData ("F").
@@ -517,7 +529,7 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Hyperlink As Hyperlink
         Friend FileName As String = ""
         Friend Function OpenXml() As String
-            Return "<pic:cNvPr name=""" & Security.SecurityElement.Escape(IO.Path.GetFileName(FileName)) & """ descr=""" & Security.SecurityElement.Escape(AlternativeText) & """/>"
+            Return "<pic:cNvPr name=""" & Security.SecurityElement.Escape(IO.Path.GetFileName(FileName)) & """ descr=""" & Security.SecurityElement.Escape(AlternativeText) & """/>" & EffectsXml()
         End Function
         Public ReadOnly Property Range As Range
             Get
@@ -528,6 +540,35 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub Delete()
             Range.Delete()
         End Sub
+
+        Private ReadOnly pictureStore As New PlainStore
+        Private recolor As String = ""
+        Public ReadOnly Property Fill As FillFormat
+            Get
+                Return New FillFormat(pictureStore, "Fill.")
+            End Get
+        End Property
+
+        ' Stand-in only (Word 2010 has no member for the Recolor gallery): recolours the picture
+        ' with a theme accent colour, its light variation or its dark one.
+        Public Sub StandInRecolor(ThemeColor As WdThemeColorIndex, Light As Boolean)
+            Dim name = "accent" & (ThemeColor - WdThemeColorIndex.wdThemeColorAccent1 + 1)
+            ' As Word writes the gallery's colours: a duotone from the shaded colour to white
+            ' (light), or from black to the tinted colour (dark).
+            recolor = If(Light, "<a:duotone><a:schemeClr val=""" & name & """><a:shade val=""45000""/><a:satMod val=""135000""/></a:schemeClr><a:prstClr val=""white""/></a:duotone>",
+                         "<a:duotone><a:prstClr val=""black""/><a:schemeClr val=""" & name & """><a:tint val=""45000""/><a:satMod val=""400000""/></a:schemeClr></a:duotone>")
+        End Sub
+
+        ' The recolouring and the picture effects, as the blip of the picture carries them.
+        Private Function EffectsXml() As String
+            Dim xml = recolor
+            For Each t In Fill.PictureEffects.Types()
+                Dim name = t.ToString().Substring(9)
+                If Not {"BackgroundRemoval", "BrightnessContrast", "ColorTemperature", "Saturation", "SharpenSoften", "None"}.Contains(name) Then name = "artistic" & name
+                xml &= "<a14:imgEffect><a14:" & Char.ToLowerInvariant(name(0)) & name.Substring(1) & "/></a14:imgEffect>"
+            Next
+            Return xml
+        End Function
     End Class
 
     <Serializable>
@@ -535,6 +576,20 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Address As String = ""
         Public Property SubAddress As String = ""
         Public Property TextToDisplay As String = ""
+
+        ' A hyperlink in the text: the characters carrying it ("HL").
+        Friend Story As Story
+        Public ReadOnly Property Range As Range
+            Get
+                Dim span = Story.SpanOf("HL", Me)
+                Return New Range(Story, span(0), span(1))
+            End Get
+        End Property
+        Public Sub Delete()
+            For Each p In Story.Props
+                If p.ContainsKey("HL") AndAlso p("HL") Is Me Then p.Remove("HL")
+            Next
+        End Sub
     End Class
 
     Public Class InlineShapes
@@ -584,6 +639,16 @@ Namespace Microsoft.Office.Interop.Word
                 Return New FillFormat(store, "Fill.")
             End Get
         End Property
+
+        Private frame As TextFrame
+        Public ReadOnly Property WrapFormat As New WrapFormat
+        ' The shape's text (a text box's, or WordArt's).
+        Public ReadOnly Property TextFrame As TextFrame
+            Get
+                If frame Is Nothing Then frame = New TextFrame
+                Return frame
+            End Get
+        End Property
     End Class
 
     <Serializable>
@@ -608,6 +673,13 @@ Namespace Microsoft.Office.Interop.Word
         End Function
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
+        End Function
+
+        Public Function AddTextbox(Orientation As Microsoft.Office.Core.MsoTextOrientation, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
+            Dim s = AddShape(17, Left, Top, Width, Height, Anchor)
+            s.Name = "Text Box " & items.Count
+            s.TextFrame.Orientation = Orientation
+            Return s
         End Function
     End Class
 
@@ -951,4 +1023,60 @@ Namespace Microsoft.Office.Interop.Word
         End Function
     End Class
 
+
+    ' The hyperlinks among a range's characters, in text order.
+    Public Class Hyperlinks
+        Implements IEnumerable
+        Private ReadOnly story As Story
+        Private ReadOnly items As List(Of Object)
+        Friend Sub New(story As Story, start As Integer, [end] As Integer)
+            Me.story = story
+            items = story.ValuesOf("HL", start, [end])
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As Hyperlink
+            Get
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        ' Makes the anchor's text (replaced by TextToDisplay when given) a link.
+        Public Function Add(Anchor As Object, Optional Address As Object = Nothing, Optional SubAddress As Object = Nothing, Optional ScreenTip As Object = Nothing,
+                            Optional TextToDisplay As Object = Nothing, Optional Target As Object = Nothing) As Hyperlink
+            Dim r As Range = DirectCast(Anchor, Range)
+            If TextToDisplay IsNot Nothing Then r.Text = CStr(TextToDisplay)
+            Dim link As New Hyperlink With {.Story = r.Story, .Address = If(Address Is Nothing, "", CStr(Address)), .SubAddress = If(SubAddress Is Nothing, "", CStr(SubAddress)), .TextToDisplay = r.Text}
+            For i = r.Start To r.End - 1
+                r.Story.Props(i)("HL") = link
+            Next
+            Return link
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+    End Class
+
+    <Serializable>
+    Public Class TextFrame
+        Private ReadOnly story As New Story(Nothing, WdStoryType.wdTextFrameStory, True)
+        Public Property Orientation As Microsoft.Office.Core.MsoTextOrientation = Microsoft.Office.Core.MsoTextOrientation.msoTextOrientationHorizontal
+        Public ReadOnly Property TextRange As Range
+            Get
+                Return New Range(story, 0, story.Length)
+            End Get
+        End Property
+        Public ReadOnly Property HasText As Boolean
+            Get
+                Return story.Length > 1
+            End Get
+        End Property
+    End Class
+
+    <Serializable>
+    Public Class WrapFormat
+        Public Property Type As WdWrapType = WdWrapType.wdWrapFront
+    End Class
 End Namespace

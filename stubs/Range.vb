@@ -307,6 +307,13 @@ Namespace Microsoft.Office.Interop.Word
                 Return New FillFormat(Store, "Fill.")
             End Get
         End Property
+
+        ' The text outline (Word 2010).
+        Public ReadOnly Property Line As LineFormat
+            Get
+                Return New LineFormat(Store, "Line.")
+            End Get
+        End Property
     End Class
 
     ' A fill: of characters (Font.Fill) or of a plain object such as the page background.
@@ -350,6 +357,13 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub TwoColorGradient(Style As Integer, [Variant] As Integer)
             store.SetValue(prefix & "Type", Microsoft.Office.Core.MsoFillType.msoFillGradient)
         End Sub
+
+        ' The picture effects of a picture's fill, in order ("21;...").
+        Public ReadOnly Property PictureEffects As Microsoft.Office.Core.PictureEffects
+            Get
+                Return New Microsoft.Office.Core.PictureEffects(store, prefix & "PictureEffects")
+            End Get
+        End Property
     End Class
 
     Public Class ColorFormat
@@ -599,6 +613,12 @@ Namespace Microsoft.Office.Interop.Word
                 SetP("OutlineLevel", value)
             End Set
         End Property
+
+        Public ReadOnly Property TabStops As TabStops
+            Get
+                Return New TabStops(Store)
+            End Get
+        End Property
     End Class
 
     Public Class Style
@@ -623,6 +643,18 @@ Namespace Microsoft.Office.Interop.Word
             If id <= WdBuiltinStyle.wdStyleHeading1 AndAlso id >= WdBuiltinStyle.wdStyleHeading9 Then Return "見出し " & (-id - 1)
             Return CStr(value)
         End Function
+
+        ' Set when the style comes from a document's Styles: that document keeps its list formatting.
+        Friend Doc As Document
+        Public ReadOnly Property ListTemplate As ListTemplate
+            Get
+                If Doc Is Nothing OrElse Not Doc.StyleLists.ContainsKey(NameLocal) Then Return Nothing
+                Return Doc.StyleLists(NameLocal)
+            End Get
+        End Property
+        Public Sub LinkToListTemplate(ListTemplate As ListTemplate, Optional ListLevelNumber As Object = Nothing)
+            If ListTemplate Is Nothing Then Doc.StyleLists.Remove(NameLocal) Else Doc.StyleLists(NameLocal) = ListTemplate
+        End Sub
     End Class
 
     Public Class Paragraph
@@ -676,4 +708,198 @@ Namespace Microsoft.Office.Interop.Word
         End Function
     End Class
 
+
+    ' The tab stops of the paragraphs behind a paragraph format, kept on their marks as one value
+    ' ("P.TabStops": position|alignment|leader;... by position), so alike paragraphs read alike.
+    Public Class TabStops
+        Implements IEnumerable
+        Private ReadOnly store As IStore
+        Friend Sub New(store As IStore)
+            Me.store = store
+        End Sub
+        Friend Function Stops() As List(Of Single())
+            Dim list As New List(Of Single())
+            Dim v = store.GetValue("P.TabStops", "")
+            If TypeOf v Is String Then
+                For Each s In CStr(v).Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
+                    list.Add(s.Split("|"c).Select(Function(x) Single.Parse(x, Globalization.CultureInfo.InvariantCulture)).ToArray())
+                Next
+            End If
+            Return list
+        End Function
+        Friend Sub SetStops(list As List(Of Single()))
+            store.SetValue("P.TabStops", String.Join(";", list.OrderBy(Function(t) t(0)).Select(Function(t) String.Join("|", t.Select(Function(x) x.ToString("R", Globalization.CultureInfo.InvariantCulture))))))
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return Stops().Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As TabStop
+            Get
+                Return New TabStop(Me, Stops()(CInt(Index) - 1)(0))
+            End Get
+        End Property
+        ' A stop at a position replaces the one already there.
+        Public Function Add(Position As Single, Optional Alignment As Object = Nothing, Optional Leader As Object = Nothing) As TabStop
+            Dim list = Stops()
+            list.RemoveAll(Function(t) t(0) = Position)
+            list.Add({Position, If(Alignment Is Nothing, 0, CInt(Alignment)), If(Leader Is Nothing, 0, CInt(Leader))})
+            SetStops(list)
+            Return New TabStop(Me, Position)
+        End Function
+        Public Sub ClearAll()
+            SetStops(New List(Of Single()))
+        End Sub
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
+        End Function
+    End Class
+
+    Public Class TabStop
+        Private ReadOnly owner As TabStops
+        Private at As Single
+        Friend Sub New(owner As TabStops, position As Single)
+            Me.owner = owner
+            at = position
+        End Sub
+        Private Function Value(i As Integer) As Single
+            Return owner.Stops().First(Function(t) t(0) = at)(i)
+        End Function
+        Private Sub Change(i As Integer, v As Single)
+            Dim list = owner.Stops()
+            list.First(Function(t) t(0) = at)(i) = v
+            owner.SetStops(list)
+            If i = 0 Then at = v
+        End Sub
+        Public Property Position As Single
+            Get
+                Return Value(0)
+            End Get
+            Set(value As Single)
+                Change(0, value)
+            End Set
+        End Property
+        Public Property Alignment As WdTabAlignment
+            Get
+                Return CInt(Value(1))
+            End Get
+            Set(value As WdTabAlignment)
+                Change(1, value)
+            End Set
+        End Property
+        Public Property Leader As WdTabLeader
+            Get
+                Return CInt(Value(2))
+            End Get
+            Set(value As WdTabLeader)
+                Change(2, value)
+            End Set
+        End Property
+        Public Sub Clear()
+            Dim list = owner.Stops()
+            list.RemoveAll(Function(t) t(0) = at)
+            owner.SetStops(list)
+        End Sub
+    End Class
+
+    ' A line: the outline of characters (Font.Line).
+    Public Class LineFormat
+        Private ReadOnly store As IStore
+        Private ReadOnly prefix As String
+        Friend Sub New(store As IStore, prefix As String)
+            Me.store = store
+            Me.prefix = prefix
+        End Sub
+        Public Property Visible As Integer
+            Get
+                Return store.GetValue(prefix & "Visible", Microsoft.Office.Core.MsoTriState.msoFalse)
+            End Get
+            Set(value As Integer)
+                store.SetValue(prefix & "Visible", value)
+            End Set
+        End Property
+        Public Property Style As Microsoft.Office.Core.MsoLineStyle
+            Get
+                Return store.GetValue(prefix & "Style", Microsoft.Office.Core.MsoLineStyle.msoLineSingle)
+            End Get
+            Set(value As Microsoft.Office.Core.MsoLineStyle)
+                store.SetValue(prefix & "Style", value)
+            End Set
+        End Property
+        Public Property Weight As Single
+            Get
+                Return store.GetValue(prefix & "Weight", 0.75!)
+            End Get
+            Set(value As Single)
+                store.SetValue(prefix & "Weight", value)
+            End Set
+        End Property
+        Public ReadOnly Property ForeColor As ColorFormat
+            Get
+                Return New ColorFormat(store, prefix & "ForeColor.")
+            End Get
+        End Property
+    End Class
+
+    ' A document's styles by name or WdBuiltinStyle.
+    Public Class Styles
+        Private ReadOnly doc As Document
+        Friend Sub New(doc As Document)
+            Me.doc = doc
+        End Sub
+        Default Public ReadOnly Property Item(Index As Object) As Style
+            Get
+                Return New Style(Style.NameFrom(Index)) With {.Doc = doc}
+            End Get
+        End Property
+    End Class
+End Namespace
+
+Namespace Microsoft.Office.Core
+    ' The picture effects of a fill, kept as their types in order ("21;...").
+    Public Class PictureEffects
+        Implements IEnumerable
+        Private ReadOnly store As Microsoft.Office.Interop.Word.IStore
+        Private ReadOnly key As String
+        Friend Sub New(store As Microsoft.Office.Interop.Word.IStore, key As String)
+            Me.store = store
+            Me.key = key
+        End Sub
+        Friend Function Types() As List(Of MsoPictureEffectType)
+            Return CStr(store.GetValue(key, "")).Split({";"c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(s) CType(CInt(s), MsoPictureEffectType)).ToList()
+        End Function
+        Public ReadOnly Property Count As Integer
+            Get
+                Return Types().Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As PictureEffect
+            Get
+                Return New PictureEffect(Types()(Index - 1))
+            End Get
+        End Property
+        ' Adds an effect at Position (1-based), or last for -1.
+        Public Function Insert(EffectType As MsoPictureEffectType, Optional Position As Integer = -1) As PictureEffect
+            Dim list = Types()
+            list.Insert(If(Position < 1 OrElse Position > list.Count, list.Count, Position - 1), EffectType)
+            store.SetValue(key, String.Join(";", list.Select(Function(t) CInt(t))))
+            Return New PictureEffect(EffectType)
+        End Function
+        Public Sub Delete(Index As Integer)
+            Dim list = Types()
+            list.RemoveAt(Index - 1)
+            store.SetValue(key, String.Join(";", list.Select(Function(t) CInt(t))))
+        End Sub
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Types().Select(Function(t) New PictureEffect(t)).GetEnumerator()
+        End Function
+    End Class
+
+    Public Class PictureEffect
+        Public ReadOnly Property Type As MsoPictureEffectType
+        Friend Sub New(type As MsoPictureEffectType)
+            Me.Type = type
+        End Sub
+    End Class
 End Namespace

@@ -24,6 +24,8 @@ Namespace Microsoft.Office.Interop.Word
             If Not ColumnState.ContainsKey(column) Then ColumnState(column) = New PlainStore
             Return ColumnState(column)
         End Function
+        ' What belongs to the rows as a whole (Rows.Alignment ...).
+        Public ReadOnly RowsState As New PlainStore
     End Class
 
     Partial Public Class Range
@@ -239,6 +241,23 @@ Namespace Microsoft.Office.Interop.Word
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
         End Function
+
+        Public Property Alignment As WdRowAlignment
+            Get
+                Return table.Data.RowsState.GetValue("Alignment", WdRowAlignment.wdAlignRowLeft)
+            End Get
+            Set(value As WdRowAlignment)
+                table.Data.RowsState.SetValue("Alignment", value)
+            End Set
+        End Property
+        Public Property WrapAroundText As Integer
+            Get
+                Return table.Data.RowsState.GetValue("WrapAroundText", 0)
+            End Get
+            Set(value As Integer)
+                table.Data.RowsState.SetValue("WrapAroundText", value)
+            End Set
+        End Property
     End Class
 
     Public Class Row
