@@ -58,6 +58,7 @@ Namespace Microsoft.Office.Interop.Word
         wdFieldPage = 33
         wdFieldMergeField = 59
         wdFieldHyperlink = 88
+        wdFieldNext = 41
     End Enum
     Public Enum WdHeaderFooterIndex
         wdHeaderFooterPrimary = 1

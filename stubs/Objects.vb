@@ -383,7 +383,7 @@ Namespace Microsoft.Office.Interop.Word
         Private ReadOnly items As List(Of FieldData)
         Friend Sub New(doc As Document)
             Me.doc = doc
-            items = doc.MainStory.ValuesOf("F", 0, doc.MainStory.Length).Cast(Of FieldData)().Where(Function(f) f.MergeName IsNot Nothing).ToList()
+            items = doc.MainStory.ValuesOf("F", 0, doc.MainStory.Length).Cast(Of FieldData)().Where(Function(f) f.MergeName IsNot Nothing OrElse f.Type = WdFieldType.wdFieldNext).ToList()
         End Sub
         Public ReadOnly Property Count As Integer
             Get
@@ -699,6 +699,13 @@ Namespace Microsoft.Office.Interop.Word
             Next
             Return xml
         End Function
+
+        ' An outline template whose levels mix numbers and bullets is a mixed (hybrid) list.
+        Friend Function Kind() As WdListType
+            If Type <> WdListType.wdListOutlineNumbering Then Return Type
+            Dim bullets = ListLevels.All().Count(Function(l) l.NumberStyle = WdListNumberStyle.wdListNumberStyleBullet)
+            Return If(bullets > 0 AndAlso bullets < ListLevels.All().Count(), WdListType.wdListMixedNumbering, Type)
+        End Function
     End Class
 
     <Serializable>
@@ -754,7 +761,7 @@ Namespace Microsoft.Office.Interop.Word
             Get
                 If ListId = 0 Then Return WdListType.wdListNoNumbering
                 If ListTemplate.ListLevels(ListLevelNumber).PictureFile <> "" Then Return WdListType.wdListPictureBullet
-                Return ListTemplate.Type
+                Return ListTemplate.Kind()
             End Get
         End Property
         Public Property ListLevelNumber As Integer
@@ -792,8 +799,14 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub ApplyListTemplate(ListTemplate As ListTemplate, Optional ContinuePreviousList As Object = Nothing, Optional ApplyTo As Object = Nothing, Optional DefaultListBehavior As Object = Nothing)
             Dim doc = range.Story.Doc
             Dim id = doc.NextId
-            doc.NextId += 1
-            doc.ListData(id) = Document.CloneData(ListTemplate)
+            ' ContinuePreviousList joins the list of the nearest listed paragraph before the range.
+            Dim previous = range.Story.ParagraphSpans().Where(Function(p) p(1) <= range.Start AndAlso range.Story.Props(p(1) - 1).ContainsKey("P.List") AndAlso CInt(range.Story.Props(p(1) - 1)("P.List")) <> 0).LastOrDefault()
+            If ContinuePreviousList IsNot Nothing AndAlso CBool(ContinuePreviousList) AndAlso previous IsNot Nothing Then
+                id = CInt(range.Story.Props(previous(1) - 1)("P.List"))
+            Else
+                doc.NextId += 1
+                doc.ListData(id) = Document.CloneData(ListTemplate)
+            End If
             range.ParagraphFormat.Store.SetValue("P.List", id)
             range.ParagraphFormat.Store.SetValue("P.ListLevel", 1)
         End Sub
