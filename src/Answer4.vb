@@ -667,7 +667,9 @@ errorline:
             ' The first of those two characters must be a period.
             If strEND.IndexOf(".") <> 0 Then Q1 = False
             strText = Right(strEND, 1)
-            If Asc(strText) <> 63 Then Q1 = False
+            ' The second must be the non-breaking space, U+00A0 (its ANSI code is 63 only where
+            ' the code page lacks it, as on Japanese Windows).
+            If AscW(strText) <> 160 Then Q1 = False
         End With
         Q2 = True
         With MyApp.ActiveDocument
