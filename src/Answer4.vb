@@ -330,7 +330,6 @@ Partial Module Answer4
             For i = 1 To .Reviewers.Count
                 If .Reviewers.Item(i).Visible = True Then intVisible = intVisible + 1
             Next
-            If .Reviewers.Count < 2 Then Q2 = False
         End With
         If intVisible <> 1 Then Q2 = False
     End Function
