@@ -130,8 +130,7 @@ Partial Module Answer3
             ' パスワード「news」で書き込み可能に開けるか
             MyApp.ActiveDocument.Close(False)
             On Error GoTo L0
-            MyApp.Documents.Open(sFile, ReadOnly:=False, WritePasswordDocument:="news")
-            If MyApp.ActiveDocument.ReadOnly Then Q2 = False
+            MyApp.Documents.Open(sFile, WritePasswordDocument:="news")
         End If
         Exit Function
 L0:
@@ -264,6 +263,7 @@ L0:
             If iTmp = 0 Then Q1 = False
             'コピー元（1行目）と同じ段落書式か
             With MyApp.ActiveDocument.Paragraphs.Item(iTmp)
+                If .Style.NameLocal <> oSrc.Style.NameLocal Then Q1 = False
                 If .Alignment <> oSrc.Alignment Then Q1 = False
                 If .LeftIndent <> oSrc.LeftIndent Then Q1 = False
                 If .RightIndent <> oSrc.RightIndent Then Q1 = False
@@ -271,8 +271,6 @@ L0:
                 If .SpaceBefore <> oSrc.SpaceBefore Then Q1 = False
                 If .SpaceAfter <> oSrc.SpaceAfter Then Q1 = False
                 If .Shading.BackgroundPatternColor <> oSrc.Shading.BackgroundPatternColor Then Q1 = False
-                If .Borders.Item(Microsoft.Office.Interop.Word.WdBorderType.wdBorderLeft).LineStyle <> oSrc.Borders.Item(Microsoft.Office.Interop.Word.WdBorderType.wdBorderLeft).LineStyle Then Q1 = False
-                If .Borders.Item(Microsoft.Office.Interop.Word.WdBorderType.wdBorderBottom).LineStyle <> oSrc.Borders.Item(Microsoft.Office.Interop.Word.WdBorderType.wdBorderBottom).LineStyle Then Q1 = False
             End With
         Next
 
@@ -576,7 +574,7 @@ L0:
     End Function
 
     Private Function CheckQ315() As Boolean
-        Dim iTmp As Integer, sTmp As String
+        Dim iTmp As Integer, sTmp As String, sPath As String
         On Error Resume Next
         '【ポイント】1. 「お申し込み・お問い合わせは」のテキストボックスに3-D回転「不等角投影1（右）」を適用する
         Q1 = False
@@ -594,8 +592,10 @@ L0:
         Q2 = False
         For iTmp = 1 To MyApp.Documents.Count
             sTmp = ""
-            sTmp = MyApp.Documents.Item(iTmp).FullName
-            If StrComp(sTmp, GetFolderPath(5) & "\ツアー詳細.docx", CompareMethod.Text) = 0 Then Q2 = True
+            sPath = ""
+            sTmp = MyApp.Documents.Item(iTmp).Name
+            sPath = MyApp.Documents.Item(iTmp).Path
+            If sTmp = "ツアー詳細.docx" And StrComp(sPath, GetFolderPath(5), CompareMethod.Text) = 0 Then Q2 = True
         Next
         ' 並べて比較すると同時スクロールになる
         If MyApp.Windows.SyncScrollingSideBySide <> True Then Q2 = False

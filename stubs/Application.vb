@@ -44,6 +44,31 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub Quit(Optional SaveChanges As Object = Nothing, Optional OriginalFormat As Object = Nothing, Optional RouteDocument As Object = Nothing)
             Documents.Close(SaveChanges)
         End Sub
+
+        Private autoCorrectObject As AutoCorrect
+        Private templatesObject As Templates
+        Private windowsObject As Windows
+
+        Public ReadOnly Property AutoCorrect As AutoCorrect
+            Get
+                If autoCorrectObject Is Nothing Then autoCorrectObject = New AutoCorrect
+                Return autoCorrectObject
+            End Get
+        End Property
+
+        Public ReadOnly Property Templates As Templates
+            Get
+                If templatesObject Is Nothing Then templatesObject = New Templates
+                Return templatesObject
+            End Get
+        End Property
+
+        Public ReadOnly Property Windows As Windows
+            Get
+                If windowsObject Is Nothing Then windowsObject = New Windows(Me)
+                Return windowsObject
+            End Get
+        End Property
     End Class
 
     Public Class Documents
@@ -72,11 +97,13 @@ Namespace Microsoft.Office.Interop.Word
         Public Function Add(Optional Template As Object = Nothing, Optional NewTemplate As Object = Nothing, Optional DocumentType As Object = Nothing, Optional Visible As Object = Nothing) As Document
             Dim doc As New Document()
             doc.Name = "文書" & (list.Count + 1)
+            If Template IsNot Nothing Then doc.AttachedTemplate = Template
             Attach(doc)
             Return doc
         End Function
 
-        ' Reads a document saved by the stand-in; a document with a password opens only with it.
+        ' Reads a document saved by the stand-in; a document with a password opens only with it,
+        ' and a wrong write password is refused.
         Public Function Open(FileName As Object, Optional ConfirmConversions As Object = Nothing, Optional [ReadOnly] As Object = Nothing, Optional AddToRecentFiles As Object = Nothing,
                              Optional PasswordDocument As Object = Nothing, Optional PasswordTemplate As Object = Nothing, Optional Revert As Object = Nothing,
                              Optional WritePasswordDocument As Object = Nothing, Optional WritePasswordTemplate As Object = Nothing, Optional Format As Object = Nothing,
@@ -94,6 +121,7 @@ Namespace Microsoft.Office.Interop.Word
                 Throw New COMException("Word cannot open this file: " & path)
             End Try
             If doc.Password <> "" AndAlso CStr(PasswordDocument) <> doc.Password Then Throw New COMException("The password is incorrect. Word cannot open the document.")
+            If doc.WritePasswordValue <> "" AndAlso WritePasswordDocument IsNot Nothing AndAlso CStr(WritePasswordDocument) <> doc.WritePasswordValue Then Throw New COMException("The password is incorrect.")
             doc.SetFile(path)
             Attach(doc)
             Return doc
@@ -251,6 +279,177 @@ Namespace Microsoft.Office.Interop.Word
                 paths(Path) = value
             End Set
         End Property
+    End Class
+
+    Public Class AutoCorrect
+        Public Property ReplaceText As Boolean = True
+        Public ReadOnly Property Entries As New AutoCorrectEntries
+    End Class
+
+    Public Class AutoCorrectEntries
+        Implements IEnumerable
+        Private ReadOnly items As New List(Of AutoCorrectEntry)
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        ' By number, or by the entry's name.
+        Default Public ReadOnly Property Item(Index As Object) As AutoCorrectEntry
+            Get
+                If TypeOf Index Is String Then
+                    Dim found = items.FirstOrDefault(Function(e) e.Name = CStr(Index))
+                    If found Is Nothing Then Throw New COMException("The requested member of the collection does not exist.")
+                    Return found
+                End If
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        ' An entry of the same name is replaced.
+        Public Function Add(Name As String, Value As String) As AutoCorrectEntry
+            items.RemoveAll(Function(e) e.Name = Name)
+            Dim entry As New AutoCorrectEntry(items) With {.Name = Name, .Value = Value}
+            items.Add(entry)
+            Return entry
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.ToList().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class AutoCorrectEntry
+        Private ReadOnly owner As List(Of AutoCorrectEntry)
+        Public Property Name As String
+        Public Property Value As String
+        Friend Sub New(owner As List(Of AutoCorrectEntry))
+            Me.owner = owner
+        End Sub
+        Public Sub Delete()
+            owner.Remove(Me)
+        End Sub
+    End Class
+
+    ' The loaded templates: Normal.dotm, and Building Blocks.dotx once the building blocks are
+    ' loaded.
+    Public Class Templates
+        Implements IEnumerable
+        Private ReadOnly items As New List(Of Template) From {New Template("Normal.dotm")}
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As Template
+            Get
+                If TypeOf Index Is String Then Return items.First(Function(t) t.Name = CStr(Index) OrElse t.FullName = CStr(Index))
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        Public Sub LoadBuildingBlocks()
+            If Not items.Any(Function(t) t.Name = "Building Blocks.dotx") Then items.Add(New Template("Building Blocks.dotx"))
+        End Sub
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.ToList().GetEnumerator()
+        End Function
+    End Class
+
+    <Serializable>
+    Public Class Template
+        Public ReadOnly Property FullName As String
+        Public ReadOnly Property BuildingBlockEntries As New BuildingBlockEntries
+        Friend Sub New(fullName As String)
+            Me.FullName = fullName
+        End Sub
+        Public ReadOnly Property Name As String
+            Get
+                Return IO.Path.GetFileName(Document.LocalPath(FullName))
+            End Get
+        End Property
+    End Class
+
+    <Serializable>
+    Public Class BuildingBlockEntries
+        Implements IEnumerable
+        Private ReadOnly items As New List(Of BuildingBlock)
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As BuildingBlock
+            Get
+                If TypeOf Index Is String Then Return items.First(Function(b) b.Name = CStr(Index))
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        ' The building block holds the text of the range.
+        Public Function Add(Name As String, Type As WdBuildingBlockTypes, Category As String, Range As Range, Optional Description As Object = Nothing, Optional InsertOptions As Object = Nothing) As BuildingBlock
+            Dim block As New BuildingBlock With {.Name = Name, .Type = New BuildingBlockType(Type), .Value = Range.Text}
+            items.Add(block)
+            Return block
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.ToList().GetEnumerator()
+        End Function
+    End Class
+
+    <Serializable>
+    Public Class BuildingBlock
+        Public Property Name As String
+        Public Property Value As String
+        Public Property Type As BuildingBlockType
+    End Class
+
+    <Serializable>
+    Public Class BuildingBlockType
+        Public ReadOnly Property Index As Integer
+        Friend Sub New(index As Integer)
+            Me.Index = index
+        End Sub
+    End Class
+
+    ' The windows of the open documents; side by side is a mode of them all.
+    Public Class Windows
+        Implements IEnumerable
+        Private ReadOnly app As Application
+        Private sideBySide As Boolean
+        Private syncScrolling As Boolean
+        Friend Sub New(app As Application)
+            Me.app = app
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return app.Documents.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As Window
+            Get
+                Return app.Documents(Index).ActiveWindow
+            End Get
+        End Property
+        ' Shows the active document's window and the document's side by side, scrolling together.
+        Public Function CompareSideBySideWith(Document As Object) As Boolean
+            If app.Documents.Count < 2 Then Throw New COMException("Side by side needs two open documents.")
+            sideBySide = True
+            syncScrolling = True
+            Return True
+        End Function
+        Public Sub BreakSideBySide()
+            sideBySide = False
+            syncScrolling = False
+        End Sub
+        ' Scrolling together exists only while windows are side by side.
+        Public Property SyncScrollingSideBySide As Boolean
+            Get
+                Return sideBySide AndAlso syncScrolling
+            End Get
+            Set(value As Boolean)
+                syncScrolling = value
+            End Set
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
+        End Function
     End Class
 
 End Namespace

@@ -139,6 +139,8 @@ Namespace Microsoft.Office.Interop.Word
             Dim path = LocalPath(If(FileName Is Nothing, documentName, CStr(FileName)))
             If IO.Path.GetExtension(path) = "" Then path &= ".docx"
             If Password IsNot Nothing Then Me.Password = CStr(Password)
+            If WritePassword IsNot Nothing Then WritePasswordValue = CStr(WritePassword)
+            If FileFormat IsNot Nothing Then SaveFormatValue = CInt(FileFormat)
             SetFile(path)
             Write(path)
         End Sub
@@ -194,6 +196,67 @@ Namespace Microsoft.Office.Interop.Word
             Next
             Return sections(sections.Count)
         End Function
+
+        ' The write password (kept, as Word keeps it, with the saved file), the file format, the
+        ' template and the document theme.
+        Friend WritePasswordValue As String = ""
+        Friend SaveFormatValue As Integer = WdSaveFormat.wdFormatXMLDocument
+        Friend AttachedTemplateName As String = "Normal.dotm"
+        Friend FootnoteNumberStyle As WdNoteNumberStyle = WdNoteNumberStyle.wdNoteNumberStyleArabic
+        Private theme As Microsoft.Office.Core.OfficeTheme
+
+        Public ReadOnly Property WriteReserved As Boolean
+            Get
+                Return WritePasswordValue <> ""
+            End Get
+        End Property
+
+        Public ReadOnly Property SaveFormat As Integer
+            Get
+                Return SaveFormatValue
+            End Get
+        End Property
+
+        ' A template given by name or path; it reads back as a Template of that name.
+        Public Property AttachedTemplate As Object
+            Get
+                Return New Template(AttachedTemplateName)
+            End Get
+            Set(value As Object)
+                AttachedTemplateName = If(TypeOf value Is Template, DirectCast(value, Template).FullName, CStr(value))
+            End Set
+        End Property
+
+        Public ReadOnly Property DocumentTheme As Microsoft.Office.Core.OfficeTheme
+            Get
+                If theme Is Nothing Then theme = New Microsoft.Office.Core.OfficeTheme
+                Return theme
+            End Get
+        End Property
+
+        Public ReadOnly Property Hyperlinks As Hyperlinks
+            Get
+                Return New Hyperlinks(MainStory)
+            End Get
+        End Property
+
+        Public ReadOnly Property Footnotes As Footnotes
+            Get
+                Return New Footnotes(Me)
+            End Get
+        End Property
+
+        ' Writes the document to OutputFileName in the stand-in's own form; the document keeps its
+        ' own name and file.
+        Public Sub ExportAsFixedFormat(OutputFileName As String, ExportFormat As WdExportFormat, Optional OpenAfterExport As Boolean = False,
+                                       Optional OptimizeFor As Object = Nothing, Optional Range As Object = Nothing, Optional From As Object = Nothing,
+                                       Optional [To] As Object = Nothing, Optional Item As Object = Nothing, Optional IncludeDocProps As Boolean = False,
+                                       Optional KeepIRM As Boolean = True, Optional CreateBookmarks As Object = Nothing, Optional DocStructureTags As Boolean = True,
+                                       Optional BitmapMissingFonts As Boolean = True, Optional UseISO19005_1 As Boolean = False, Optional FixedFormatExtClassPtr As Object = Nothing)
+            Using stream = File.Create(LocalPath(OutputFileName))
+                Call New BinaryFormatter().Serialize(stream, Me)
+            End Using
+        End Sub
     End Class
 
     Public Class DocumentProperties
@@ -453,6 +516,7 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub SetCount(NumColumns As Integer)
             Count = NumColumns
         End Sub
+        Public Property LineBetween As Integer
     End Class
 
     ' Borders by side: index 1 to 4 are top, left, bottom, right; or a WdBorderType.

@@ -148,6 +148,7 @@ Namespace Microsoft.Office.Interop.Word
         wdPageNumberStyleUppercaseLetter = 3
         wdPageNumberStyleLowercaseLetter = 4
         wdPageNumberStyleArabicFullWidth = 14
+        wdPageNumberStyleNumberInDash = 57
     End Enum
     Public Enum WdPaperSize
         wdPaper10x14 = 0
@@ -194,6 +195,7 @@ Namespace Microsoft.Office.Interop.Word
         wdPrimaryFooterStory = 9
         wdFirstPageHeaderStory = 10
         wdFirstPageFooterStory = 11
+        wdTextFrameStory = 5
     End Enum
     Public Enum WdTabLeader
         wdTabLeaderSpaces = 0
@@ -332,5 +334,141 @@ Namespace Microsoft.Office.Interop.Word
         wdAlignParagraphRight = 2
         wdAlignParagraphJustify = 3
         wdAlignParagraphDistribute = 4
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Interop.Word
+    Public Enum WdEmphasisMark
+        wdEmphasisMarkNone = 0
+        wdEmphasisMarkOverSolidCircle = 1
+        wdEmphasisMarkOverComma = 2
+        wdEmphasisMarkOverWhiteCircle = 3
+        wdEmphasisMarkUnderSolidCircle = 4
+    End Enum
+    Public Enum WdColor
+        wdColorAutomatic = -16777216
+        wdColorBlack = 0
+        wdColorRed = 255
+        wdColorGreen = 32768
+        wdColorBlue = 16711680
+        wdColorWhite = 16777215
+    End Enum
+    Public Enum WdRelativeHorizontalPosition
+        wdRelativeHorizontalPositionMargin = 0
+        wdRelativeHorizontalPositionPage = 1
+        wdRelativeHorizontalPositionColumn = 2
+        wdRelativeHorizontalPositionCharacter = 3
+        wdRelativeHorizontalPositionLeftMarginArea = 4
+        wdRelativeHorizontalPositionRightMarginArea = 5
+        wdRelativeHorizontalPositionInnerMarginArea = 6
+        wdRelativeHorizontalPositionOuterMarginArea = 7
+    End Enum
+    Public Enum WdShapePosition
+        wdShapeTop = -999999
+        wdShapeLeft = -999998
+        wdShapeBottom = -999997
+        wdShapeRight = -999996
+        wdShapeCenter = -999995
+        wdShapeInside = -999994
+        wdShapeOutside = -999993
+    End Enum
+    Public Enum WdWrapType
+        wdWrapSquare = 0
+        wdWrapTight = 1
+        wdWrapThrough = 2
+        wdWrapNone = 3
+        wdWrapTopBottom = 4
+        wdWrapBehind = 5
+        wdWrapFront = 6
+        wdWrapInline = 7
+    End Enum
+    Public Enum WdPreferredWidthType
+        wdPreferredWidthAuto = 1
+        wdPreferredWidthPercent = 2
+        wdPreferredWidthPoints = 3
+    End Enum
+    Public Enum WdNoteNumberStyle
+        wdNoteNumberStyleArabic = 0
+        wdNoteNumberStyleUppercaseRoman = 1
+        wdNoteNumberStyleLowercaseRoman = 2
+        wdNoteNumberStyleUppercaseLetter = 3
+        wdNoteNumberStyleLowercaseLetter = 4
+        wdNoteNumberStyleSymbol = 9
+        wdNoteNumberStyleArabicFullWidth = 14
+    End Enum
+    Public Enum WdBuildingBlockTypes
+        wdTypeQuickParts = 1
+        wdTypeCoverPage = 2
+        wdTypeEquations = 3
+        wdTypeFooters = 4
+        wdTypeHeaders = 5
+        wdTypePageNumber = 6
+        wdTypeTables = 7
+        wdTypeWatermarks = 8
+        wdTypeAutoText = 9
+        wdTypeTextBox = 10
+        wdTypeCustomTextBox = 24
+    End Enum
+    Public Enum WdExportFormat
+        wdExportFormatPDF = 17
+        wdExportFormatXPS = 18
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Core
+    Public Enum MsoShapeType
+        msoShapeTypeMixed = -2
+        msoAutoShape = 1
+        msoCallout = 2
+        msoChart = 3
+        msoComment = 4
+        msoFreeform = 5
+        msoGroup = 6
+        msoEmbeddedOLEObject = 7
+        msoFormControl = 8
+        msoLine = 9
+        msoLinkedOLEObject = 10
+        msoLinkedPicture = 11
+        msoOLEControlObject = 12
+        msoPicture = 13
+        msoPlaceholder = 14
+        msoTextEffect = 15
+        msoMedia = 16
+        msoTextBox = 17
+        msoCanvas = 20
+    End Enum
+    Public Enum MsoAutoShapeType
+        msoShapeMixed = -2
+        msoShapeRectangle = 1
+        msoShapeRoundedRectangle = 5
+        msoShapeOval = 9
+    End Enum
+    Public Enum MsoTextOrientation
+        msoTextOrientationHorizontal = 1
+        msoTextOrientationUpward = 2
+        msoTextOrientationDownward = 3
+    End Enum
+    Public Enum MsoPresetTextEffect
+        msoTextEffectMixed = -2
+        msoTextEffect1 = 0
+        msoTextEffect2 = 1
+    End Enum
+    Public Enum MsoPresetCamera
+        msoPresetCameraMixed = -2
+        msoCameraOrthographicFront = 19
+        msoCameraIsometricTopUp = 20
+        msoCameraIsometricTopDown = 21
+        msoCameraIsometricBottomUp = 22
+        msoCameraIsometricBottomDown = 23
+        msoCameraIsometricLeftUp = 24
+        msoCameraIsometricLeftDown = 25
+        msoCameraIsometricRightUp = 26
+        msoCameraIsometricRightDown = 27
+        msoCameraIsometricOffAxis1Left = 28
+        msoCameraIsometricOffAxis1Right = 29
+        msoCameraIsometricOffAxis1Top = 30
+        msoCameraIsometricOffAxis2Left = 31
+        msoCameraIsometricOffAxis2Right = 32
+        msoCameraIsometricOffAxis2Top = 33
     End Enum
 End Namespace

@@ -62,7 +62,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public ReadOnly Property WordOpenXML As String
             Get
-                Return Content.WordOpenXML
+                Return Content.WordOpenXML.Replace("</pkg:package>", DocumentTheme.OpenXml() & "</pkg:package>")
             End Get
         End Property
 
@@ -143,6 +143,7 @@ Namespace Microsoft.Office.Interop.Word
         Public Code As String
         Public Type As WdFieldType
         Public MergeName As String
+        Public Link As Hyperlink
     End Class
 
     Public Class Fields
@@ -535,6 +536,15 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Address As String = ""
         Public Property SubAddress As String = ""
         Public Property TextToDisplay As String = ""
+        ' A hyperlink in the text is a HYPERLINK field; its range is the field's result.
+        Friend Story As Story
+        Friend Data As FieldData
+        Public ReadOnly Property Range As Range
+            Get
+                Dim span = Story.SpanOf("F", Data)
+                Return New Range(Story, span(0), span(1))
+            End Get
+        End Property
     End Class
 
     Public Class InlineShapes
@@ -584,6 +594,38 @@ Namespace Microsoft.Office.Interop.Word
                 Return New FillFormat(store, "Fill.")
             End Get
         End Property
+        Public Property AutoShapeType As Integer = Microsoft.Office.Core.MsoAutoShapeType.msoShapeRectangle
+        Public Property RelativeHorizontalPosition As WdRelativeHorizontalPosition = WdRelativeHorizontalPosition.wdRelativeHorizontalPositionColumn
+        Public ReadOnly Property ThreeD As New ThreeDFormat
+        Public ReadOnly Property WrapFormat As New WrapFormat
+        Public ReadOnly Property SoftEdge As New SoftEdgeFormat
+        Public ReadOnly Property TextEffect As New TextEffectFormat
+        Friend AnchorStory As Story
+        Friend AnchorStart As Integer
+        Private textStory As Story
+
+        ' The shape stands at the paragraph of the anchor range; Anchor is that paragraph.
+        Friend Sub SetAnchor(anchor As Object)
+            If TypeOf anchor IsNot Range Then Return
+            Dim r = DirectCast(anchor, Range)
+            AnchorStory = r.Story
+            AnchorStart = r.Paragraphs(1).Range.Start
+        End Sub
+
+        Public ReadOnly Property Anchor As Range
+            Get
+                If AnchorStory Is Nothing Then Return Nothing
+                Return AnchorStory.Doc.Range(AnchorStart, AnchorStart).Paragraphs(1).Range
+            End Get
+        End Property
+
+        ' A text box's text is a story of its own.
+        Public ReadOnly Property TextFrame As TextFrame
+            Get
+                If textStory Is Nothing Then textStory = New Story(If(AnchorStory Is Nothing, Nothing, AnchorStory.Doc), WdStoryType.wdTextFrameStory, True)
+                Return New TextFrame(textStory)
+            End Get
+        End Property
     End Class
 
     <Serializable>
@@ -602,12 +644,42 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
         Public Function AddShape(Type As Integer, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
-            Dim s As New Shape With {.Type = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Shape " & (items.Count + 1)}
+            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoAutoShape, .AutoShapeType = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Shape " & (items.Count + 1)}
+            s.SetAnchor(Anchor)
             items.Add(s)
             Return s
         End Function
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
+        End Function
+
+        Public Function AddTextbox(Orientation As Integer, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
+            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoTextBox, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Text Box " & (items.Count + 1)}
+            s.SetAnchor(Anchor)
+            items.Add(s)
+            Return s
+        End Function
+
+        ' A floating picture; like Word 2010, its alternative text is the picture's file name.
+        Public Function AddPicture(FileName As String, Optional LinkToFile As Object = Nothing, Optional SaveWithDocument As Object = Nothing, Optional Left As Object = Nothing,
+                                   Optional Top As Object = Nothing, Optional Width As Object = Nothing, Optional Height As Object = Nothing, Optional Anchor As Object = Nothing) As Shape
+            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoPicture, .Name = "Picture " & (items.Count + 1), .AlternativeText = IO.Path.GetFileName(Document.LocalPath(FileName))}
+            If Left IsNot Nothing Then s.Left = CSng(Left)
+            If Top IsNot Nothing Then s.Top = CSng(Top)
+            If Width IsNot Nothing Then s.Width = CSng(Width)
+            If Height IsNot Nothing Then s.Height = CSng(Height)
+            s.SetAnchor(Anchor)
+            items.Add(s)
+            Return s
+        End Function
+
+        Public Function AddTextEffect(PresetTextEffect As Integer, Text As String, FontName As String, FontSize As Single, FontBold As Integer, FontItalic As Integer,
+                                      Left As Single, Top As Single, Optional Anchor As Object = Nothing) As Shape
+            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoTextEffect, .Left = Left, .Top = Top, .Name = "WordArt " & (items.Count + 1)}
+            s.TextEffect.Text = Text
+            s.SetAnchor(Anchor)
+            items.Add(s)
+            Return s
         End Function
     End Class
 
@@ -949,6 +1021,178 @@ Namespace Microsoft.Office.Interop.Word
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
         End Function
+    End Class
+
+    Public Class Hyperlinks
+        Implements IEnumerable
+        Private ReadOnly story As Story
+        Private ReadOnly items As List(Of Hyperlink)
+        Friend Sub New(story As Story)
+            Me.story = story
+            items = story.ValuesOf("F", 0, story.Length).Cast(Of FieldData)().Where(Function(f) f.Link IsNot Nothing).Select(Function(f) f.Link).ToList()
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As Hyperlink
+            Get
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        ' A HYPERLINK field in place of the anchor, showing TextToDisplay (else the anchor's text).
+        Public Function Add(Anchor As Object, Optional Address As Object = Nothing, Optional SubAddress As Object = Nothing, Optional ScreenTip As Object = Nothing,
+                            Optional TextToDisplay As Object = Nothing, Optional Target As Object = Nothing) As Hyperlink
+            Dim r = DirectCast(Anchor, Range)
+            Dim link As New Hyperlink With {.Address = If(Address Is Nothing, "", CStr(Address)), .SubAddress = If(SubAddress Is Nothing, "", CStr(SubAddress))}
+            link.TextToDisplay = If(TextToDisplay Is Nothing, r.Text, CStr(TextToDisplay))
+            Dim code = " HYPERLINK " & If(link.Address <> "", """" & link.Address & """ ", "") & If(link.SubAddress <> "", "\l """ & link.SubAddress & """ ", "")
+            Dim data As New FieldData With {.Code = code, .Type = WdFieldType.wdFieldHyperlink, .Link = link}
+            link.Story = r.Story
+            link.Data = data
+            Fields.Show(r.Story, r.Start, r.End, link.TextToDisplay, data)
+            Return link
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+    End Class
+
+    ' A footnote: its reference mark is a Chr(2) in the text carrying the note ("FN").
+    <Serializable>
+    Public Class Footnote
+        Friend ReadOnly Story As Story
+        Private ReadOnly main As Story
+        Friend Sub New(main As Story, text As String)
+            Me.main = main
+            Story = New Story(main.Doc, WdStoryType.wdFootnotesStory, False)
+            Story.Replace(0, 0, text)
+        End Sub
+        Public ReadOnly Property Range As Range
+            Get
+                Return New Range(Story, 0, Story.Length)
+            End Get
+        End Property
+        Public ReadOnly Property Reference As Range
+            Get
+                Dim span = main.SpanOf("FN", Me)
+                Return New Range(main, span(0), span(1))
+            End Get
+        End Property
+    End Class
+
+    ' The document's footnotes; their number style is the document's.
+    Public Class Footnotes
+        Implements IEnumerable
+        Private ReadOnly doc As Document
+        Private ReadOnly items As List(Of Object)
+        Friend Sub New(doc As Document)
+            Me.doc = doc
+            items = doc.MainStory.ValuesOf("FN", 0, doc.MainStory.Length)
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Footnote
+            Get
+                Return items(Index - 1)
+            End Get
+        End Property
+        Public Property NumberStyle As WdNoteNumberStyle
+            Get
+                Return doc.FootnoteNumberStyle
+            End Get
+            Set(value As WdNoteNumberStyle)
+                doc.FootnoteNumberStyle = value
+            End Set
+        End Property
+        ' Puts the reference mark at the end of the range.
+        Public Function Add(Range As Range, Optional Reference As Object = Nothing, Optional Text As Object = Nothing) As Footnote
+            Dim note As New Footnote(doc.MainStory, If(Text Is Nothing, "", CStr(Text)))
+            doc.MainStory.Replace(Range.End, Range.End, Chr(2))
+            doc.MainStory.Props(Range.End)("FN") = note
+            Return note
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+    End Class
+
+    Public Class TextFrame
+        Private ReadOnly story As Story
+        Friend Sub New(story As Story)
+            Me.story = story
+        End Sub
+        Public ReadOnly Property TextRange As Range
+            Get
+                Return New Range(story, 0, story.Length)
+            End Get
+        End Property
+    End Class
+
+    <Serializable>
+    Public Class ThreeDFormat
+        Public ReadOnly Property PresetCamera As Microsoft.Office.Core.MsoPresetCamera = Microsoft.Office.Core.MsoPresetCamera.msoCameraOrthographicFront
+        Public Sub SetPresetCamera(PresetCamera As Microsoft.Office.Core.MsoPresetCamera)
+            _PresetCamera = PresetCamera
+        End Sub
+    End Class
+
+    <Serializable>
+    Public Class WrapFormat
+        Public Property Type As WdWrapType = WdWrapType.wdWrapNone
+    End Class
+
+    <Serializable>
+    Public Class SoftEdgeFormat
+        Public Property Radius As Single
+    End Class
+
+    <Serializable>
+    Public Class TextEffectFormat
+        Public Property Text As String = ""
+    End Class
+
+End Namespace
+
+Namespace Microsoft.Office.Core
+
+    ' A document theme: its colors and fonts are loaded from theme files, whose scheme names
+    ' the document's theme part then carries.
+    <Serializable>
+    Public Class OfficeTheme
+        Public ReadOnly Property ThemeColorScheme As New ThemeColorScheme
+        Public ReadOnly Property ThemeFontScheme As New ThemeFontScheme
+        Friend Function OpenXml() As String
+            Return "<pkg:part pkg:name=""/word/theme/theme1.xml""><a:theme><a:themeElements><a:clrScheme name=""" & Security.SecurityElement.Escape(ThemeColorScheme.Name) &
+                """/><a:fontScheme name=""" & Security.SecurityElement.Escape(ThemeFontScheme.Name) & """/></a:themeElements></a:theme></pkg:part>"
+        End Function
+        ' The name attribute of the file's first element of that tag.
+        Friend Shared Function SchemeName(fileName As String, tag As String) As String
+            Dim content = IO.File.ReadAllText(Microsoft.Office.Interop.Word.Document.LocalPath(fileName))
+            Dim m = System.Text.RegularExpressions.Regex.Match(content, "<" & tag & "\s[^>]*?\bname=""([^""]*)""")
+            If Not m.Success Then Throw New System.Runtime.InteropServices.COMException("Not a theme file: " & fileName)
+            Return m.Groups(1).Value
+        End Function
+    End Class
+
+    <Serializable>
+    Public Class ThemeColorScheme
+        Friend Name As String = "Office"
+        Public Sub Load(FileName As String)
+            Name = OfficeTheme.SchemeName(FileName, "a:clrScheme")
+        End Sub
+    End Class
+
+    <Serializable>
+    Public Class ThemeFontScheme
+        Friend Name As String = "Office"
+        Public Sub Load(FileName As String)
+            Name = OfficeTheme.SchemeName(FileName, "a:fontScheme")
+        End Sub
     End Class
 
 End Namespace

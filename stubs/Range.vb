@@ -100,7 +100,10 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
 
         Public Overridable Sub [Select]()
-            If Story.Doc IsNot Nothing Then Story.Doc.ActiveWindow.Selection.SetRange(startPos, endPos)
+            If Story.Doc Is Nothing Then Return
+            ' The selection moves into the range's story (a footnote, a header ...).
+            Story.Doc.ActiveWindow.Selection.Story = Story
+            Story.Doc.ActiveWindow.Selection.SetRange(startPos, endPos)
         End Sub
 
         Public ReadOnly Property Find As Find
@@ -306,6 +309,33 @@ Namespace Microsoft.Office.Interop.Word
             Get
                 Return New FillFormat(Store, "Fill.")
             End Get
+        End Property
+
+        Public Property EmphasisMark As WdEmphasisMark
+            Get
+                Return Store.GetValue("EmphasisMark", WdEmphasisMark.wdEmphasisMarkNone)
+            End Get
+            Set(value As WdEmphasisMark)
+                Store.SetValue("EmphasisMark", value)
+            End Set
+        End Property
+
+        Public Property NameFarEast As String
+            Get
+                Return Store.GetValue("NameFarEast", "ＭＳ 明朝")
+            End Get
+            Set(value As String)
+                Store.SetValue("NameFarEast", value)
+            End Set
+        End Property
+
+        Public Property Color As WdColor
+            Get
+                Return Store.GetValue("Color", WdColor.wdColorAutomatic)
+            End Get
+            Set(value As WdColor)
+                Store.SetValue("Color", value)
+            End Set
         End Property
     End Class
 
@@ -584,7 +614,7 @@ Namespace Microsoft.Office.Interop.Word
                 Return New Style(CStr(name))
             End Get
             Set(value As Object)
-                SetP("Style", Style.NameFrom(value))
+                SetP("Style", Microsoft.Office.Interop.Word.Style.NameFrom(value))
             End Set
         End Property
 
@@ -598,6 +628,12 @@ Namespace Microsoft.Office.Interop.Word
             Set(value As WdOutlineLevel)
                 SetP("OutlineLevel", value)
             End Set
+        End Property
+
+        Public ReadOnly Property Shading As Shading
+            Get
+                Return New Shading(New PrefixStore(Store, "P.Shading."))
+            End Get
         End Property
     End Class
 

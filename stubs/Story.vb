@@ -206,4 +206,21 @@ Namespace Microsoft.Office.Interop.Word
         End Function
     End Class
 
+    ' Another store's values under names that begin with a prefix (a paragraph's shading ...).
+    Friend Class PrefixStore
+        Implements IStore
+        Private ReadOnly inner As IStore
+        Private ReadOnly prefix As String
+        Friend Sub New(inner As IStore, prefix As String)
+            Me.inner = inner
+            Me.prefix = prefix
+        End Sub
+        Public Function GetValue(key As String, defaultValue As Object) As Object Implements IStore.GetValue
+            Return inner.GetValue(prefix & key, defaultValue)
+        End Function
+        Public Sub SetValue(key As String, value As Object) Implements IStore.SetValue
+            inner.SetValue(prefix & key, value)
+        End Sub
+    End Class
+
 End Namespace

@@ -24,6 +24,8 @@ Namespace Microsoft.Office.Interop.Word
             If Not ColumnState.ContainsKey(column) Then ColumnState(column) = New PlainStore
             Return ColumnState(column)
         End Function
+        Public PreferredWidthType As WdPreferredWidthType = WdPreferredWidthType.wdPreferredWidthAuto
+        Public PreferredWidth As Single
     End Class
 
     Partial Public Class Range
@@ -218,6 +220,24 @@ Namespace Microsoft.Office.Interop.Word
                 Data.ApplyStyleColumnBands = value
             End Set
         End Property
+
+        Public Property PreferredWidthType As WdPreferredWidthType
+            Get
+                Return Data.PreferredWidthType
+            End Get
+            Set(value As WdPreferredWidthType)
+                Data.PreferredWidthType = value
+            End Set
+        End Property
+
+        Public Property PreferredWidth As Single
+            Get
+                Return Data.PreferredWidth
+            End Get
+            Set(value As Single)
+                Data.PreferredWidth = value
+            End Set
+        End Property
     End Class
 
     Public Class Rows
@@ -364,8 +384,9 @@ Namespace Microsoft.Office.Interop.Word
         End Property
 
         ' Joins the cells of this row from this one to MergeTo into this one; the cells after them
-        ' move left.
+        ' move left. A MergeTo below joins the cells of this column down to it (MergeDown).
         Public Sub Merge(MergeTo As Cell)
+            If MergeTo.RowIndex <> RowIndex Then MergeDown(MergeTo) : Return
             Dim row = RowIndex, last = MergeTo.ColumnIndex
             Dim story = table.Story
             For Each other In table.CellSpans().Where(Function(s) s(0) = row AndAlso s(1) > ColumnIndex AndAlso s(1) <= last).Reverse().ToList()
@@ -386,6 +407,19 @@ Namespace Microsoft.Office.Interop.Word
                 Return Range.Borders
             End Get
         End Property
+
+        ' Joins the cells of this column from this row down to MergeTo's row into this one: their
+        ' text moves into it and the rows below keep their other cells.
+        Private Sub MergeDown(MergeTo As Cell)
+            Dim column = ColumnIndex, first = RowIndex, last = MergeTo.RowIndex
+            Dim story = table.Story
+            For Each other In table.CellSpans().Where(Function(s) s(1) = column AndAlso s(0) > first AndAlso s(0) <= last).Reverse().ToList()
+                Dim inner = story.Slice(other(2), other(3) - 2)
+                story.Replace(other(2), other(3), "")
+                Dim target = table.CellSpans().First(Function(s) s(0) = first AndAlso s(1) = column)
+                story.Replace(target(3) - 2, target(3) - 2, inner)
+            Next
+        End Sub
     End Class
 
     Public Class Shading
@@ -399,6 +433,14 @@ Namespace Microsoft.Office.Interop.Word
             End Get
             Set(value As WdColorIndex)
                 store.SetValue("BackgroundPatternColorIndex", value)
+            End Set
+        End Property
+        Public Property BackgroundPatternColor As WdColor
+            Get
+                Return store.GetValue("BackgroundPatternColor", WdColor.wdColorAutomatic)
+            End Get
+            Set(value As WdColor)
+                store.SetValue("BackgroundPatternColor", value)
             End Set
         End Property
     End Class
