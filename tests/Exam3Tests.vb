@@ -5,7 +5,7 @@ Public Class Exam3Tests
     Implements IDisposable
 
     ' Files the tasks save into the Documents folder, and theme files written for question 13.
-    Private Shared ReadOnly Saved As String() = {"自治会.docx", "株主総会.pdf", "ツアー詳細.docx", "お手入れ方法.doc"}
+    Private Shared ReadOnly Saved As String() = {"自治会.docx", "株主総会.pdf", "ツアー詳細.docx", "お手入れ方法.doc", "お手入れ方法.docx"}
     Private Shared ReadOnly ThemeFiles As New List(Of String)
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -439,5 +439,256 @@ Public Class Exam3Tests
         Doc320(True)
         Grade(3, 20)
         AssertTasks(True, True)
+    End Sub
+    ' ---- the rules the graders rest on ----
+
+    <Fact>
+    Public Sub Exact_counts_decide()
+        ' 番号のみ: a second field in the footer (ページ X / Y) is not the number alone.
+        Dim doc = Doc308(True)
+        Dim footer = doc.Sections(1).Footers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range
+        footer.SetRange(footer.End - 1, footer.End - 1)
+        footer.Fields.Add(footer, Text:="NUMPAGES")
+        Grade(3, 8)
+        AssertTasks(False, True)
+        ' The steps table has exactly 36 rows.
+        Doc317(35)
+        Grade(3, 17)
+        Assert.False(Q1)
+        Doc317(37)
+        Grade(3, 17)
+        Assert.False(Q1)
+        ' One comment, corrected; a second one fails.
+        doc = Doc320(True)
+        doc.Comments.Add(FindRange(doc, "場所"), "写真画像を入れました")
+        Grade(3, 20)
+        AssertTasks(True, False)
+        ' カレンダー1 has seven columns.
+        Doc307(172.9, 90.7, 6)
+        Grade(3, 7)
+        AssertTasks(True, False)
+        ' Column 1 merged from row 2 to row 10 only leaves three cells.
+        Doc310(10, Nothing)
+        Grade(3, 10)
+        AssertTasks(False, True)
+        ' すべて: the second 地震の揺れ unmarked fails.
+        doc = Doc311(Word.WdEmphasisMark.wdEmphasisMarkUnderSolidCircle, Word.WdRelativeHorizontalPosition.wdRelativeHorizontalPositionMargin)
+        All(doc, "地震の揺れ")(1).Font.EmphasisMark = Word.WdEmphasisMark.wdEmphasisMarkNone
+        Grade(3, 11)
+        AssertTasks(False, True)
+    End Sub
+
+    <Fact>
+    Public Sub Tolerances_have_their_edges()
+        ' 61 mm x 32 mm within 1 pt.
+        Doc307(173.85, 89.75)
+        Grade(3, 7)
+        Assert.True(Q1)
+        Doc307(173.95, 90.7)
+        Grade(3, 7)
+        Assert.False(Q1)
+        Doc307(172.9, 89.65)
+        Grade(3, 7)
+        Assert.False(Q1)
+        ' 長形5号: the height within 10 pt of 255.15.
+        Doc305().PageSetup.PageHeight = 265.1
+        Grade(3, 5)
+        Assert.True(Q1)
+        Doc305().PageSetup.PageHeight = 265.2
+        Grade(3, 5)
+        AssertTasks(False, True)
+        ' Page 2's top margin within 2 pt of 10 mm.
+        Doc319(30.3)
+        Grade(3, 19)
+        Assert.True(Q2)
+        Doc319(30.4)
+        Grade(3, 19)
+        AssertTasks(True, False)
+    End Sub
+
+    <Fact>
+    Public Sub Updating_the_contents_needs_the_contents()
+        ' The checklist made a heading, but no table of contents to update.
+        Doc304(False, True)
+        Grade(3, 4)
+        AssertTasks(False, False)
+        ' The table inserted, the heading styled afterwards and the table not updated.
+        FindRange(Doc304(True, False), "引越し手続きチェックリスト").Style = Word.WdBuiltinStyle.wdStyleHeading1
+        Grade(3, 4)
+        AssertTasks(True, False)
+        ' Updated, it passes.
+        MyApp.ActiveDocument.TablesOfContents(1).Update()
+        Grade(3, 4)
+        AssertTasks(True, True)
+    End Sub
+
+    <Fact>
+    Public Sub Wrong_formatting_fails()
+        ' 傍点 ・ instead of the period; right-aligned against the page instead of the margin.
+        Doc311(Word.WdEmphasisMark.wdEmphasisMarkOverSolidCircle, Word.WdRelativeHorizontalPosition.wdRelativeHorizontalPositionPage)
+        Grade(3, 11)
+        AssertTasks(False, False)
+        ' An entry with another replacement; 1.5 lines.
+        Doc302(True)
+        MyApp.AutoCorrect.Entries.Add("TGP", "東方グリーンパーク株式会社")
+        P(3).LineSpacingRule = Word.WdLineSpacing.wdLineSpace1pt5
+        Grade(3, 2)
+        AssertTasks(False, False)
+        ' The entry is there but replacing as you type is off.
+        Doc302(True)
+        MyApp.AutoCorrect.ReplaceText = False
+        Grade(3, 2)
+        AssertTasks(False, True)
+        ' The watermark in Accent 6; the spacing of paragraph 1 not copied to 周辺地図.
+        Dim doc = Doc306(True)
+        doc.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Shapes(1).Fill.ForeColor.ObjectThemeColor = Word.WdThemeColorIndex.wdThemeColorAccent6
+        P(5).SpaceBefore = 0
+        Grade(3, 6)
+        AssertTasks(False, False)
+        ' The source's character formats copied to one heading only; the title entered in the
+        ' document's properties but no cover page inserted.
+        Doc301(True)
+        FindRange(MyApp.ActiveDocument, "対処方法は？").Font.Size = 10.5
+        MyApp.ActiveDocument.Sections(1).PageSetup.DifferentFirstPageHeaderFooter = False
+        Grade(3, 1)
+        AssertTasks(False, False)
+        ' No line between the columns; the theme fonts left at Office.
+        Doc313(False, "Office")
+        Grade(3, 13)
+        AssertTasks(False, False)
+        ' 不等角投影1（左）; the two documents open but not side by side.
+        Doc315(Microsoft.Office.Core.MsoPresetCamera.msoCameraIsometricOffAxis1Left, False)
+        Grade(3, 15)
+        AssertTasks(False, False)
+        ' a,b,c instead of A,B,C; A,B,C set but the notes not shown.
+        Doc318(Word.WdNoteNumberStyle.wdNoteNumberStyleLowercaseLetter, True)
+        Grade(3, 18)
+        AssertTasks(True, False)
+        Doc318(Word.WdNoteNumberStyle.wdNoteNumberStyleUppercaseLetter, False)
+        Grade(3, 18)
+        AssertTasks(True, False)
+        ' Wrapped tight, not square; an oval without the soft edges.
+        Doc320(True).Shapes(1).WrapFormat.Type = Word.WdWrapType.wdWrapTight
+        Grade(3, 20)
+        AssertTasks(False, True)
+        Doc320(True).Shapes(1).SoftEdge.Radius = 0
+        Grade(3, 20)
+        AssertTasks(False, True)
+    End Sub
+
+    <Fact>
+    Public Sub Wrong_files_passwords_and_places_fail()
+        ' An open password instead of a write password; a write password other than news.
+        Doc303("news", Nothing)
+        Grade(3, 3)
+        AssertTasks(True, False)
+        Doc303(Nothing, "new")
+        Grade(3, 3)
+        AssertTasks(True, False)
+        ' Saved as a Word document (.docx); the text box anchored at the second paragraph.
+        Doc316(2, "お手入れ方法.docx", Word.WdSaveFormat.wdFormatXMLDocument)
+        Grade(3, 16)
+        AssertTasks(False, False)
+        ' Saved to Normal.dotm; saved to the Quick Parts gallery.
+        Doc312(3, 5, "Normal.dotm", Word.WdBuildingBlockTypes.wdTypeTextBox)
+        Grade(3, 12)
+        AssertTasks(True, False)
+        Doc312(3, 5, "Building Blocks.dotx", Word.WdBuildingBlockTypes.wdTypeQuickParts)
+        Grade(3, 12)
+        AssertTasks(True, False)
+        ' Protected with a password although the task says none.
+        Doc310(11, "pass")
+        Grade(3, 10)
+        AssertTasks(True, False)
+        ' The page number set, the PDF not saved.
+        Doc308(False)
+        Grade(3, 8)
+        AssertTasks(True, False)
+        ' The hyperlink to a web address, not to the bookmark.
+        Dim doc = NewDoc("ハーブの楽しみ方", "ハーブティーの種類を紹介します。")
+        doc.Hyperlinks.Add(FindRange(doc, "ハーブティー"), Address:="http://example.com/")
+        Grade(3, 18)
+        Assert.False(Q1)
+    End Sub
+
+    <Fact>
+    Public Sub Changes_beyond_the_named_paragraphs_fail()
+        ' 第3回 made 2.0 lines too.
+        Doc302(True)
+        P(4).LineSpacingRule = Word.WdLineSpacing.wdLineSpaceDouble
+        Grade(3, 2)
+        AssertTasks(True, False)
+        ' Picture bullets from スーパー on.
+        Doc312(2, 5, "Building Blocks.dotx", Word.WdBuildingBlockTypes.wdTypeTextBox)
+        Grade(3, 12)
+        AssertTasks(False, True)
+        ' The whole document in two columns, with no section of its own.
+        Dim doc = NewDoc("園芸講座のお知らせ", "■秋まき植物の育て方", "種をまきます。", "＊材料費は500円です。", "お申し込みは窓口へ")
+        doc.Sections(1).PageSetup.TextColumns.SetCount(2)
+        doc.Sections(1).PageSetup.TextColumns.LineBetween = True
+        Grade(3, 13)
+        Assert.False(Q1)
+        ' The contents on line 3, below an empty line 2.
+        doc = Doc304(False, True)
+        P(2).Range.InsertAfter("目次" & vbCr & vbCr)
+        doc.TablesOfContents.Add(P(4).Range)
+        Grade(3, 4)
+        AssertTasks(False, True)
+    End Sub
+
+    <Fact>
+    Public Sub Untouched_documents_fail_every_task()
+        Doc301(False)
+        Fails(1)
+        Doc302(False)
+        Fails(2)
+        NewDoc()
+        Fails(3)
+        Doc304(False, False)
+        Fails(4)
+        NewDoc()
+        Fails(5)
+        Doc306(False)
+        Fails(6)
+        Doc307(100, 50, 0)
+        Fails(7)
+        NewDoc("株主総会のご案内", "本文")
+        Fails(8)
+        Dim doc = NewDoc("＊お問い合わせ＊", "", "＊お申し込み＊", "", "", "", "", "", "Our childoren and parents.")
+        FindRange(doc, "childoren").StandInMarkSpellingError()
+        Fails(9)
+        NewDoc("宛名ラベル", "").Tables.Add(P(2).Range, 11, 6)
+        MyApp.ActiveWindow.View.TableGridlines = False
+        Fails(10)
+        doc = Doc311(Word.WdEmphasisMark.wdEmphasisMarkNone, Word.WdRelativeHorizontalPosition.wdRelativeHorizontalPositionColumn)
+        doc.Shapes(1).Left = 0
+        Fails(11)
+        NewDoc("近隣施設のご案内", "スーパー", "ペットケア", "クリニック", "フィットネスジム＆ゴルフレンジ")
+        Fails(12)
+        NewDoc("園芸講座のお知らせ", "■秋まき植物の育て方", "種をまきます。", "＊材料費は500円です。", "お申し込みは窓口へ")
+        Fails(13)
+        NewDoc("引越しのヒント", "荷造り", "手続き", "当日", "あいさつ")
+        P(1).Style = Word.WdBuiltinStyle.wdStyleHeading2
+        Fails(14)
+        doc = NewDoc("バスツアーのご案内")
+        doc.Shapes.AddTextbox(1, 0, 600, 300, 80).TextFrame.TextRange.Text = "お申し込み・お問い合わせは観光センターへ"
+        Fails(15)
+        NewDoc("お手入れ方法", "ブラシで汚れを落とします。")
+        Fails(16)
+        NewDoc("引越しの手順", "").Tables.Add(P(2).Range, 36, 3)
+        Fails(17)
+        doc = NewDoc("ハーブの楽しみ方", "ハーブティーの種類を紹介します。", "いれ方")
+        doc.Footnotes.Add(FindRange(doc, "いれ方"), , "熱湯を使います。")
+        Fails(18)
+        NewDoc(Enumerable.Range(1, 19).Select(Function(i) "案内" & i).Concat({"※会場の地図を裏面に載せています。", "以上", "■PLAZA西河"}).ToArray())
+        Fails(19)
+        Doc320(False)
+        Fails(20)
+    End Sub
+
+    Private Shared Sub Fails(question As Integer)
+        Grade(3, question)
+        Assert.False(Q1, "question " & question & " task 1")
+        Assert.False(Q2, "question " & question & " task 2")
     End Sub
 End Class
