@@ -35,6 +35,257 @@ Partial Module Answer5
 
 	End Function
 
+    'Q01
+    Private Function CheckQ501() As Boolean
+        On Error Resume Next 'エラーが発生しても処理を継続
+
+        Q1 = True
+
+        Dim rng As word.Range
+        Dim sName As String = "社内報.docx"
+
+        'テンプレート（Normal以外）から作成されていること
+        If MyApp.ActiveDocument.AttachedTemplate.Name.ToUpper() = "NORMAL.DOTM" Then Q1 = False
+
+        'タイトルに「社内ニュース4月号」（タイトルのプロパティか本文）
+        If MyApp.ActiveDocument.BuiltInDocumentProperties("Title").Value <> "社内ニュース4月号" Then
+            rng = MyApp.ActiveDocument.Content
+            If rng.Find.Execute(FindText:="社内ニュース4月号", Forward:=True) <> True Then Q1 = False
+        End If
+
+        '［ドキュメント］フォルダーに「社内報」で保存されていること
+        If MyApp.ActiveDocument.Name <> sName Then Q1 = False
+        If MyApp.ActiveDocument.Path.ToUpper() <> GetFolderPath(5).ToUpper() Then Q1 = False
+        If FileExist(GetFolderPath(5) & "\" & sName) = False Then Q1 = False
+
+        '===============================================================
+        'テーマの色「メトロ」（アクセント1 = 7FD13B、アクセント2 = EA157A）
+        Q2 = True
+
+        With MyApp.ActiveDocument.DocumentTheme.ThemeColorScheme
+            If .Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent1).RGB <> 3920255 Then Q2 = False
+            If .Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent2).RGB <> 8001002 Then Q2 = False
+        End With
+    End Function
+
+    'Q02
+    Private Function CheckQ502() As Boolean
+        On Error Resume Next 'エラーが発生しても処理を継続
+
+        Q1 = False
+
+        Dim i As Integer
+        Dim iKaiseki As Integer = 0
+        Dim iOkosama As Integer = 0
+        Dim rngKaiseki As word.Range = Nothing
+        Dim rngOkosama As word.Range = Nothing
+        Dim rng As word.Range
+
+        '見出し「会席コースのお献立…」を検索
+        For i = 1 To MyApp.ActiveDocument.Paragraphs.Count
+            rng = MyApp.ActiveDocument.Paragraphs(i).Range
+            If rng.Find.Execute(FindText:="会席コースのお献立　お祝い・ご法事・食事会等に", Forward:=True) = True Then
+                iKaiseki = i
+                rngKaiseki = rng                                            '見つかった文字列
+                Exit For
+            End If
+        Next
+
+        '見出し「お子様膳」を10段落目以降で検索
+        For i = 10 To MyApp.ActiveDocument.Paragraphs.Count
+            rng = MyApp.ActiveDocument.Paragraphs(i).Range
+            If rng.Find.Execute(FindText:="お子様膳", Forward:=True) = True Then
+                iOkosama = i
+                rngOkosama = rng
+                Exit For
+            End If
+        Next
+
+        If iKaiseki > 0 And iOkosama > 0 Then Q1 = True
+
+        '「狭く」1pt（-1）、「広く」1pt（+1）
+        If ValueCheckWithError(rngKaiseki.Font.Spacing, -1, 0.1) = False Then Q1 = False
+        If ValueCheckWithError(rngOkosama.Font.Spacing, 1, 0.1) = False Then Q1 = False
+        '前後の段落は標準のまま
+        If ValueCheckWithError(MyApp.ActiveDocument.Paragraphs(iKaiseki + 1).Range.Font.Spacing, 0, 0.1) = False Then Q1 = False
+        If ValueCheckWithError(MyApp.ActiveDocument.Paragraphs(iOkosama - 1).Range.Font.Spacing, 0, 0.1) = False Then Q1 = False
+        If ValueCheckWithError(MyApp.ActiveDocument.Paragraphs(iOkosama + 1).Range.Font.Spacing, 0, 0.1) = False Then Q1 = False
+
+        '===============================================================
+        '左右に並べて表示（w05-02-2.docx とこの文書のウィンドウ）
+        Q2 = True
+
+        Dim win1 As word.Window = Nothing
+        Dim win2 As word.Window = Nothing
+        Dim sName As String
+
+        For i = 1 To MyApp.Windows.Count
+            sName = ""
+            sName = MyApp.Windows(i).Document.Name
+            If sName.ToLower() = "w05-02-2.docx" Then
+                win2 = MyApp.Windows(i)
+            ElseIf sName.ToLower().IndexOf("w05-02") = 0 Then
+                win1 = MyApp.Windows(i)
+            End If
+        Next
+
+        If win1 Is Nothing Or win2 Is Nothing Then
+            Q2 = False
+        Else
+            '最大化・最小化されていない
+            If win1.WindowState <> word.WdWindowState.wdWindowStateNormal Then Q2 = False
+            If win2.WindowState <> word.WdWindowState.wdWindowStateNormal Then Q2 = False
+            '上端がそろい、左右に重ならない
+            If ValueCheckWithError(win1.Top, win2.Top, 2) = False Then Q2 = False
+            If win1.Left + win1.Width > win2.Left + 2 And win2.Left + win2.Width > win1.Left + 2 Then Q2 = False
+        End If
+    End Function
+
+    'Q03
+    Private Function CheckQ503() As Boolean
+        On Error Resume Next 'エラーが発生しても処理を継続
+
+        Q1 = True
+
+        Dim i As Integer
+        Dim iPicture As Integer = 0
+        Dim iType As Integer
+
+        '図（画像）を探す
+        For i = 1 To MyApp.ActiveDocument.Shapes.Count
+            iType = 0
+            iType = MyApp.ActiveDocument.Shapes(i).Type
+            If iType = Microsoft.Office.Core.MsoShapeType.msoPicture Then
+                iPicture = i
+                Exit For
+            End If
+        Next
+
+        If iPicture = 0 Then Q1 = False
+        '水平方向：相対位置 80%、基準は内部の余白
+        If MyApp.ActiveDocument.Shapes(iPicture).RelativeHorizontalPosition <> word.WdRelativeHorizontalPosition.wdRelativeHorizontalPositionInnerMarginArea Then Q1 = False
+        If ValueCheckWithError(MyApp.ActiveDocument.Shapes(iPicture).LeftRelative, 80, 0.5) = False Then Q1 = False
+
+        '===============================================================
+        '文末の 3列6行 の空の表（ウィンドウサイズに合わせる）
+        Q2 = True
+
+        Dim oTable As word.Table
+        Dim rng As word.Range
+        Dim iRow, iCol As Integer
+
+        rng = MyApp.ActiveDocument.Content
+        '置き換えられて文字列は残っていない
+        If rng.Find.Execute(FindText:="ここに表が入る", Forward:=True) = True Then Q2 = False
+
+        If MyApp.ActiveDocument.Tables.Count < 1 Then
+            Q2 = False
+        Else
+            oTable = MyApp.ActiveDocument.Tables(MyApp.ActiveDocument.Tables.Count)
+            If oTable.Rows.Count <> 6 Then Q2 = False
+            If oTable.Columns.Count <> 3 Then Q2 = False
+            'ウィンドウサイズに合わせる = 幅 100%
+            If oTable.PreferredWidthType <> word.WdPreferredWidthType.wdPreferredWidthPercent Then Q2 = False
+            If oTable.PreferredWidth <> 100 Then Q2 = False
+            '空のセル
+            For iRow = 1 To 6
+                For iCol = 1 To 3
+                    If oTable.Cell(iRow, iCol).Range.Text <> Chr(13) & Chr(7) Then Q2 = False
+                Next
+            Next
+            '表の後ろは空の段落のみ（文末）
+            If MyApp.ActiveDocument.Range(oTable.Range.End, MyApp.ActiveDocument.Content.End).Text.Replace(vbCr, "") <> "" Then Q2 = False
+        End If
+    End Function
+
+    'Q04
+    Private Function CheckQ504() As Boolean
+        On Error Resume Next 'エラーが発生しても処理を継続
+
+        Q1 = True
+
+        Dim i As Integer
+        Dim iPicture As Integer = 0
+        Dim iTextBox As Integer = 0
+        Dim iType As Integer
+        Dim iStart As Integer
+        Dim iLastStart As Integer = -1
+
+        For i = 1 To MyApp.ActiveDocument.Shapes.Count
+            iType = 0
+            iType = MyApp.ActiveDocument.Shapes(i).Type
+            'クリップアート（最初の画像）
+            If iType = Microsoft.Office.Core.MsoShapeType.msoPicture And iPicture = 0 Then iPicture = i
+            '文末のテキストボックス（アンカーが最も後ろ）
+            If iType = Microsoft.Office.Core.MsoShapeType.msoTextBox Then
+                iStart = -1
+                iStart = MyApp.ActiveDocument.Shapes(i).Anchor.Start
+                If iStart > iLastStart Then
+                    iLastStart = iStart
+                    iTextBox = i
+                End If
+            End If
+        Next
+
+        '110度回転
+        If iPicture = 0 Then Q1 = False
+        If MyApp.ActiveDocument.Shapes(iPicture).Rotation <> 110 Then Q1 = False
+
+        '===============================================================
+        '塗りつぶし「赤、アクセント2、白+基本色80%」
+        Q2 = True
+
+        If iTextBox = 0 Then Q2 = False
+        With MyApp.ActiveDocument.Shapes(iTextBox).Fill
+            If .Visible <> True Then Q2 = False
+            If .ForeColor.ObjectThemeColor <> word.WdThemeColorIndex.wdThemeColorAccent2 Then Q2 = False
+            If ValueCheckWithError(.ForeColor.TintAndShade, 0.8, 0.01) <> True Then Q2 = False
+        End With
+    End Function
+
+    'Q05
+    Private Function CheckQ505() As Boolean
+        On Error Resume Next 'エラーが発生しても処理を継続
+
+        Q1 = False
+
+        Dim i As Integer
+        Dim iType As Integer
+
+        '図の行頭文字のリストに「ト音記号」の画像が使われていること
+        For i = 1 To MyApp.ActiveDocument.Lists.Count
+            iType = 0
+            iType = MyApp.ActiveDocument.Lists(i).Range.ListFormat.ListType
+            If iType = word.WdListType.wdListPictureBullet Then
+                If MyApp.ActiveDocument.Lists(i).Range.WordOpenXML.IndexOf("ト音記号") >= 0 Then
+                    Q1 = True
+                    Exit For
+                End If
+            End If
+        Next
+
+        '===============================================================
+        'テキストボックス内の「ここをクリック」にハイパーリンク
+        Q2 = False
+
+        Dim sText As String
+        Dim rngBox As word.Range = Nothing
+
+        For i = 1 To MyApp.ActiveDocument.Shapes.Count
+            sText = ""
+            sText = MyApp.ActiveDocument.Shapes(i).TextFrame.TextRange.Text
+            If sText.IndexOf("ここをクリック") >= 0 Then
+                rngBox = MyApp.ActiveDocument.Shapes(i).TextFrame.TextRange
+                Q2 = True
+                Exit For
+            End If
+        Next
+
+        If rngBox.Hyperlinks.Count <> 1 Then Q2 = False
+        If rngBox.Hyperlinks(1).Address.IndexOf("www.piano-xxx.com") < 0 Then Q2 = False
+        If rngBox.Hyperlinks(1).Range.Text <> "ここをクリック" Then Q2 = False
+    End Function
+
 	'Q06
 	Private Function CheckQ506() As Boolean
         ' With Resume Next, a check whose call raises an error is skipped, so the flag keeps
@@ -159,6 +410,81 @@ Partial Module Answer5
 
     End Function
 
+    'Q08
+    Private Function CheckQ508() As Boolean
+        On Error Resume Next 'エラーが発生しても処理を継続
+
+        Q1 = False
+
+        Dim i As Integer
+        Dim sSubAddress As String
+        Dim sBookmark As String = "活動日と活動内容"
+
+        '写真（行内・浮動のどちらか）のハイパーリンク先がブックマーク「活動日と活動内容」
+        For i = 1 To MyApp.ActiveDocument.InlineShapes.Count
+            sSubAddress = ""
+            sSubAddress = MyApp.ActiveDocument.InlineShapes(i).Hyperlink.SubAddress
+            If sSubAddress = sBookmark Then Q1 = True
+        Next
+        For i = 1 To MyApp.ActiveDocument.Shapes.Count
+            sSubAddress = ""
+            sSubAddress = MyApp.ActiveDocument.Shapes(i).Hyperlink.SubAddress
+            If sSubAddress = sBookmark Then Q1 = True
+        Next
+
+        '===============================================================
+        'ヘッダーの位置を上から10mm（28.35pt）、すべてのセクション
+        Q2 = True
+
+        If MyApp.ActiveDocument.Sections.Count < 1 Then Q2 = False
+        For i = 1 To MyApp.ActiveDocument.Sections.Count
+            If ValueCheckWithError(MyApp.ActiveDocument.Sections(i).PageSetup.HeaderDistance, 28.35, 2) = False Then Q2 = False
+        Next
+    End Function
+
+    'Q09
+    Private Function CheckQ509() As Boolean
+        On Error Resume Next 'エラーが発生しても処理を継続
+
+        Q1 = True
+
+        Dim i As Integer
+        Dim sAuthor As String
+        Dim iAK As Integer = 0
+        Dim iOther As Integer = 0
+
+        'コメントが表示されていること
+        If MyApp.ActiveWindow.View.ShowComments <> True Then Q1 = False
+
+        'コメントの校閲者ごとに表示・非表示を確認（朝比奈香織のみ表示）
+        For i = 1 To MyApp.ActiveDocument.Comments.Count
+            sAuthor = ""
+            sAuthor = MyApp.ActiveDocument.Comments(i).Author
+            If sAuthor.IndexOf("朝比奈香織") >= 0 Then
+                iAK = iAK + 1
+                If MyApp.ActiveWindow.View.Reviewers(sAuthor).Visible <> True Then Q1 = False
+            Else
+                iOther = iOther + 1
+                If MyApp.ActiveWindow.View.Reviewers(sAuthor).Visible <> False Then Q1 = False
+            End If
+        Next
+
+        '両方の校閲者のコメントがあること
+        If iAK = 0 Or iOther = 0 Then Q1 = False
+
+        '===============================================================
+        'コメントのみ許可して保護、パスワードなし
+        Q2 = True
+
+        With MyApp.ActiveDocument
+            If .ProtectionType <> word.WdProtectionType.wdAllowOnlyComments Then
+                Q2 = False
+            Else
+                If .HasPassword = True Then Q2 = False
+            End If
+        End With
+    End Function
+
 	'Q10
 	Private Function CheckQ510() As Boolean
 
@@ -249,6 +575,79 @@ Partial Module Answer5
 
         '本文の確認
         If MyApp.ActiveDocument.Paragraphs(4).Range.Text.IndexOf("合唱祭の打ち合わせ") <> 0 Then Q2 = False
+    End Function
+
+    'Q11
+    Private Function CheckQ511() As Boolean
+        On Error Resume Next 'エラーが発生しても処理を継続
+
+        Q1 = True
+
+        '「入力時にスペルチェックを行う」がオフ
+        If MyApp.Options.CheckSpellingAsYouType <> False Then Q1 = False
+
+        '===============================================================
+        '「Cooking Circle 『ミルクパン』」を楕円の図形の中に移動
+        Q2 = False
+
+        Dim i As Integer
+        Dim iShapeType As Integer
+        Dim sText As String
+        Dim rng As word.Range
+
+        For i = 1 To MyApp.ActiveDocument.Shapes.Count
+            iShapeType = 0
+            iShapeType = MyApp.ActiveDocument.Shapes(i).AutoShapeType
+            If iShapeType = Microsoft.Office.Core.MsoAutoShapeType.msoShapeOval Then
+                sText = ""
+                sText = MyApp.ActiveDocument.Shapes(i).TextFrame.TextRange.Text
+                If sText.IndexOf("Cooking Circle") >= 0 And sText.IndexOf("『ミルクパン』") >= 0 Then Q2 = True
+            End If
+        Next
+
+        '本文には残っていない（コピーではなく移動）
+        rng = MyApp.ActiveDocument.Content
+        If rng.Find.Execute(FindText:="Cooking Circle", Forward:=True) = True Then Q2 = False
+        rng = MyApp.ActiveDocument.Content
+        If rng.Find.Execute(FindText:="『ミルクパン』", Forward:=True) = True Then Q2 = False
+    End Function
+
+    'Q12
+    Private Function CheckQ512() As Boolean
+        On Error Resume Next 'エラーが発生しても処理を継続
+
+        Q1 = True
+
+        Dim i, j As Integer
+        Dim iBorders() As word.WdBorderType = {word.WdBorderType.wdBorderTop, word.WdBorderType.wdBorderLeft, _
+                                               word.WdBorderType.wdBorderBottom, word.WdBorderType.wdBorderRight}
+
+        'すべてのセクションのページ罫線：影、0.75pt、基準は本文
+        If MyApp.ActiveDocument.Sections.Count < 1 Then Q1 = False
+        For i = 1 To MyApp.ActiveDocument.Sections.Count
+            With MyApp.ActiveDocument.Sections(i).Borders
+                For j = 0 To 3
+                    If .Item(iBorders(j)).LineStyle <> word.WdLineStyle.wdLineStyleSingle Then Q1 = False
+                    If .Item(iBorders(j)).LineWidth <> word.WdLineWidth.wdLineWidth075pt Then Q1 = False
+                Next
+                If .Shadow <> True Then Q1 = False
+                If .DistanceFrom <> word.WdBorderDistanceFrom.wdBorderDistanceFromText Then Q1 = False
+            End With
+        Next
+
+        '===============================================================
+        'オートコレクトの例外（その他の修正）に「Momosato」
+        Q2 = False
+
+        Dim sName As String
+
+        With MyApp.AutoCorrect.OtherCorrectionsExceptions
+            For i = 1 To .Count
+                sName = ""
+                sName = .Item(i).Name
+                If sName.ToLower() = "momosato" Then Q2 = True
+            Next
+        End With
     End Function
 
     'Q13
@@ -361,6 +760,57 @@ Partial Module Answer5
     End Function
 
 
+    'Q15
+    Private Function CheckQ515() As Boolean
+        On Error Resume Next 'エラーが発生しても処理を継続
+
+        Q1 = True
+
+        Dim rng As word.Range
+        Dim sName As String = "変更案.docx"
+
+        'テンプレート（Normal以外）から作成されていること
+        If MyApp.ActiveDocument.AttachedTemplate.Name.ToUpper() = "NORMAL.DOTM" Then Q1 = False
+
+        'タイトルに「企画書」（タイトルのプロパティか本文）
+        If MyApp.ActiveDocument.BuiltInDocumentProperties("Title").Value <> "企画書" Then
+            rng = MyApp.ActiveDocument.Content
+            If rng.Find.Execute(FindText:="企画書", Forward:=True) <> True Then Q1 = False
+        End If
+
+        '［ドキュメント］フォルダーに「変更案」で保存されていること
+        If MyApp.ActiveDocument.Name <> sName Then Q1 = False
+        If MyApp.ActiveDocument.Path.ToUpper() <> GetFolderPath(5).ToUpper() Then Q1 = False
+        If FileExist(GetFolderPath(5) & "\" & sName) = False Then Q1 = False
+
+        '===============================================================
+        'ユーザー設定の透かし「配布禁止」：ＭＳ 明朝、96、色は自動（シルバー）
+        Q2 = False
+
+        Dim i As Integer
+        Dim iType As Integer
+        Dim iMark As Integer = 0
+        Dim sText As String
+
+        With MyApp.ActiveDocument.Sections(1).Headers(word.WdHeaderFooterIndex.wdHeaderFooterPrimary)
+            For i = 1 To .Shapes.Count
+                iType = 0
+                sText = ""
+                iType = .Shapes(i).Type
+                sText = .Shapes(i).TextEffect.Text
+                If iType = Microsoft.Office.Core.MsoShapeType.msoTextEffect And sText = "配布禁止" Then
+                    iMark = i
+                    Q2 = True
+                    Exit For
+                End If
+            Next
+
+            If .Shapes(iMark).TextEffect.FontName <> "ＭＳ 明朝" Then Q2 = False
+            If .Shapes(iMark).TextEffect.FontSize <> 96 Then Q2 = False
+            If .Shapes(iMark).Fill.ForeColor.RGB <> 12632256 Then Q2 = False
+        End With
+    End Function
+
     'Q16
     Private Function CheckQ516() As Boolean
         On Error Resume Next 'エラーが発生しても処理を継続
@@ -384,6 +834,92 @@ Partial Module Answer5
         If MyApp.ActiveDocument.Paragraphs(6).CharacterUnitFirstLineIndent <> 0 Then Q2 = False
 
         Exit Function
+    End Function
+
+    'Q17
+    Private Function CheckQ517() As Boolean
+        On Error Resume Next 'エラーが発生しても処理を継続
+
+        Q1 = True
+
+        Dim ftr As word.HeaderFooter
+
+        '奇数ページのみのフッター：奇数/偶数ページ別指定
+        If MyApp.ActiveDocument.Sections(1).PageSetup.OddAndEvenPagesHeaderFooter <> True Then Q1 = False
+
+        ftr = MyApp.ActiveDocument.Sections(1).Footers(word.WdHeaderFooterIndex.wdHeaderFooterPrimary)
+        If ftr.Exists <> True Then
+            Q1 = False
+        Else
+            '会社の欄が「情報システム部」
+            If ftr.Range.Text.IndexOf("情報システム部") < 0 Then Q1 = False
+        End If
+
+        '偶数ページのフッターには入らない
+        If MyApp.ActiveDocument.Sections(1).Footers(word.WdHeaderFooterIndex.wdHeaderFooterEvenPages).Range.Text.IndexOf("情報システム部") >= 0 Then Q1 = False
+
+        'フッターを閉じている
+        If MyApp.CommandBars("Header and Footer").Visible = True Then Q1 = False
+
+        '===============================================================
+        '「（６）有害情報や悪質メールについて」に続く段落：段落を分割しない
+        Q2 = False
+
+        Dim i As Integer
+        For i = 1 To MyApp.ActiveDocument.Paragraphs.Count
+            If MyApp.ActiveDocument.Paragraphs(i).Range.Text.IndexOf("（６）有害情報や悪質メールについて") = 0 Then
+                Q2 = True
+                Exit For
+            End If
+        Next
+
+        If MyApp.ActiveDocument.Paragraphs(i + 1).KeepTogether <> True Then Q2 = False
+        '見出しの前の段落は変更しない
+        If MyApp.ActiveDocument.Paragraphs(i - 1).KeepTogether <> False Then Q2 = False
+    End Function
+
+    'Q18
+    Private Function CheckQ518() As Boolean
+        On Error Resume Next 'エラーが発生しても処理を継続
+
+        Q1 = False
+
+        Dim i As Integer
+        Dim iLast As Integer = 0
+        Dim sText As String
+
+        '文末から「＊」を含む段落（変換後の最終行）を探す
+        For i = MyApp.ActiveDocument.Paragraphs.Count To 1 Step -1
+            sText = ""
+            sText = MyApp.ActiveDocument.Paragraphs(i).Range.Text
+            If sText.IndexOf("＊") >= 0 Then
+                iLast = i
+                Q1 = True
+                Exit For
+            End If
+        Next
+
+        With MyApp.ActiveDocument.Paragraphs(iLast).Range
+            '表ではなく文字列
+            If .Tables.Count <> 0 Then Q1 = False
+            '後ろに表が残っていない
+            If MyApp.ActiveDocument.Tables.Count > 0 Then
+                If MyApp.ActiveDocument.Tables(MyApp.ActiveDocument.Tables.Count).Range.Start > .Start Then Q1 = False
+            End If
+            '後ろは空の段落のみ
+            If MyApp.ActiveDocument.Range(.End, MyApp.ActiveDocument.Content.End).Text.Replace(vbCr, "") <> "" Then Q1 = False
+        End With
+        '前の行（見出し行など）も「＊」区切り
+        If MyApp.ActiveDocument.Paragraphs(iLast - 1).Range.Text.IndexOf("＊") < 0 Then Q1 = False
+        If MyApp.ActiveDocument.Paragraphs(iLast - 1).Range.Tables.Count <> 0 Then Q1 = False
+
+        '===============================================================
+        'ブログの投稿を「サポーター」で［ドキュメント］に保存し、開いたまま
+        Q2 = True
+
+        If MyApp.ActiveDocument.Name <> "サポーター.docx" Then Q2 = False
+        If MyApp.ActiveDocument.Path.ToUpper() <> GetFolderPath(5).ToUpper() Then Q2 = False
+        If FileExist(GetFolderPath(5) & "\" & "サポーター.docx") = False Then Q2 = False
     End Function
 
     'Q19　太字特殊書式
@@ -437,5 +973,22 @@ Partial Module Answer5
         ' not inspected.
         If FileExist(w05c19) = False Then Q2 = False
 
+    End Function
+
+    'Q20
+    Private Function CheckQ520() As Boolean
+        On Error Resume Next 'エラーが発生しても処理を継続
+
+        Q1 = True
+
+        '自動回復用ファイルの場所（大文字小文字は区別しない）
+        If MyApp.Options.DefaultFilePath(word.WdDefaultFilePath.wdAutoRecoverPath).ToUpper() <> GetFolderPath(5).ToUpper() & "\MOS2010履歴" Then Q1 = False
+
+        '===============================================================
+        'ウィンドウを分割（2つのウィンドウ枠）
+        Q2 = True
+
+        If MyApp.ActiveWindow.Split <> True Then Q2 = False
+        If MyApp.ActiveWindow.Panes.Count <> 2 Then Q2 = False
     End Function
 End Module
