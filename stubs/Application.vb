@@ -44,6 +44,15 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub Quit(Optional SaveChanges As Object = Nothing, Optional OriginalFormat As Object = Nothing, Optional RouteDocument As Object = Nothing)
             Documents.Close(SaveChanges)
         End Sub
+
+        ' The windows of the open documents, one a document.
+        Public ReadOnly Property Windows As Windows
+            Get
+                Return New Windows(Documents)
+            End Get
+        End Property
+
+        Public ReadOnly Property AutoCorrect As New AutoCorrect
     End Class
 
     Public Class Documents
@@ -139,15 +148,25 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public Function Panes(Index As Integer) As Pane
-            Return New Pane(Doc)
-        End Function
+        ' One pane, or two while the window is split.
+        Public ReadOnly Property Panes As Panes
+            Get
+                Return New Panes(Me)
+            End Get
+        End Property
 
         Public ReadOnly Property ActivePane As Pane
             Get
                 Return New Pane(Doc)
             End Get
         End Property
+
+        Public Property WindowState As WdWindowState = WdWindowState.wdWindowStateMaximize
+        Public Property Left As Integer
+        Public Property Top As Integer
+        Public Property Width As Integer
+        Public Property Height As Integer
+        Public Property Split As Boolean
     End Class
 
     <Serializable>
@@ -159,6 +178,14 @@ Namespace Microsoft.Office.Interop.Word
         Public Property RevisionsMode As WdRevisionsMode = WdRevisionsMode.wdBalloonRevisions
         Public Property ShowFieldCodes As Boolean
         Public Property Zoom As New Zoom
+        Private ReadOnly reviewerShown As New Dictionary(Of String, Boolean)
+
+        ' The reviewers by name (a comment's author); each is shown until hidden.
+        Public ReadOnly Property Reviewers As Reviewers
+            Get
+                Return New Reviewers(reviewerShown)
+            End Get
+        End Property
     End Class
 
     <Serializable>
@@ -251,6 +278,136 @@ Namespace Microsoft.Office.Interop.Word
                 paths(Path) = value
             End Set
         End Property
+    End Class
+
+    Public Class Panes
+        Implements IEnumerable
+        Private ReadOnly window As Window
+        Friend Sub New(window As Window)
+            Me.window = window
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return If(window.Split, 2, 1)
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Pane
+            Get
+                If Index < 1 OrElse Index > Count Then Throw New COMException("The requested member of the collection does not exist.")
+                Return New Pane(window.Doc)
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Windows
+        Implements IEnumerable
+        Private ReadOnly items As New List(Of Window)
+        Friend Sub New(documents As Documents)
+            For Each doc As Document In documents
+                items.Add(doc.ActiveWindow)
+            Next
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        ' By number, or by the caption or the document's name.
+        Default Public ReadOnly Property Item(Index As Object) As Window
+            Get
+                If TypeOf Index Is String Then Return items.First(Function(w) w.Caption = CStr(Index) OrElse w.Doc.Name = CStr(Index))
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Reviewers
+        Implements IEnumerable
+        Private ReadOnly shown As Dictionary(Of String, Boolean)
+        Friend Sub New(shown As Dictionary(Of String, Boolean))
+            Me.shown = shown
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return shown.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As Reviewer
+            Get
+                If TypeOf Index Is String Then
+                    If Not shown.ContainsKey(CStr(Index)) Then shown(CStr(Index)) = True
+                    Return New Reviewer(shown, CStr(Index))
+                End If
+                Return New Reviewer(shown, shown.Keys.ElementAt(CInt(Index) - 1))
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return shown.Keys.Select(Function(k) New Reviewer(shown, k)).ToList().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Reviewer
+        Private ReadOnly shown As Dictionary(Of String, Boolean)
+        Private ReadOnly name As String
+        Friend Sub New(shown As Dictionary(Of String, Boolean), name As String)
+            Me.shown = shown
+            Me.name = name
+        End Sub
+        Public Property Visible As Boolean
+            Get
+                Return shown(name)
+            End Get
+            Set(value As Boolean)
+                shown(name) = value
+            End Set
+        End Property
+    End Class
+
+    ' AutoCorrect: the words that "other corrections" leave alone.
+    Public Class AutoCorrect
+        Public ReadOnly Property OtherCorrectionsExceptions As New OtherCorrectionsExceptions
+    End Class
+
+    Public Class OtherCorrectionsExceptions
+        Implements IEnumerable
+        Private ReadOnly items As New List(Of OtherCorrectionsException)
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As OtherCorrectionsException
+            Get
+                If TypeOf Index Is String Then Return items.First(Function(e) e.Name = CStr(Index))
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        Public Function Add(Name As String) As OtherCorrectionsException
+            Dim e As New OtherCorrectionsException(items, Name)
+            items.Add(e)
+            Return e
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.ToList().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class OtherCorrectionsException
+        Private ReadOnly owner As List(Of OtherCorrectionsException)
+        Public ReadOnly Property Name As String
+        Friend Sub New(owner As List(Of OtherCorrectionsException), name As String)
+            Me.owner = owner
+            Me.Name = name
+        End Sub
+        Public Sub Delete()
+            owner.Remove(Me)
+        End Sub
     End Class
 
 End Namespace

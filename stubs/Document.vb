@@ -194,6 +194,20 @@ Namespace Microsoft.Office.Interop.Word
             Next
             Return sections(sections.Count)
         End Function
+
+        Private attachedTemplatePath As String = "Normal.dotm"
+
+        ' The template the document is based on; set by its name or path, or by a Template.
+        Public Property AttachedTemplate As Object
+            Get
+                Return New Template(attachedTemplatePath)
+            End Get
+            Set(value As Object)
+                attachedTemplatePath = If(TypeOf value Is Template, DirectCast(value, Template).FullName, CStr(value))
+            End Set
+        End Property
+
+        Public ReadOnly Property DocumentTheme As New Microsoft.Office.Core.OfficeTheme
     End Class
 
     Public Class DocumentProperties
@@ -489,6 +503,10 @@ Namespace Microsoft.Office.Interop.Word
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Enumerable.Range(1, sideCount).Select(Function(i) Item(i)).GetEnumerator()
         End Function
+
+        Public Property Shadow As Boolean
+        ' Page borders: measured from the page's edge (Word's default) or from the text.
+        Public Property DistanceFrom As WdBorderDistanceFrom = WdBorderDistanceFrom.wdBorderDistanceFromPageEdge
     End Class
 
     ' A border is visible once it has a line or an art style.
@@ -510,6 +528,60 @@ Namespace Microsoft.Office.Interop.Word
                 ElseIf Not Visible Then
                     LineStyle = WdLineStyle.wdLineStyleSingle
                 End If
+            End Set
+        End Property
+    End Class
+
+    Public Class Template
+        Public ReadOnly Property FullName As String
+        Friend Sub New(fullName As String)
+            Me.FullName = fullName
+        End Sub
+        Public ReadOnly Property Name As String
+            Get
+                Return IO.Path.GetFileName(Document.LocalPath(FullName))
+            End Get
+        End Property
+    End Class
+
+End Namespace
+
+Namespace Microsoft.Office.Core
+
+    ' A document's theme; its colors start as those of Word's default theme (Office).
+    <Serializable>
+    Public Class OfficeTheme
+        Public ReadOnly Property ThemeColorScheme As New ThemeColorScheme
+    End Class
+
+    <Serializable>
+    Public Class ThemeColorScheme
+        Private Shared ReadOnly OfficeColors As Integer() = {&H0, &HFFFFFF, &H7D491F, &HE1ECEE, &HBD814F, &H4D50C0, &H59BB9B, &HA26480, &HC6AC4B, &H4696F7, &HFF0000, &H800080}
+        Private ReadOnly values As New Dictionary(Of Integer, Integer)
+        Public ReadOnly Property Count As Integer
+            Get
+                Return OfficeColors.Length
+            End Get
+        End Property
+        Public Function Colors(Index As MsoThemeColorSchemeIndex) As ThemeColor
+            If Not values.ContainsKey(Index) Then values(Index) = OfficeColors(Index - 1)
+            Return New ThemeColor(values, Index)
+        End Function
+    End Class
+
+    Public Class ThemeColor
+        Private ReadOnly values As Dictionary(Of Integer, Integer)
+        Public ReadOnly Property ThemeColorSchemeIndex As MsoThemeColorSchemeIndex
+        Friend Sub New(values As Dictionary(Of Integer, Integer), index As MsoThemeColorSchemeIndex)
+            Me.values = values
+            ThemeColorSchemeIndex = index
+        End Sub
+        Public Property RGB As Integer
+            Get
+                Return values(ThemeColorSchemeIndex)
+            End Get
+            Set(value As Integer)
+                values(ThemeColorSchemeIndex) = value
             End Set
         End Property
     End Class

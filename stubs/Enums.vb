@@ -194,6 +194,7 @@ Namespace Microsoft.Office.Interop.Word
         wdPrimaryFooterStory = 9
         wdFirstPageHeaderStory = 10
         wdFirstPageFooterStory = 11
+        wdTextFrameStory = 5
     End Enum
     Public Enum WdTabLeader
         wdTabLeaderSpaces = 0
@@ -332,5 +333,100 @@ Namespace Microsoft.Office.Interop.Word
         wdAlignParagraphRight = 2
         wdAlignParagraphJustify = 3
         wdAlignParagraphDistribute = 4
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Interop.Word
+    Public Enum WdWindowState
+        wdWindowStateNormal = 0
+        wdWindowStateMaximize = 1
+        wdWindowStateMinimize = 2
+    End Enum
+    Public Enum WdRelativeHorizontalPosition
+        wdRelativeHorizontalPositionMargin = 0
+        wdRelativeHorizontalPositionPage = 1
+        wdRelativeHorizontalPositionColumn = 2
+        wdRelativeHorizontalPositionCharacter = 3
+        wdRelativeHorizontalPositionLeftMarginArea = 4
+        wdRelativeHorizontalPositionRightMarginArea = 5
+        wdRelativeHorizontalPositionInnerMarginArea = 6
+        wdRelativeHorizontalPositionOuterMarginArea = 7
+    End Enum
+    Public Enum WdPreferredWidthType
+        wdPreferredWidthAuto = 1
+        wdPreferredWidthPercent = 2
+        wdPreferredWidthPoints = 3
+    End Enum
+    Public Enum WdBorderDistanceFrom
+        wdBorderDistanceFromText = 0
+        wdBorderDistanceFromPageEdge = 1
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Core
+    Public Enum MsoShapeType
+        msoShapeTypeMixed = -2
+        msoAutoShape = 1
+        msoCallout = 2
+        msoChart = 3
+        msoComment = 4
+        msoFreeform = 5
+        msoGroup = 6
+        msoEmbeddedOLEObject = 7
+        msoFormControl = 8
+        msoLine = 9
+        msoLinkedOLEObject = 10
+        msoLinkedPicture = 11
+        msoOLEControlObject = 12
+        msoPicture = 13
+        msoPlaceholder = 14
+        msoTextEffect = 15
+        msoMedia = 16
+        msoTextBox = 17
+        msoScriptAnchor = 18
+        msoTable = 19
+        msoCanvas = 20
+        msoDiagram = 21
+        msoInk = 22
+        msoInkComment = 23
+        msoSmartArt = 24
+    End Enum
+    Public Enum MsoAutoShapeType
+        msoShapeRectangle = 1
+        msoShapeParallelogram = 2
+        msoShapeTrapezoid = 3
+        msoShapeDiamond = 4
+        msoShapeRoundedRectangle = 5
+        msoShapeOctagon = 6
+        msoShapeIsoscelesTriangle = 7
+        msoShapeRightTriangle = 8
+        msoShapeOval = 9
+    End Enum
+    Public Enum MsoThemeColorSchemeIndex
+        msoThemeDark1 = 1
+        msoThemeLight1 = 2
+        msoThemeDark2 = 3
+        msoThemeLight2 = 4
+        msoThemeAccent1 = 5
+        msoThemeAccent2 = 6
+        msoThemeAccent3 = 7
+        msoThemeAccent4 = 8
+        msoThemeAccent5 = 9
+        msoThemeAccent6 = 10
+        msoThemeHyperlink = 11
+        msoThemeFollowedHyperlink = 12
+    End Enum
+    Public Enum MsoTextOrientation
+        msoTextOrientationHorizontal = 1
+        msoTextOrientationUpward = 2
+        msoTextOrientationDownward = 3
+        msoTextOrientationVerticalFarEast = 4
+        msoTextOrientationVertical = 5
+        msoTextOrientationHorizontalRotatedFarEast = 6
+    End Enum
+    Public Enum MsoPresetTextEffect
+        msoTextEffect1 = 0
+        msoTextEffect2 = 1
+        msoTextEffect3 = 2
     End Enum
 End Namespace

@@ -135,6 +135,12 @@ Namespace Microsoft.Office.Interop.Word
                 Story.Props(i)("SpellingError") = True
             Next
         End Sub
+
+        Public ReadOnly Property Hyperlinks As Hyperlinks
+            Get
+                Return New Hyperlinks(Me)
+            End Get
+        End Property
     End Class
 
     ' A field: its result is the span of characters carrying its FieldData ("F").
@@ -331,17 +337,18 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        ' Moves through the records: first, last, next, previous, or a record number.
+        ' Moves through the records: first, last, next, previous (over the included records), or a
+        ' record number.
         Public Property ActiveRecord As WdMailMergeActiveRecord
             Get
                 Return current
             End Get
             Set(value As WdMailMergeActiveRecord)
                 Select Case value
-                    Case WdMailMergeActiveRecord.wdFirstRecord : current = 1
-                    Case WdMailMergeActiveRecord.wdLastRecord : current = records.Count
-                    Case WdMailMergeActiveRecord.wdNextRecord : current = Math.Min(current + 1, records.Count)
-                    Case WdMailMergeActiveRecord.wdPreviousRecord : current = Math.Max(current - 1, 1)
+                    Case WdMailMergeActiveRecord.wdFirstRecord : current = Math.Max(1, NextIncluded(0, 1))
+                    Case WdMailMergeActiveRecord.wdLastRecord : current = Math.Min(records.Count, NextIncluded(records.Count + 1, -1))
+                    Case WdMailMergeActiveRecord.wdNextRecord : current = NextIncluded(current, 1)
+                    Case WdMailMergeActiveRecord.wdPreviousRecord : current = NextIncluded(current, -1)
                     Case Else : If value > 0 Then current = Math.Min(CInt(value), records.Count)
                 End Select
                 doc.RefreshMergeFields()
@@ -362,6 +369,28 @@ Namespace Microsoft.Office.Interop.Word
         Friend Function Value(fieldName As String) As String
             If current < 1 OrElse current > records.Count OrElse Not records(current - 1).ContainsKey(fieldName) Then Return ""
             Return records(current - 1)(fieldName)
+        End Function
+
+        Private ReadOnly excluded As New HashSet(Of Integer)
+
+        ' Whether the active record takes part in the merge; an excluded one is skipped.
+        Public Property Included As Boolean
+            Get
+                Return Not excluded.Contains(current)
+            End Get
+            Set(value As Boolean)
+                If value Then excluded.Remove(current) Else excluded.Add(current)
+            End Set
+        End Property
+
+        ' The nearest included record after "from" in direction (1 or -1), else "from".
+        Private Function NextIncluded(from As Integer, direction As Integer) As Integer
+            Dim i = from + direction
+            While i >= 1 AndAlso i <= records.Count
+                If Not excluded.Contains(i) Then Return i
+                i += direction
+            End While
+            Return from
         End Function
     End Class
 
@@ -535,6 +564,15 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Address As String = ""
         Public Property SubAddress As String = ""
         Public Property TextToDisplay As String = ""
+        Friend Story As Story
+
+        ' A text hyperlink's characters: those carrying it ("HL").
+        Public ReadOnly Property Range As Range
+            Get
+                Dim span = Story.SpanOf("HL", Me)
+                Return New Range(Story, span(0), span(1))
+            End Get
+        End Property
     End Class
 
     Public Class InlineShapes
@@ -584,6 +622,99 @@ Namespace Microsoft.Office.Interop.Word
                 Return New FillFormat(store, "Fill.")
             End Get
         End Property
+
+        Public Property AutoShapeType As Integer = Microsoft.Office.Core.MsoAutoShapeType.msoShapeRectangle
+        Public Property Rotation As Single
+        Public Property RelativeHorizontalPosition As WdRelativeHorizontalPosition = WdRelativeHorizontalPosition.wdRelativeHorizontalPositionColumn
+        ' A position relative to RelativeHorizontalPosition, in percent; none by default.
+        Public Property LeftRelative As Single = -999999
+        Friend AnchorRange As Range
+        Public ReadOnly Property Anchor As Range
+            Get
+                Return AnchorRange
+            End Get
+        End Property
+        Public Property Hyperlink As Hyperlink
+        Public ReadOnly Property TextEffect As New TextEffectFormat
+        Private frameStory As Story
+
+        ' The shape's own text (a text box's, or a drawing's added text).
+        Public ReadOnly Property TextFrame As TextFrame
+            Get
+                If frameStory Is Nothing Then frameStory = New Story(If(Anchor Is Nothing, Nothing, Anchor.Story.Doc), WdStoryType.wdTextFrameStory, True)
+                Return New TextFrame(frameStory)
+            End Get
+        End Property
+    End Class
+
+    Public Class TextFrame
+        Private ReadOnly story As Story
+        Friend Sub New(story As Story)
+            Me.story = story
+        End Sub
+        Public ReadOnly Property TextRange As Range
+            Get
+                Return New Range(story, 0, story.Length)
+            End Get
+        End Property
+        Public ReadOnly Property HasText As Integer
+            Get
+                Return If(story.Slice(0, story.Length).Trim(vbCr) <> "", -1, 0)
+            End Get
+        End Property
+    End Class
+
+    ' WordArt's text and font (a watermark is WordArt in the header).
+    <Serializable>
+    Public Class TextEffectFormat
+        Public Property Text As String = ""
+        Public Property FontName As String = ""
+        Public Property FontSize As Single
+        Public Property FontBold As Integer
+        Public Property FontItalic As Integer
+    End Class
+
+    Public Class Hyperlinks
+        Implements IEnumerable
+        Private ReadOnly range As Range
+        Private ReadOnly items As List(Of Object)
+        Friend Sub New(range As Range)
+            Me.range = range
+            items = range.Story.ValuesOf("HL", range.Start, range.End)
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Hyperlink
+            Get
+                Return items(Index - 1)
+            End Get
+        End Property
+        ' On a range, its characters become the link (showing TextToDisplay when given); on a
+        ' picture or shape, the object links.
+        Public Function Add(Anchor As Object, Optional Address As Object = Nothing, Optional SubAddress As Object = Nothing, Optional ScreenTip As Object = Nothing,
+                            Optional TextToDisplay As Object = Nothing, Optional Target As Object = Nothing) As Hyperlink
+            Dim link As New Hyperlink With {.Address = If(Address Is Nothing, "", CStr(Address)), .SubAddress = If(SubAddress Is Nothing, "", CStr(SubAddress))}
+            If TypeOf Anchor Is InlineShape Then
+                DirectCast(Anchor, InlineShape).Hyperlink = link
+            ElseIf TypeOf Anchor Is Shape Then
+                DirectCast(Anchor, Shape).Hyperlink = link
+            Else
+                Dim where = DirectCast(Anchor, Range)
+                If TextToDisplay IsNot Nothing Then where.Text = CStr(TextToDisplay)
+                link.Story = where.Story
+                link.TextToDisplay = where.Text
+                For i = where.Start To where.End - 1
+                    where.Story.Props(i)("HL") = link
+                Next
+            End If
+            Return link
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
     End Class
 
     <Serializable>
@@ -602,12 +733,45 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
         Public Function AddShape(Type As Integer, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
-            Dim s As New Shape With {.Type = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Shape " & (items.Count + 1)}
+            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoAutoShape, .AutoShapeType = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Shape " & (items.Count + 1), .AnchorRange = Anchor}
             items.Add(s)
             Return s
         End Function
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
+        End Function
+
+        Private Function Added(type As Microsoft.Office.Core.MsoShapeType, left As Object, top As Object, width As Object, height As Object, anchor As Object) As Shape
+            Dim s As New Shape With {.Type = type, .Name = "Shape " & (items.Count + 1), .AnchorRange = anchor}
+            If left IsNot Nothing Then s.Left = CSng(left)
+            If top IsNot Nothing Then s.Top = CSng(top)
+            If width IsNot Nothing Then s.Width = CSng(width)
+            If height IsNot Nothing Then s.Height = CSng(height)
+            items.Add(s)
+            Return s
+        End Function
+
+        Public Function AddPicture(FileName As String, Optional LinkToFile As Object = Nothing, Optional SaveWithDocument As Object = Nothing, Optional Left As Object = Nothing,
+                                   Optional Top As Object = Nothing, Optional Width As Object = Nothing, Optional Height As Object = Nothing, Optional Anchor As Object = Nothing) As Shape
+            Dim s = Added(Microsoft.Office.Core.MsoShapeType.msoPicture, Left, Top, Width, Height, Anchor)
+            s.AlternativeText = IO.Path.GetFileName(Document.LocalPath(FileName))
+            Return s
+        End Function
+
+        Public Function AddTextbox(Orientation As Microsoft.Office.Core.MsoTextOrientation, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
+            Return Added(Microsoft.Office.Core.MsoShapeType.msoTextBox, Left, Top, Width, Height, Anchor)
+        End Function
+
+        Public Function AddTextEffect(PresetTextEffect As Microsoft.Office.Core.MsoPresetTextEffect, Text As String, FontName As String, FontSize As Single,
+                                      FontBold As Microsoft.Office.Core.MsoTriState, FontItalic As Microsoft.Office.Core.MsoTriState, Left As Single, Top As Single,
+                                      Optional Anchor As Object = Nothing) As Shape
+            Dim s = Added(Microsoft.Office.Core.MsoShapeType.msoTextEffect, Left, Top, Nothing, Nothing, Anchor)
+            s.TextEffect.Text = Text
+            s.TextEffect.FontName = FontName
+            s.TextEffect.FontSize = FontSize
+            s.TextEffect.FontBold = FontBold
+            s.TextEffect.FontItalic = FontItalic
+            Return s
         End Function
     End Class
 

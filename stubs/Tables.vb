@@ -24,6 +24,9 @@ Namespace Microsoft.Office.Interop.Word
             If Not ColumnState.ContainsKey(column) Then ColumnState(column) = New PlainStore
             Return ColumnState(column)
         End Function
+
+        Public PreferredWidthType As WdPreferredWidthType = WdPreferredWidthType.wdPreferredWidthAuto
+        Public PreferredWidth As Single
     End Class
 
     Partial Public Class Range
@@ -216,6 +219,24 @@ Namespace Microsoft.Office.Interop.Word
             End Get
             Set(value As Boolean)
                 Data.ApplyStyleColumnBands = value
+            End Set
+        End Property
+
+        Public Property PreferredWidthType As WdPreferredWidthType
+            Get
+                Return Data.PreferredWidthType
+            End Get
+            Set(value As WdPreferredWidthType)
+                Data.PreferredWidthType = value
+            End Set
+        End Property
+
+        Public Property PreferredWidth As Single
+            Get
+                Return Data.PreferredWidth
+            End Get
+            Set(value As Single)
+                Data.PreferredWidth = value
             End Set
         End Property
     End Class
