@@ -132,6 +132,7 @@ Public Module basMain
                     Console.WriteLine("ファイルがありません: " & task.BeforePara1)
                     Return
                 End If
+                Directory.CreateDirectory(Path.GetDirectoryName(LocalPath(task.BeforePara2)))
                 File.Copy(LocalPath(task.BeforePara1), LocalPath(task.BeforePara2), True)
                 If task.BeforeQuestion = 102 Then
                     Dim questionDocument As Word.Document = If(MyApp.Documents.Count > 0, MyApp.ActiveDocument, Nothing)

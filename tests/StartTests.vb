@@ -68,4 +68,48 @@ Public Class StartTests
         Assert.Contains("設問1 ×", output.ToString())
         Assert.Equal(0, won)
     End Sub
+
+    ' Records, when the learner is asked to press Enter, whether a file is there.
+    Private Class WatchingReader
+        Inherits StringReader
+        Private ReadOnly watched As String
+        Public SeenWhileWaiting As Boolean
+        Public Sub New(watched As String)
+            MyBase.New(vbLf)
+            Me.watched = watched
+        End Sub
+        Public Overrides Function ReadLine() As String
+            SeenWhileWaiting = File.Exists(watched)
+            Return MyBase.ReadLine()
+        End Function
+    End Class
+
+    ' Exam 1 question 20: 101 copies 名簿.xlsx into the Documents folder, 107 removes it after.
+    <Fact>
+    Public Sub Data_file_is_copied_for_the_question_and_removed_after_grading()
+        File.WriteAllText(SourceDir & "名簿.xlsx", "records")
+        Dim copy = Path.Combine(GetFolderPath(CSIDL_MYDOCUMENTS), "名簿.xlsx")
+        Dim reader As New WatchingReader(copy)
+        Console.SetIn(reader)
+        Dim won, possible As Integer
+        RunQuestion(0, 19, won, possible)
+        Assert.True(reader.SeenWhileWaiting)
+        Assert.False(File.Exists(copy))
+    End Sub
+
+    ' Exam 4 question 18: 114 with "2" removes the theme file and every チラシ用.* in Documents.
+    <Fact>
+    Public Sub Clean_up_with_two_paths_removes_both_and_any_extension()
+        Dim theme = ShikenInfo(3, 17).QuestionInfo(1).AfterPara2.Replace("\"c, Path.DirectorySeparatorChar)
+        Directory.CreateDirectory(Path.GetDirectoryName(theme))
+        File.WriteAllText(theme, "theme")
+        Dim saved = {Path.Combine(GetFolderPath(CSIDL_MYDOCUMENTS), "チラシ用.docx"), Path.Combine(GetFolderPath(CSIDL_MYDOCUMENTS), "チラシ用.pdf")}
+        For Each f In saved
+            File.WriteAllText(f, "saved")
+        Next
+        Dim won, possible As Integer
+        RunQuestion(3, 17, won, possible)
+        Assert.False(File.Exists(theme))
+        Assert.False(saved.Any(Function(f) File.Exists(f)))
+    End Sub
 End Class
