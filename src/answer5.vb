@@ -251,16 +251,17 @@ Partial Module Answer5
 
         Dim i As Integer
         Dim iType As Integer
+        Dim sXml As String
 
         '図の行頭文字のリストに「ト音記号」の画像が使われていること
         For i = 1 To MyApp.ActiveDocument.Lists.Count
             iType = 0
+            sXml = ""
             iType = MyApp.ActiveDocument.Lists(i).Range.ListFormat.ListType
-            If iType = word.WdListType.wdListPictureBullet Then
-                If MyApp.ActiveDocument.Lists(i).Range.WordOpenXML.IndexOf("ト音記号") >= 0 Then
-                    Q1 = True
-                    Exit For
-                End If
+            sXml = MyApp.ActiveDocument.Lists(i).Range.WordOpenXML
+            If iType = word.WdListType.wdListPictureBullet And sXml.IndexOf("ト音記号") >= 0 Then
+                Q1 = True
+                Exit For
             End If
         Next
 
