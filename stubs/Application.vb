@@ -45,28 +45,21 @@ Namespace Microsoft.Office.Interop.Word
             Documents.Close(SaveChanges)
         End Sub
 
-        Private autoCorrectObject As AutoCorrect
-        Private templatesObject As Templates
-        Private windowsObject As Windows
-
-        Public ReadOnly Property AutoCorrect As AutoCorrect
+        ' The windows of the open documents, one a document.
+        Public ReadOnly Property Windows As Windows
             Get
-                If autoCorrectObject Is Nothing Then autoCorrectObject = New AutoCorrect
-                Return autoCorrectObject
+                Return New Windows(Documents)
             End Get
         End Property
+
+        Public ReadOnly Property AutoCorrect As New AutoCorrect
+
+        Private templatesObject As Templates
 
         Public ReadOnly Property Templates As Templates
             Get
                 If templatesObject Is Nothing Then templatesObject = New Templates
                 Return templatesObject
-            End Get
-        End Property
-
-        Public ReadOnly Property Windows As Windows
-            Get
-                If windowsObject Is Nothing Then windowsObject = New Windows(Me)
-                Return windowsObject
             End Get
         End Property
     End Class
@@ -167,15 +160,29 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public Function Panes(Index As Integer) As Pane
-            Return New Pane(Doc)
-        End Function
+        ' One pane, or two while the window is split.
+        Public ReadOnly Property Panes As Panes
+            Get
+                Return New Panes(Me)
+            End Get
+        End Property
 
         Public ReadOnly Property ActivePane As Pane
             Get
                 Return New Pane(Doc)
             End Get
         End Property
+
+        Public Property WindowState As WdWindowState = WdWindowState.wdWindowStateMaximize
+        Public Property Left As Integer
+        Public Property Top As Integer
+        Public Property Width As Integer
+        Public Property Height As Integer
+        Public Property Split As Boolean
+
+        ' Side by side with another document's window (Windows.CompareSideBySideWith).
+        <NonSerialized> Friend SideBySide As Boolean
+        <NonSerialized> Friend SyncScrolling As Boolean
     End Class
 
     <Serializable>
@@ -187,6 +194,14 @@ Namespace Microsoft.Office.Interop.Word
         Public Property RevisionsMode As WdRevisionsMode = WdRevisionsMode.wdBalloonRevisions
         Public Property ShowFieldCodes As Boolean
         Public Property Zoom As New Zoom
+        Private ReadOnly reviewerShown As New Dictionary(Of String, Boolean)
+
+        ' The reviewers by name (a comment's author); each is shown until hidden.
+        Public ReadOnly Property Reviewers As Reviewers
+            Get
+                Return New Reviewers(reviewerShown)
+            End Get
+        End Property
     End Class
 
     <Serializable>
@@ -281,9 +296,167 @@ Namespace Microsoft.Office.Interop.Word
         End Property
     End Class
 
+    Public Class Panes
+        Implements IEnumerable
+        Private ReadOnly window As Window
+        Friend Sub New(window As Window)
+            Me.window = window
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return If(window.Split, 2, 1)
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Pane
+            Get
+                If Index < 1 OrElse Index > Count Then Throw New COMException("The requested member of the collection does not exist.")
+                Return New Pane(window.Doc)
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Windows
+        Implements IEnumerable
+        Private ReadOnly items As New List(Of Window)
+        Friend Sub New(documents As Documents)
+            For Each doc As Document In documents
+                items.Add(doc.ActiveWindow)
+            Next
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        ' By number, or by the caption or the document's name.
+        Default Public ReadOnly Property Item(Index As Object) As Window
+            Get
+                If TypeOf Index Is String Then Return items.First(Function(w) w.Caption = CStr(Index) OrElse w.Doc.Name = CStr(Index))
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+
+        ' Shows the active document's window and the document's side by side, scrolling together.
+        Public Function CompareSideBySideWith(Document As Object) As Boolean
+            Dim other = DirectCast(Document, Document)
+            Dim active = other.App.ActiveDocument
+            If active Is other Then Throw New COMException("A document cannot be compared with itself.")
+            For Each w In {active.ActiveWindow, other.ActiveWindow}
+                w.SideBySide = True
+                w.SyncScrolling = True
+            Next
+            Return True
+        End Function
+
+        Public Sub BreakSideBySide()
+            For Each w In items
+                w.SideBySide = False
+                w.SyncScrolling = False
+            Next
+        End Sub
+
+        ' Scrolling together exists only while two windows are side by side.
+        Public Property SyncScrollingSideBySide As Boolean
+            Get
+                Return items.Where(Function(w) w.SideBySide AndAlso w.SyncScrolling).Count() >= 2
+            End Get
+            Set(value As Boolean)
+                For Each w In items.Where(Function(x) x.SideBySide)
+                    w.SyncScrolling = value
+                Next
+            End Set
+        End Property
+    End Class
+
+    Public Class Reviewers
+        Implements IEnumerable
+        Private ReadOnly shown As Dictionary(Of String, Boolean)
+        Friend Sub New(shown As Dictionary(Of String, Boolean))
+            Me.shown = shown
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return shown.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As Reviewer
+            Get
+                If TypeOf Index Is String Then
+                    If Not shown.ContainsKey(CStr(Index)) Then shown(CStr(Index)) = True
+                    Return New Reviewer(shown, CStr(Index))
+                End If
+                Return New Reviewer(shown, shown.Keys.ElementAt(CInt(Index) - 1))
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return shown.Keys.Select(Function(k) New Reviewer(shown, k)).ToList().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Reviewer
+        Private ReadOnly shown As Dictionary(Of String, Boolean)
+        Private ReadOnly name As String
+        Friend Sub New(shown As Dictionary(Of String, Boolean), name As String)
+            Me.shown = shown
+            Me.name = name
+        End Sub
+        Public Property Visible As Boolean
+            Get
+                Return shown(name)
+            End Get
+            Set(value As Boolean)
+                shown(name) = value
+            End Set
+        End Property
+    End Class
+
+    ' AutoCorrect: the words that "other corrections" leave alone.
     Public Class AutoCorrect
+        Public ReadOnly Property OtherCorrectionsExceptions As New OtherCorrectionsExceptions
         Public Property ReplaceText As Boolean = True
         Public ReadOnly Property Entries As New AutoCorrectEntries
+    End Class
+
+    Public Class OtherCorrectionsExceptions
+        Implements IEnumerable
+        Private ReadOnly items As New List(Of OtherCorrectionsException)
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As OtherCorrectionsException
+            Get
+                If TypeOf Index Is String Then Return items.First(Function(e) e.Name = CStr(Index))
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        Public Function Add(Name As String) As OtherCorrectionsException
+            Dim e As New OtherCorrectionsException(items, Name)
+            items.Add(e)
+            Return e
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.ToList().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class OtherCorrectionsException
+        Private ReadOnly owner As List(Of OtherCorrectionsException)
+        Public ReadOnly Property Name As String
+        Friend Sub New(owner As List(Of OtherCorrectionsException), name As String)
+            Me.owner = owner
+            Me.Name = name
+        End Sub
+        Public Sub Delete()
+            owner.Remove(Me)
+        End Sub
     End Class
 
     Public Class AutoCorrectEntries
@@ -353,21 +526,6 @@ Namespace Microsoft.Office.Interop.Word
         End Function
     End Class
 
-    <Serializable>
-    Public Class Template
-        Public ReadOnly Property FullName As String
-        Public ReadOnly Property BuildingBlockEntries As New BuildingBlockEntries
-        Friend Sub New(fullName As String)
-            Me.FullName = fullName
-        End Sub
-        Public ReadOnly Property Name As String
-            Get
-                Return IO.Path.GetFileName(Document.LocalPath(FullName))
-            End Get
-        End Property
-    End Class
-
-    <Serializable>
     Public Class BuildingBlockEntries
         Implements IEnumerable
         Private ReadOnly items As New List(Of BuildingBlock)
@@ -393,63 +551,17 @@ Namespace Microsoft.Office.Interop.Word
         End Function
     End Class
 
-    <Serializable>
     Public Class BuildingBlock
         Public Property Name As String
         Public Property Value As String
         Public Property Type As BuildingBlockType
     End Class
 
-    <Serializable>
     Public Class BuildingBlockType
         Public ReadOnly Property Index As Integer
         Friend Sub New(index As Integer)
             Me.Index = index
         End Sub
-    End Class
-
-    ' The windows of the open documents; side by side is a mode of them all.
-    Public Class Windows
-        Implements IEnumerable
-        Private ReadOnly app As Application
-        Private sideBySide As Boolean
-        Private syncScrolling As Boolean
-        Friend Sub New(app As Application)
-            Me.app = app
-        End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return app.Documents.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(Index As Object) As Window
-            Get
-                Return app.Documents(Index).ActiveWindow
-            End Get
-        End Property
-        ' Shows the active document's window and the document's side by side, scrolling together.
-        Public Function CompareSideBySideWith(Document As Object) As Boolean
-            If app.Documents.Count < 2 Then Throw New COMException("Side by side needs two open documents.")
-            sideBySide = True
-            syncScrolling = True
-            Return True
-        End Function
-        Public Sub BreakSideBySide()
-            sideBySide = False
-            syncScrolling = False
-        End Sub
-        ' Scrolling together exists only while windows are side by side.
-        Public Property SyncScrollingSideBySide As Boolean
-            Get
-                Return sideBySide AndAlso syncScrolling
-            End Get
-            Set(value As Boolean)
-                syncScrolling = value
-            End Set
-        End Property
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
-        End Function
     End Class
 
 End Namespace

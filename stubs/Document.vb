@@ -197,13 +197,25 @@ Namespace Microsoft.Office.Interop.Word
             Return sections(sections.Count)
         End Function
 
-        ' The write password (kept, as Word keeps it, with the saved file), the file format, the
-        ' template and the document theme.
+        Private attachedTemplatePath As String = "Normal.dotm"
+
+        ' The template the document is based on; set by its name or path, or by a Template.
+        Public Property AttachedTemplate As Object
+            Get
+                Return New Template(attachedTemplatePath)
+            End Get
+            Set(value As Object)
+                attachedTemplatePath = If(TypeOf value Is Template, DirectCast(value, Template).FullName, CStr(value))
+            End Set
+        End Property
+
+        Public ReadOnly Property DocumentTheme As New Microsoft.Office.Core.OfficeTheme
+
+        ' The write password (kept, as Word keeps it, with the saved file), the file format and
+        ' the footnotes' number style.
         Friend WritePasswordValue As String = ""
         Friend SaveFormatValue As Integer = WdSaveFormat.wdFormatXMLDocument
-        Friend AttachedTemplateName As String = "Normal.dotm"
         Friend FootnoteNumberStyle As WdNoteNumberStyle = WdNoteNumberStyle.wdNoteNumberStyleArabic
-        Private theme As Microsoft.Office.Core.OfficeTheme
 
         Public ReadOnly Property WriteReserved As Boolean
             Get
@@ -217,26 +229,9 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        ' A template given by name or path; it reads back as a Template of that name.
-        Public Property AttachedTemplate As Object
-            Get
-                Return New Template(AttachedTemplateName)
-            End Get
-            Set(value As Object)
-                AttachedTemplateName = If(TypeOf value Is Template, DirectCast(value, Template).FullName, CStr(value))
-            End Set
-        End Property
-
-        Public ReadOnly Property DocumentTheme As Microsoft.Office.Core.OfficeTheme
-            Get
-                If theme Is Nothing Then theme = New Microsoft.Office.Core.OfficeTheme
-                Return theme
-            End Get
-        End Property
-
         Public ReadOnly Property Hyperlinks As Hyperlinks
             Get
-                Return New Hyperlinks(MainStory)
+                Return Content.Hyperlinks
             End Get
         End Property
 
@@ -553,6 +548,10 @@ Namespace Microsoft.Office.Interop.Word
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Enumerable.Range(1, sideCount).Select(Function(i) Item(i)).GetEnumerator()
         End Function
+
+        Public Property Shadow As Boolean
+        ' Page borders: measured from the page's edge (Word's default) or from the text.
+        Public Property DistanceFrom As WdBorderDistanceFrom = WdBorderDistanceFrom.wdBorderDistanceFromPageEdge
     End Class
 
     ' A border is visible once it has a line or an art style.
@@ -576,6 +575,91 @@ Namespace Microsoft.Office.Interop.Word
                 End If
             End Set
         End Property
+    End Class
+
+    Public Class Template
+        Public ReadOnly Property FullName As String
+        Friend Sub New(fullName As String)
+            Me.FullName = fullName
+        End Sub
+        Public ReadOnly Property Name As String
+            Get
+                Return IO.Path.GetFileName(Document.LocalPath(FullName))
+            End Get
+        End Property
+        Public ReadOnly Property BuildingBlockEntries As New BuildingBlockEntries
+    End Class
+
+End Namespace
+
+Namespace Microsoft.Office.Core
+
+    ' A document's theme; its colors start as those of Word's default theme (Office).
+    <Serializable>
+    Public Class OfficeTheme
+        Public ReadOnly Property ThemeColorScheme As New ThemeColorScheme
+        Public ReadOnly Property ThemeFontScheme As New ThemeFontScheme
+
+        ' The theme part of the document's Open XML: the names of its color and font schemes.
+        Friend Function OpenXml() As String
+            Return "<pkg:part pkg:name=""/word/theme/theme1.xml""><a:theme><a:themeElements><a:clrScheme name=""" & Security.SecurityElement.Escape(ThemeColorScheme.Name) &
+                """/><a:fontScheme name=""" & Security.SecurityElement.Escape(ThemeFontScheme.Name) & """/></a:themeElements></a:theme></pkg:part>"
+        End Function
+
+        ' The name attribute of the theme file's first element of that tag.
+        Friend Shared Function SchemeName(fileName As String, tag As String) As String
+            Dim content = IO.File.ReadAllText(Microsoft.Office.Interop.Word.Document.LocalPath(fileName))
+            Dim m = System.Text.RegularExpressions.Regex.Match(content, "<" & tag & "\s[^>]*?\bname=""([^""]*)""")
+            If Not m.Success Then Throw New System.Runtime.InteropServices.COMException("Not a theme file: " & fileName)
+            Return m.Groups(1).Value
+        End Function
+    End Class
+
+    <Serializable>
+    Public Class ThemeColorScheme
+        Private Shared ReadOnly OfficeColors As Integer() = {&H0, &HFFFFFF, &H7D491F, &HE1ECEE, &HBD814F, &H4D50C0, &H59BB9B, &HA26480, &HC6AC4B, &H4696F7, &HFF0000, &H800080}
+        Private ReadOnly values As New Dictionary(Of Integer, Integer)
+        Public ReadOnly Property Count As Integer
+            Get
+                Return OfficeColors.Length
+            End Get
+        End Property
+        Public Function Colors(Index As MsoThemeColorSchemeIndex) As ThemeColor
+            If Not values.ContainsKey(Index) Then values(Index) = OfficeColors(Index - 1)
+            Return New ThemeColor(values, Index)
+        End Function
+
+        ' Loading a theme colors file (Theme Colors\*.xml) takes its scheme's name.
+        Friend Name As String = "Office"
+        Public Sub Load(FileName As String)
+            Name = OfficeTheme.SchemeName(FileName, "a:clrScheme")
+        End Sub
+    End Class
+
+    Public Class ThemeColor
+        Private ReadOnly values As Dictionary(Of Integer, Integer)
+        Public ReadOnly Property ThemeColorSchemeIndex As MsoThemeColorSchemeIndex
+        Friend Sub New(values As Dictionary(Of Integer, Integer), index As MsoThemeColorSchemeIndex)
+            Me.values = values
+            ThemeColorSchemeIndex = index
+        End Sub
+        Public Property RGB As Integer
+            Get
+                Return values(ThemeColorSchemeIndex)
+            End Get
+            Set(value As Integer)
+                values(ThemeColorSchemeIndex) = value
+            End Set
+        End Property
+    End Class
+
+    ' The theme's fonts; loading a theme fonts file (Theme Fonts\*.xml) takes its scheme's name.
+    <Serializable>
+    Public Class ThemeFontScheme
+        Friend Name As String = "Office"
+        Public Sub Load(FileName As String)
+            Name = OfficeTheme.SchemeName(FileName, "a:fontScheme")
+        End Sub
     End Class
 
 End Namespace

@@ -135,6 +135,12 @@ Namespace Microsoft.Office.Interop.Word
                 Story.Props(i)("SpellingError") = True
             Next
         End Sub
+
+        Public ReadOnly Property Hyperlinks As Hyperlinks
+            Get
+                Return New Hyperlinks(Me)
+            End Get
+        End Property
     End Class
 
     ' A field: its result is the span of characters carrying its FieldData ("F").
@@ -143,7 +149,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Code As String
         Public Type As WdFieldType
         Public MergeName As String
-        Public Link As Hyperlink
     End Class
 
     Public Class Fields
@@ -332,17 +337,18 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        ' Moves through the records: first, last, next, previous, or a record number.
+        ' Moves through the records: first, last, next, previous (over the included records), or a
+        ' record number.
         Public Property ActiveRecord As WdMailMergeActiveRecord
             Get
                 Return current
             End Get
             Set(value As WdMailMergeActiveRecord)
                 Select Case value
-                    Case WdMailMergeActiveRecord.wdFirstRecord : current = 1
-                    Case WdMailMergeActiveRecord.wdLastRecord : current = records.Count
-                    Case WdMailMergeActiveRecord.wdNextRecord : current = Math.Min(current + 1, records.Count)
-                    Case WdMailMergeActiveRecord.wdPreviousRecord : current = Math.Max(current - 1, 1)
+                    Case WdMailMergeActiveRecord.wdFirstRecord : current = Math.Max(1, NextIncluded(0, 1))
+                    Case WdMailMergeActiveRecord.wdLastRecord : current = Math.Min(records.Count, NextIncluded(records.Count + 1, -1))
+                    Case WdMailMergeActiveRecord.wdNextRecord : current = NextIncluded(current, 1)
+                    Case WdMailMergeActiveRecord.wdPreviousRecord : current = NextIncluded(current, -1)
                     Case Else : If value > 0 Then current = Math.Min(CInt(value), records.Count)
                 End Select
                 doc.RefreshMergeFields()
@@ -363,6 +369,28 @@ Namespace Microsoft.Office.Interop.Word
         Friend Function Value(fieldName As String) As String
             If current < 1 OrElse current > records.Count OrElse Not records(current - 1).ContainsKey(fieldName) Then Return ""
             Return records(current - 1)(fieldName)
+        End Function
+
+        Private ReadOnly excluded As New HashSet(Of Integer)
+
+        ' Whether the active record takes part in the merge; an excluded one is skipped.
+        Public Property Included As Boolean
+            Get
+                Return Not excluded.Contains(current)
+            End Get
+            Set(value As Boolean)
+                If value Then excluded.Remove(current) Else excluded.Add(current)
+            End Set
+        End Property
+
+        ' The nearest included record after "from" in direction (1 or -1), else "from".
+        Private Function NextIncluded(from As Integer, direction As Integer) As Integer
+            Dim i = from + direction
+            While i >= 1 AndAlso i <= records.Count
+                If Not excluded.Contains(i) Then Return i
+                i += direction
+            End While
+            Return from
         End Function
     End Class
 
@@ -536,12 +564,12 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Address As String = ""
         Public Property SubAddress As String = ""
         Public Property TextToDisplay As String = ""
-        ' A hyperlink in the text is a HYPERLINK field; its range is the field's result.
         Friend Story As Story
-        Friend Data As FieldData
+
+        ' A text hyperlink's characters: those carrying it ("HL").
         Public ReadOnly Property Range As Range
             Get
-                Dim span = Story.SpanOf("F", Data)
+                Dim span = Story.SpanOf("HL", Me)
                 Return New Range(Story, span(0), span(1))
             End Get
         End Property
@@ -594,38 +622,102 @@ Namespace Microsoft.Office.Interop.Word
                 Return New FillFormat(store, "Fill.")
             End Get
         End Property
+
         Public Property AutoShapeType As Integer = Microsoft.Office.Core.MsoAutoShapeType.msoShapeRectangle
+        Public Property Rotation As Single
         Public Property RelativeHorizontalPosition As WdRelativeHorizontalPosition = WdRelativeHorizontalPosition.wdRelativeHorizontalPositionColumn
+        ' A position relative to RelativeHorizontalPosition, in percent; none by default.
+        Public Property LeftRelative As Single = -999999
+        Friend AnchorRange As Range
+        Public ReadOnly Property Anchor As Range
+            Get
+                Return AnchorRange
+            End Get
+        End Property
+        Public Property Hyperlink As Hyperlink
+        Public ReadOnly Property TextEffect As New TextEffectFormat
+        Private frameStory As Story
+
+        ' The shape's own text (a text box's, or a drawing's added text).
+        Public ReadOnly Property TextFrame As TextFrame
+            Get
+                If frameStory Is Nothing Then frameStory = New Story(If(Anchor Is Nothing, Nothing, Anchor.Story.Doc), WdStoryType.wdTextFrameStory, True)
+                Return New TextFrame(frameStory)
+            End Get
+        End Property
         Public ReadOnly Property ThreeD As New ThreeDFormat
         Public ReadOnly Property WrapFormat As New WrapFormat
         Public ReadOnly Property SoftEdge As New SoftEdgeFormat
-        Public ReadOnly Property TextEffect As New TextEffectFormat
-        Friend AnchorStory As Story
-        Friend AnchorStart As Integer
-        Private textStory As Story
+    End Class
 
-        ' The shape stands at the paragraph of the anchor range; Anchor is that paragraph.
-        Friend Sub SetAnchor(anchor As Object)
-            If TypeOf anchor IsNot Range Then Return
-            Dim r = DirectCast(anchor, Range)
-            AnchorStory = r.Story
-            AnchorStart = r.Paragraphs(1).Range.Start
+    Public Class TextFrame
+        Private ReadOnly story As Story
+        Friend Sub New(story As Story)
+            Me.story = story
         End Sub
-
-        Public ReadOnly Property Anchor As Range
+        Public ReadOnly Property TextRange As Range
             Get
-                If AnchorStory Is Nothing Then Return Nothing
-                Return AnchorStory.Doc.Range(AnchorStart, AnchorStart).Paragraphs(1).Range
+                Return New Range(story, 0, story.Length)
             End Get
         End Property
-
-        ' A text box's text is a story of its own.
-        Public ReadOnly Property TextFrame As TextFrame
+        Public ReadOnly Property HasText As Integer
             Get
-                If textStory Is Nothing Then textStory = New Story(If(AnchorStory Is Nothing, Nothing, AnchorStory.Doc), WdStoryType.wdTextFrameStory, True)
-                Return New TextFrame(textStory)
+                Return If(story.Slice(0, story.Length).Trim(vbCr) <> "", -1, 0)
             End Get
         End Property
+    End Class
+
+    ' WordArt's text and font (a watermark is WordArt in the header).
+    <Serializable>
+    Public Class TextEffectFormat
+        Public Property Text As String = ""
+        Public Property FontName As String = ""
+        Public Property FontSize As Single
+        Public Property FontBold As Integer
+        Public Property FontItalic As Integer
+    End Class
+
+    Public Class Hyperlinks
+        Implements IEnumerable
+        Private ReadOnly range As Range
+        Private ReadOnly items As List(Of Object)
+        Friend Sub New(range As Range)
+            Me.range = range
+            items = range.Story.ValuesOf("HL", range.Start, range.End)
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Hyperlink
+            Get
+                Return items(Index - 1)
+            End Get
+        End Property
+        ' On a range, its characters become the link (showing TextToDisplay when given); on a
+        ' picture or shape, the object links.
+        Public Function Add(Anchor As Object, Optional Address As Object = Nothing, Optional SubAddress As Object = Nothing, Optional ScreenTip As Object = Nothing,
+                            Optional TextToDisplay As Object = Nothing, Optional Target As Object = Nothing) As Hyperlink
+            Dim link As New Hyperlink With {.Address = If(Address Is Nothing, "", CStr(Address)), .SubAddress = If(SubAddress Is Nothing, "", CStr(SubAddress))}
+            If TypeOf Anchor Is InlineShape Then
+                DirectCast(Anchor, InlineShape).Hyperlink = link
+            ElseIf TypeOf Anchor Is Shape Then
+                DirectCast(Anchor, Shape).Hyperlink = link
+            Else
+                Dim where = DirectCast(Anchor, Range)
+                If TextToDisplay IsNot Nothing Then where.Text = CStr(TextToDisplay)
+                link.Story = where.Story
+                link.TextToDisplay = where.Text
+                For i = where.Start To where.End - 1
+                    where.Story.Props(i)("HL") = link
+                Next
+            End If
+            Return link
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
     End Class
 
     <Serializable>
@@ -644,8 +736,7 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
         Public Function AddShape(Type As Integer, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
-            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoAutoShape, .AutoShapeType = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Shape " & (items.Count + 1)}
-            s.SetAnchor(Anchor)
+            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoAutoShape, .AutoShapeType = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Shape " & (items.Count + 1), .AnchorRange = Anchor}
             items.Add(s)
             Return s
         End Function
@@ -653,32 +744,36 @@ Namespace Microsoft.Office.Interop.Word
             Return items.GetEnumerator()
         End Function
 
-        Public Function AddTextbox(Orientation As Integer, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
-            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoTextBox, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Text Box " & (items.Count + 1)}
-            s.SetAnchor(Anchor)
+        Private Function Added(type As Microsoft.Office.Core.MsoShapeType, left As Object, top As Object, width As Object, height As Object, anchor As Object) As Shape
+            Dim s As New Shape With {.Type = type, .Name = "Shape " & (items.Count + 1), .AnchorRange = anchor}
+            If left IsNot Nothing Then s.Left = CSng(left)
+            If top IsNot Nothing Then s.Top = CSng(top)
+            If width IsNot Nothing Then s.Width = CSng(width)
+            If height IsNot Nothing Then s.Height = CSng(height)
             items.Add(s)
             Return s
         End Function
 
-        ' A floating picture; like Word 2010, its alternative text is the picture's file name.
         Public Function AddPicture(FileName As String, Optional LinkToFile As Object = Nothing, Optional SaveWithDocument As Object = Nothing, Optional Left As Object = Nothing,
                                    Optional Top As Object = Nothing, Optional Width As Object = Nothing, Optional Height As Object = Nothing, Optional Anchor As Object = Nothing) As Shape
-            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoPicture, .Name = "Picture " & (items.Count + 1), .AlternativeText = IO.Path.GetFileName(Document.LocalPath(FileName))}
-            If Left IsNot Nothing Then s.Left = CSng(Left)
-            If Top IsNot Nothing Then s.Top = CSng(Top)
-            If Width IsNot Nothing Then s.Width = CSng(Width)
-            If Height IsNot Nothing Then s.Height = CSng(Height)
-            s.SetAnchor(Anchor)
-            items.Add(s)
+            Dim s = Added(Microsoft.Office.Core.MsoShapeType.msoPicture, Left, Top, Width, Height, Anchor)
+            s.AlternativeText = IO.Path.GetFileName(Document.LocalPath(FileName))
             Return s
         End Function
 
-        Public Function AddTextEffect(PresetTextEffect As Integer, Text As String, FontName As String, FontSize As Single, FontBold As Integer, FontItalic As Integer,
-                                      Left As Single, Top As Single, Optional Anchor As Object = Nothing) As Shape
-            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoTextEffect, .Left = Left, .Top = Top, .Name = "WordArt " & (items.Count + 1)}
+        Public Function AddTextbox(Orientation As Microsoft.Office.Core.MsoTextOrientation, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
+            Return Added(Microsoft.Office.Core.MsoShapeType.msoTextBox, Left, Top, Width, Height, Anchor)
+        End Function
+
+        Public Function AddTextEffect(PresetTextEffect As Microsoft.Office.Core.MsoPresetTextEffect, Text As String, FontName As String, FontSize As Single,
+                                      FontBold As Microsoft.Office.Core.MsoTriState, FontItalic As Microsoft.Office.Core.MsoTriState, Left As Single, Top As Single,
+                                      Optional Anchor As Object = Nothing) As Shape
+            Dim s = Added(Microsoft.Office.Core.MsoShapeType.msoTextEffect, Left, Top, Nothing, Nothing, Anchor)
             s.TextEffect.Text = Text
-            s.SetAnchor(Anchor)
-            items.Add(s)
+            s.TextEffect.FontName = FontName
+            s.TextEffect.FontSize = FontSize
+            s.TextEffect.FontBold = FontBold
+            s.TextEffect.FontItalic = FontItalic
             Return s
         End Function
     End Class
@@ -1023,42 +1118,6 @@ Namespace Microsoft.Office.Interop.Word
         End Function
     End Class
 
-    Public Class Hyperlinks
-        Implements IEnumerable
-        Private ReadOnly story As Story
-        Private ReadOnly items As List(Of Hyperlink)
-        Friend Sub New(story As Story)
-            Me.story = story
-            items = story.ValuesOf("F", 0, story.Length).Cast(Of FieldData)().Where(Function(f) f.Link IsNot Nothing).Select(Function(f) f.Link).ToList()
-        End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return items.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(Index As Object) As Hyperlink
-            Get
-                Return items(CInt(Index) - 1)
-            End Get
-        End Property
-        ' A HYPERLINK field in place of the anchor, showing TextToDisplay (else the anchor's text).
-        Public Function Add(Anchor As Object, Optional Address As Object = Nothing, Optional SubAddress As Object = Nothing, Optional ScreenTip As Object = Nothing,
-                            Optional TextToDisplay As Object = Nothing, Optional Target As Object = Nothing) As Hyperlink
-            Dim r = DirectCast(Anchor, Range)
-            Dim link As New Hyperlink With {.Address = If(Address Is Nothing, "", CStr(Address)), .SubAddress = If(SubAddress Is Nothing, "", CStr(SubAddress))}
-            link.TextToDisplay = If(TextToDisplay Is Nothing, r.Text, CStr(TextToDisplay))
-            Dim code = " HYPERLINK " & If(link.Address <> "", """" & link.Address & """ ", "") & If(link.SubAddress <> "", "\l """ & link.SubAddress & """ ", "")
-            Dim data As New FieldData With {.Code = code, .Type = WdFieldType.wdFieldHyperlink, .Link = link}
-            link.Story = r.Story
-            link.Data = data
-            Fields.Show(r.Story, r.Start, r.End, link.TextToDisplay, data)
-            Return link
-        End Function
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return items.GetEnumerator()
-        End Function
-    End Class
-
     ' A footnote: its reference mark is a Chr(2) in the text carrying the note ("FN").
     <Serializable>
     Public Class Footnote
@@ -1121,18 +1180,6 @@ Namespace Microsoft.Office.Interop.Word
         End Function
     End Class
 
-    Public Class TextFrame
-        Private ReadOnly story As Story
-        Friend Sub New(story As Story)
-            Me.story = story
-        End Sub
-        Public ReadOnly Property TextRange As Range
-            Get
-                Return New Range(story, 0, story.Length)
-            End Get
-        End Property
-    End Class
-
     <Serializable>
     Public Class ThreeDFormat
         Public ReadOnly Property PresetCamera As Microsoft.Office.Core.MsoPresetCamera = Microsoft.Office.Core.MsoPresetCamera.msoCameraOrthographicFront
@@ -1149,50 +1196,6 @@ Namespace Microsoft.Office.Interop.Word
     <Serializable>
     Public Class SoftEdgeFormat
         Public Property Radius As Single
-    End Class
-
-    <Serializable>
-    Public Class TextEffectFormat
-        Public Property Text As String = ""
-    End Class
-
-End Namespace
-
-Namespace Microsoft.Office.Core
-
-    ' A document theme: its colors and fonts are loaded from theme files, whose scheme names
-    ' the document's theme part then carries.
-    <Serializable>
-    Public Class OfficeTheme
-        Public ReadOnly Property ThemeColorScheme As New ThemeColorScheme
-        Public ReadOnly Property ThemeFontScheme As New ThemeFontScheme
-        Friend Function OpenXml() As String
-            Return "<pkg:part pkg:name=""/word/theme/theme1.xml""><a:theme><a:themeElements><a:clrScheme name=""" & Security.SecurityElement.Escape(ThemeColorScheme.Name) &
-                """/><a:fontScheme name=""" & Security.SecurityElement.Escape(ThemeFontScheme.Name) & """/></a:themeElements></a:theme></pkg:part>"
-        End Function
-        ' The name attribute of the file's first element of that tag.
-        Friend Shared Function SchemeName(fileName As String, tag As String) As String
-            Dim content = IO.File.ReadAllText(Microsoft.Office.Interop.Word.Document.LocalPath(fileName))
-            Dim m = System.Text.RegularExpressions.Regex.Match(content, "<" & tag & "\s[^>]*?\bname=""([^""]*)""")
-            If Not m.Success Then Throw New System.Runtime.InteropServices.COMException("Not a theme file: " & fileName)
-            Return m.Groups(1).Value
-        End Function
-    End Class
-
-    <Serializable>
-    Public Class ThemeColorScheme
-        Friend Name As String = "Office"
-        Public Sub Load(FileName As String)
-            Name = OfficeTheme.SchemeName(FileName, "a:clrScheme")
-        End Sub
-    End Class
-
-    <Serializable>
-    Public Class ThemeFontScheme
-        Friend Name As String = "Office"
-        Public Sub Load(FileName As String)
-            Name = OfficeTheme.SchemeName(FileName, "a:fontScheme")
-        End Sub
     End Class
 
 End Namespace

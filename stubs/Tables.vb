@@ -24,6 +24,7 @@ Namespace Microsoft.Office.Interop.Word
             If Not ColumnState.ContainsKey(column) Then ColumnState(column) = New PlainStore
             Return ColumnState(column)
         End Function
+
         Public PreferredWidthType As WdPreferredWidthType = WdPreferredWidthType.wdPreferredWidthAuto
         Public PreferredWidth As Single
     End Class
