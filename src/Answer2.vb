@@ -33,6 +33,74 @@ Partial Module Answer2
 
     End Function
 
+    '01
+    Private Function CheckQ201() As Boolean
+
+        On Error Resume Next
+
+        ' The piano clip art is the only floating shape turned by 25 degrees.
+        Q1 = True
+        Dim i As Integer
+        Dim RotatedCount As Integer = 0
+        With MyApp.ActiveDocument
+            For i = 1 To .Shapes.Count
+                If ValueCheckWithError(.Shapes.Item(i).Rotation, 25.0, 0.5) = False Then Continue For
+                RotatedCount += 1
+            Next i
+        End With
+        If RotatedCount <> 1 Then Q1 = False
+
+        Q2 = True
+        Dim ParaIndex As Integer = 0
+        Dim TextToFind As String = "主な演奏曲目"
+
+        With MyApp.ActiveDocument
+            For i = 1 To .Paragraphs.Count
+                If .Paragraphs.Item(i).Range.Find.Execute(TextToFind, , , , , , True) = False Then Continue For
+                ParaIndex = i
+                Exit For
+            Next i
+            If ParaIndex = 0 Then Q2 = False
+
+            ' The list follows the heading: items 2 and 3 are demoted to level 2 and item 1 stays
+            ' at level 1; all three remain list items.
+            If .Paragraphs.Item(ParaIndex + 1).Range.ListFormat.ListLevelNumber <> 1 Then Q2 = False
+            If .Paragraphs.Item(ParaIndex + 2).Range.ListFormat.ListLevelNumber <> 2 Then Q2 = False
+            If .Paragraphs.Item(ParaIndex + 3).Range.ListFormat.ListLevelNumber <> 2 Then Q2 = False
+            For i = ParaIndex + 1 To ParaIndex + 3
+                If .Paragraphs.Item(i).Range.ListFormat.ListType = WdListType.wdListNoNumbering Then Q2 = False
+            Next i
+        End With
+
+    End Function
+
+    '02
+    Private Function CheckQ202() As Boolean
+
+        On Error Resume Next
+
+        Q1 = True
+        Dim i As Integer
+        Dim ShapeIndex As Integer = 0
+        With MyApp.ActiveDocument
+            ' The woman's photo is the first floating picture.
+            For i = 1 To .Shapes.Count
+                If .Shapes.Item(i).Type <> Microsoft.Office.Core.MsoShapeType.msoPicture Then Continue For
+                ShapeIndex = i
+                Exit For
+            Next i
+            If ShapeIndex = 0 Then Q1 = False
+            ' Relative horizontal position: 60% of the left margin area, ±0.5.
+            If .Shapes.Item(ShapeIndex).RelativeHorizontalPosition <> WdRelativeHorizontalPosition.wdRelativeHorizontalPositionLeftMarginArea Then Q1 = False
+            If ValueCheckWithError(.Shapes.Item(ShapeIndex).LeftRelative, 60.0, 0.5) = False Then Q1 = False
+        End With
+
+        Q2 = True
+        ' The PDF keeps the document's base name and lies in the Documents folder.
+        If FileExist(GetFolderPath(5) & "\w02-02.pdf") = False Then Q2 = False
+
+    End Function
+
     '03
     Private Function CheckQ203() As Boolean
 

@@ -1,0 +1,448 @@
+' Exam 2: each question graded on a document built through the Word stand-in in the state the
+' correct work leaves, then the rules the graders rest on, then untouched documents.
+Imports Core = Microsoft.Office.Core
+
+Public Class Exam2Tests
+
+    ' Folder for files that stand for the practice files and templates of a run.
+    Private Shared ReadOnly Work As String = Path.Combine(Path.GetTempPath(), "exam2tests")
+
+    Private Shared Function Temp(name As String) As String
+        Directory.CreateDirectory(Work)
+        Return Path.Combine(Work, name)
+    End Function
+
+    Private Shared Function Docs(name As String) As String
+        Return GetFolderPath(5) & "\" & name
+    End Function
+
+    Private Shared Sub Gone(file As String)
+        If File.Exists(file) Then File.Delete(file)
+    End Sub
+
+    ' Grades question q of exam 2 and asserts each of its n tasks.
+    Private Shared Sub Expect(q As Integer, expected As Boolean, ParamArray tasks() As Integer)
+        Grade(2, q)
+        Dim flags = {Q1, Q2, Q3}
+        For Each t In tasks
+            Assert.True(flags(t - 1) = expected, $"Q2{q:00} task {t} should be {expected}")
+        Next
+    End Sub
+
+    Private Shared Function Paras(count As Integer, text As String) As String()
+        Return Enumerable.Range(1, count).Select(Function(i) text & i).ToArray()
+    End Function
+
+    Private Shared Function Range(doc As Word.Document, first As Integer, last As Integer) As Word.Range
+        Return doc.Range(doc.Paragraphs(first).Range.Start, doc.Paragraphs(last).Range.End)
+    End Function
+
+    ' --- documents of the questions --------------------------------------------------------
+
+    ' w02-01: a piano picture and a bulleted list of four pieces under its heading.
+    Private Shared Function Doc201(levels As Integer()) As Word.Document
+        Dim doc = NewDoc("演奏会のご案内", "主な演奏曲目", "愛の挨拶", "威風堂々", "カノン", "月の光", "ぜひお越しください")
+        doc.Shapes.AddPicture(Temp("piano.wmf"))
+        Range(doc, 3, 6).ListFormat.ApplyBulletDefault()
+        For i = 0 To levels.Length - 1
+            doc.Paragraphs(3 + i).Range.ListFormat.ListLevelNumber = levels(i)
+        Next
+        Return doc
+    End Function
+
+    ' w02-06: the link text at the end; page borders on every side as given.
+    Private Shared Function Doc206(linked As Boolean, from As Word.WdBorderDistanceFrom) As Word.Document
+        Dim doc = NewDoc("ミルクパン教室", "Webページはここをクリック")
+        If linked Then doc.Hyperlinks.Add(FindRange(doc, "Webページはここをクリック"), "http://www.milk-pan-xxx.com/")
+        With doc.Sections(1).Borders
+            .DistanceFrom = from
+            For side = Word.WdBorderType.wdBorderRight To Word.WdBorderType.wdBorderTop
+                .Item(side).LineStyle = Word.WdLineStyle.wdLineStyleSingle
+                .Item(side).LineWidth = Word.WdLineWidth.wdLineWidth150pt
+            Next
+        End With
+        Return doc
+    End Function
+
+    ' A template the stand-in saves, standing for a built-in one.
+    Private Shared Function Template(name As String) As String
+        Dim tpl = NewDoc("[タイトル]", "[本文]")
+        tpl.SaveAs(Temp(name), Word.WdSaveFormat.wdFormatXMLTemplate)
+        tpl.Close()
+        Return Temp(name)
+    End Function
+
+    ' NOFILE: a newsletter made from the template, titled, saved as given, footer at footer pt.
+    Private Shared Sub Doc208(saveAs As String, footer As Single)
+        Dim tpl = Template("ニュースレター（オータム）.dotx")
+        Dim doc = MyApp.Documents.Add(Template:=tpl)
+        doc.Paragraphs(1).Range.Text = "モリミリア・ニュース"
+        doc.SaveAs(Docs(saveAs))
+        doc.Sections(1).PageSetup.FooterDistance = footer
+    End Sub
+
+    ' w02-11: two reviewers' comments; the Clarity font scheme when given.
+    Private Shared Function Doc211(clarity As Boolean, otherVisible As Boolean) As Word.Document
+        Dim doc = NewDoc("打ち合わせメモ", "日程の確認", "会場の手配")
+        If clarity Then
+            File.WriteAllText(Temp("Clarity.xml"), "<?xml version=""1.0""?><a:fontScheme xmlns:a=""http://schemas.openxmlformats.org/drawingml/2006/main"" name=""クラリティ""><a:majorFont><a:latin typeface=""Arial""/></a:majorFont><a:minorFont><a:latin typeface=""Arial""/></a:minorFont></a:fontScheme>")
+            doc.DocumentTheme.ThemeFontScheme.Load(Temp("Clarity.xml"))
+        End If
+        With doc.Comments.Add(FindRange(doc, "日程"), "確認済み")
+            .Author = "佐々木ひなこ"
+            .Initial = "SH"
+        End With
+        With doc.Comments.Add(FindRange(doc, "会場"), "要相談")
+            .Author = "山本たけし"
+            .Initial = "YT"
+        End With
+        MyApp.ActiveWindow.View.Reviewers("山本たけし").Visible = otherVisible
+        Return doc
+    End Function
+
+    ' w02-12: headings of three levels; a classic TOC of levels 1 and 3 in place of the
+    ' placeholder; the watermark.
+    Private Shared Function Doc212(format As Word.WdTocFormat) As Word.Document
+        Dim doc = NewDoc("研修報告書", "ここに目次が入る", "研修の概要", "目的", "対象者", "研修の成果", "まとめ")
+        doc.Paragraphs(3).Style = "見出し 1"
+        doc.Paragraphs(4).Style = "見出し 2"
+        doc.Paragraphs(5).Style = "見出し 3"
+        doc.Paragraphs(6).Style = "見出し 1"
+        doc.Paragraphs(7).Style = "見出し 3"
+        With doc.TablesOfContents.Add(FindRange(doc, "ここに目次が入る"), UseHeadingStyles:=False, AddedStyles:="見出し 1,1,見出し 3,2")
+            .TabLeader = Word.WdTabLeader.wdTabLeaderDashes
+        End With
+        doc.TablesOfContents.Format = format
+        doc.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Shapes.AddTextEffect(Core.MsoPresetTextEffect.msoTextEffect1, "校閲専用", "ＭＳ Ｐゴシック", 120, Core.MsoTriState.msoFalse, Core.MsoTriState.msoFalse, 0, 0)
+        Return doc
+    End Function
+
+    ' w02-13: the closing paragraph with the given line spacing.
+    Private Shared Function Doc213(rule As Word.WdLineSpacing) As Word.Document
+        Dim doc = NewDoc("Morimiria 合唱団", "練習日程", "お問い合わせは事務局まで", "")
+        doc.Paragraphs(3).LineSpacingRule = rule
+        doc.Paragraphs(3).LineSpacing = 36
+        Return doc
+    End Function
+
+    ' w02-16: the heading, a teardrop shape and the placeholder of the bibliography.
+    Private Shared Function Doc216(copied As Boolean, headings As Integer) As Word.Document
+        Dim doc = NewDoc("足に合った靴で", "靴選びのポイント", "文献目録", "")
+        doc.Shapes.AddShape(Core.MsoAutoShapeType.msoShapeTear, 300, 50, 120, 120)
+        If copied Then doc.Shapes(1).TextFrame.TextRange.Text = "足に合った靴で"
+        If headings > 0 Then doc.Fields.Add(doc.Paragraphs(4).Range, Word.WdFieldType.wdFieldBibliography)
+        If headings > 1 Then doc.Paragraphs(2).Range.InsertParagraphAfter() : doc.Paragraphs(3).Range.InsertBefore("文献目録")
+        Return doc
+    End Function
+
+    ' w02-19: the first table turned into text, and two windows placed at the given spots.
+    Private Shared Sub Doc219(left2 As Single, top2 As Single)
+        Dim doc = NewDoc("立礼について", "表1 立礼の種類", "", "表2 座礼の種類")
+        Dim table = doc.Tables.Add(doc.Paragraphs(3).Range, 2, 2)
+        table.Cell(1, 1).Range.Text = "種類" : table.Cell(1, 2).Range.Text = "角度"
+        table.Cell(2, 1).Range.Text = "会釈" : table.Cell(2, 2).Range.Text = "15度"
+        table.ConvertToText(Separator:="；")
+        doc.SaveAs(Temp("w02-19.docx"))
+        Dim other = MyApp.Documents.Add()
+        other.SaveAs(Temp("w02-19-2.docx"))
+        Place(doc.ActiveWindow, 0, 0)
+        Place(other.ActiveWindow, left2, top2)
+        doc.Activate()
+    End Sub
+
+    Private Shared Sub Place(window As Word.Window, left As Single, top As Single)
+        window.WindowState = Word.WdWindowState.wdWindowStateNormal
+        window.Left = left : window.Top = top : window.Width = 400 : window.Height = 600
+    End Sub
+
+    ' w02-20: contextual spelling as given, and a text box at the end with the given fill.
+    Private Shared Function Doc220(speller As Boolean, color As Word.WdThemeColorIndex) As Word.Document
+        Dim doc = NewDoc("ご案内", "会場のご案内", "詳しくは事務局まで")
+        MyApp.Options.ContextualSpeller = speller
+        doc.Shapes.AddTextbox(Core.MsoTextOrientation.msoTextOrientationHorizontal, 50, 50, 200, 60, doc.Paragraphs(1).Range)
+        With doc.Shapes.AddTextbox(Core.MsoTextOrientation.msoTextOrientationHorizontal, 50, 600, 300, 80, doc.Paragraphs(3).Range).Fill
+            .Visible = Core.MsoTriState.msoTrue
+            .Solid()
+            .ForeColor.ObjectThemeColor = color
+            .ForeColor.TintAndShade = 0.8
+        End With
+        Return doc
+    End Function
+
+    ' --- one solved document for each question -----------------------------------------------
+
+    <Fact> Public Sub Q201_passes_on_solved_document()
+        Doc201({1, 2, 2, 1}).Shapes(1).Rotation = 25
+        Expect(1, True, 1, 2)
+    End Sub
+
+    <Fact> Public Sub Q202_passes_on_solved_document()
+        Dim doc = NewDoc("新しいスタッフの紹介", "営業部に配属されました")
+        With doc.Shapes.AddPicture(Temp("woman.jpg"))
+            .RelativeHorizontalPosition = Word.WdRelativeHorizontalPosition.wdRelativeHorizontalPositionLeftMarginArea
+            .LeftRelative = 60
+        End With
+        doc.ExportAsFixedFormat(Docs("w02-02.pdf"), Word.WdExportFormat.wdExportFormatPDF)
+        Try
+            Expect(2, True, 1, 2)
+        Finally
+            Gone(Docs("w02-02.pdf"))
+        End Try
+    End Sub
+
+    <Fact> Public Sub Q203_passes_on_solved_document()
+        Dim doc = NewDoc("おいしくエコ・クッキング", "食材を無駄なく使う", "エネルギーを無駄にしない", "ポイント", "皮まで使う", "まとめて下ごしらえ", "余熱を使う", "ふたをする", "鍋底を拭く")
+        Range(doc, 2, 3).Font.Spacing = 1
+        Dim list = Range(doc, 5, 9)
+        list.ListFormat.ApplyBulletDefault()
+        list.ListFormat.ListTemplate.ListLevels(1).ApplyPictureBullet(GetFolderPath(39) & "\コーヒーカップ.jpg")
+        Expect(3, True, 1, 2)
+    End Sub
+
+    <Fact> Public Sub Q204_passes_on_solved_document()
+        NewDoc("自動回復")
+        MyApp.Options.DefaultFilePath(Word.WdDefaultFilePath.wdAutoRecoverPath) = GetFolderPath(5) & "\MOS2010作業用"
+        Expect(4, True, 1)
+    End Sub
+
+    <Fact> Public Sub Q205_passes_on_solved_document()
+        ' 12 italic お茶 (replaced) and 2 plain 日本茶 among 22 paragraphs before the heading.
+        Dim lines = Paras(10, "お茶の話").Concat({"日本茶の歴史", "日本茶の産地"}).Concat(Paras(2, "お茶の作法")).Concat(Paras(8, "礼法")).ToList()
+        lines.AddRange({"座礼の種類", "", "以上"})
+        Dim doc = NewDoc(lines.ToArray())
+        For i = 1 To 14
+            Dim p = doc.Paragraphs(i).Range
+            If p.Text.StartsWith("お茶") Then doc.Range(p.Start, p.Start + 2).Font.Italic = True
+        Next
+        doc.Tables.Add(doc.Paragraphs(20).Range, 2, 2)
+        Dim seat = doc.Tables.Add(doc.Paragraphs(24).Range, 4, 2)
+        seat.Columns(1).Width = 141.75 : seat.Columns(2).Width = 141.75
+        doc.Tables.Add(doc.Paragraphs(doc.Paragraphs.Count).Range, 2, 2)
+        Expect(5, True, 1, 2)
+    End Sub
+
+    <Fact> Public Sub Q206_passes_on_solved_document()
+        Doc206(True, Word.WdBorderDistanceFrom.wdBorderDistanceFromText)
+        Expect(6, True, 1, 2)
+    End Sub
+
+    <Fact> Public Sub Q207_passes_on_solved_document()
+        Dim doc = NewDoc("モリミリア株式会社", "お客様の電子メールアドレス", "", "ニュースレターのご登録に関するご案内")
+        With doc.MailMerge
+            .MainDocumentType = Word.WdMailMergeMainDocType.wdEMail
+            .OpenDataSource(GetFolderPath(5) & "\登録顧客.accdb")
+            .DataSource.SetRecords({"メールアドレス"}, {"user-a@x.jp"}, {"user-b@x.jp"}, {"commerce@mori-emailxxx.ne.jp"}, {"user-c@x.jp"}, {"user-d@x.jp"}, {"user-e@x.jp"}, {"user-f@x.jp"}, {"user-g@x.jp"}, {"user-h@x.jp"})
+            Dim p2 = doc.Paragraphs(2).Range
+            p2.SetRange(p2.Start, p2.End - 1)
+            .Fields.Add(p2, "メールアドレス")
+            .DataSource.ActiveRecord = 3
+            .DataSource.Included = False
+            .ViewMailMergeFieldCodes = False
+        End With
+        MyApp.CommandBars("Mail Merge Panes").Visible = True
+        Expect(7, True, 1, 2, 3)
+    End Sub
+
+    <Fact> Public Sub Q208_passes_on_solved_document()
+        Try
+            Doc208("ニュースレター.docx", 42.52)
+            Expect(8, True, 1, 2)
+        Finally
+            Gone(Docs("ニュースレター.docx"))
+        End Try
+    End Sub
+
+    <Fact> Public Sub Q209_passes_on_solved_document()
+        Dim doc = NewDoc("ビジネスマナー基礎編", "あいさつの基本")
+        With doc.Paragraphs(1).Range.Font
+            .Fill.Visible = Core.MsoTriState.msoTrue
+            .Fill.TwoColorGradient(Core.MsoGradientStyle.msoGradientHorizontal, 1)
+            .Fill.ForeColor.RGB = 16372670
+            .Fill.ForeColor.ObjectThemeColor = Word.WdThemeColorIndex.wdThemeColorAccent1
+            .Underline = Word.WdUnderline.wdUnderlineDouble
+        End With
+        doc.PageSetup.OddAndEvenPagesHeaderFooter = True
+        doc.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Text = "ビジネスマナー" & vbTab & "[日付を選択]"
+        Expect(9, True, 1, 2)
+    End Sub
+
+    <Fact> Public Sub Q210_passes_on_solved_document()
+        Dim doc = NewDoc("情報の集め方", "ネットでも使える", "図書館も便利")
+        MyApp.Options.AutoFormatAsYouTypeReplaceHyperlinks = False
+        MyApp.Options.AutoFormatReplaceHyperlinks = False
+        doc.Comments.Add(FindRange(doc, "ネットでも使える"), "検討")
+        Expect(10, True, 1, 2)
+    End Sub
+
+    <Fact> Public Sub Q211_passes_on_solved_document()
+        Doc211(True, False)
+        Expect(11, True, 1, 2)
+    End Sub
+
+    <Fact> Public Sub Q212_passes_on_solved_document()
+        Doc212(Word.WdTocFormat.wdTOCClassic)
+        Expect(12, True, 1, 2)
+    End Sub
+
+    <Fact> Public Sub Q213_passes_on_solved_document()
+        Doc213(Word.WdLineSpacing.wdLineSpaceExactly)
+        MyApp.AutoCorrect.OtherCorrectionsExceptions.Add("Morimiria")
+        Expect(13, True, 1, 2)
+    End Sub
+
+    <Fact> Public Sub Q214_passes_on_solved_document()
+        Dim doc = NewDoc("", "コーラス発表会のお知らせ", "日時：5月10日")
+        doc.InlineShapes.AddPicture(Temp("chorus.jpg"), Range:=doc.Range(0, 0))
+        doc.SaveAs(Temp("w02-14.docx"))
+        Dim post = MyApp.Documents.Add()
+        post.Content.Text = "コーラス発表会のお知らせ" & vbCr & "日時：5月10日"
+        Try
+            post.SaveAs(Docs("コーラス.docx"))
+            Expect(14, True, 1, 2)
+        Finally
+            Gone(Docs("コーラス.docx"))
+        End Try
+    End Sub
+
+    <Fact> Public Sub Q215_passes_on_solved_document()
+        Dim doc = NewDoc("おじぎの仕方", "背筋を伸ばし、腰から折るようにします。", "会釈")
+        doc.Paragraphs(2).CharacterUnitFirstLineIndent = 1
+        doc.Protect(Word.WdProtectionType.wdAllowOnlyComments)
+        Expect(15, True, 1, 2)
+    End Sub
+
+    <Fact> Public Sub Q216_passes_on_solved_document()
+        Doc216(True, 1)
+        Expect(16, True, 1, 2)
+    End Sub
+
+    <Fact> Public Sub Q217_passes_on_solved_document()
+        Dim lines = Paras(29, "お茶の種類").Concat({"番茶", "製法は煎茶と同様ですが、硬い葉を使います。", "代表的なハーブティー"}).ToArray()
+        Dim doc = NewDoc(lines)
+        doc.InlineShapes.AddPicture(Temp("herb.jpg"), Range:=doc.Range(0, 0))
+        doc.Hyperlinks.Add(doc.InlineShapes(1), SubAddress:="_代表的なハーブティー")
+        doc.Content.ParagraphFormat.WidowControl = False
+        doc.Paragraphs(31).KeepTogether = True
+        Expect(17, True, 1, 2)
+    End Sub
+
+    <Fact> Public Sub Q218_passes_on_solved_document()
+        Dim doc = NewDoc("はじめに", "調査の方法")
+        doc.SaveAs(Temp("w02-18.docx"))
+        doc.ActiveWindow.Split = True
+        Dim report = MyApp.Documents.Add(Template:=Template("レポート（スパイス）.dotx"))
+        report.Paragraphs(1).Range.Text = "参考資料"
+        Try
+            report.SaveAs(Docs("レポート.docx"))
+            Expect(18, True, 1, 2)
+        Finally
+            Gone(Docs("レポート.docx"))
+        End Try
+    End Sub
+
+    <Fact> Public Sub Q219_passes_on_solved_document()
+        Doc219(400, 0)
+        Expect(19, True, 1, 2)
+    End Sub
+
+    <Fact> Public Sub Q220_passes_on_solved_document()
+        Doc220(False, Word.WdThemeColorIndex.wdThemeColorAccent5)
+        Expect(20, True, 1, 2)
+    End Sub
+
+    ' --- the rules the graders rest on -------------------------------------------------------
+
+    <Fact> Public Sub Exact_counts_decide_the_grade()
+        ' List levels: the first item demoted as well, or only one item demoted.
+        Doc201({2, 2, 2, 1})
+        Expect(1, False, 2)
+        Doc201({1, 2, 1, 1})
+        Expect(1, False, 2)
+        ' Two shapes turned by 25 degrees: the piano is not told apart.
+        Dim doc = Doc201({1, 2, 2, 1})
+        doc.Shapes(1).Rotation = 25
+        doc.Shapes.AddPicture(Temp("note.wmf")).Rotation = 25
+        Expect(1, False, 1)
+        ' The placeholder 文献目録 left beside the inserted bibliography.
+        Doc216(True, 2)
+        Expect(16, False, 2)
+    End Sub
+
+    <Fact> Public Sub Tolerances_end_where_stated()
+        Try
+            ' Footer 15 mm = 42.52 pt, ±1 pt.
+            Doc208("ニュースレター.docx", 43.5)
+            Expect(8, True, 2)
+            Doc208("ニュースレター.docx", 43.6)
+            Expect(8, False, 2)
+        Finally
+            Gone(Docs("ニュースレター.docx"))
+        End Try
+        ' Relative position 60%, ±0.5.
+        Dim doc = NewDoc("紹介")
+        Dim photo = doc.Shapes.AddPicture(Temp("woman.jpg"))
+        photo.RelativeHorizontalPosition = Word.WdRelativeHorizontalPosition.wdRelativeHorizontalPositionLeftMarginArea
+        photo.LeftRelative = 60.5
+        Expect(2, True, 1)
+        photo.LeftRelative = 60.6
+        Expect(2, False, 1)
+    End Sub
+
+    <Fact> Public Sub Footer_task_needs_the_newsletter_of_task_one()
+        ' The footer is right, but the document was saved under another name.
+        Try
+            Doc208("お知らせ.docx", 42.52)
+            Expect(8, False, 1, 2)
+        Finally
+            Gone(Docs("お知らせ.docx"))
+        End Try
+    End Sub
+
+    <Fact> Public Sub Wrong_settings_fail_their_task_only()
+        ' Page border measured from the page edge.
+        Doc206(True, Word.WdBorderDistanceFrom.wdBorderDistanceFromPageEdge)
+        Expect(6, True, 1)
+        Expect(6, False, 2)
+        ' Formal instead of Classic TOC.
+        Doc212(Word.WdTocFormat.wdTOCFormal)
+        Expect(12, False, 1)
+        Expect(12, True, 2)
+        ' At least 36 pt instead of exactly.
+        Doc213(Word.WdLineSpacing.wdLineSpaceAtLeast)
+        Expect(13, False, 2)
+        ' The other reviewer still shown.
+        Doc211(True, True)
+        Expect(11, True, 1)
+        Expect(11, False, 2)
+        ' Windows stacked one above the other (Arrange All) instead of side by side.
+        Doc219(0, 600)
+        Expect(19, True, 1)
+        Expect(19, False, 2)
+        ' Accent 1 instead of Accent 5.
+        Doc220(False, Word.WdThemeColorIndex.wdThemeColorAccent1)
+        Expect(20, True, 1)
+        Expect(20, False, 2)
+    End Sub
+
+    <Fact> Public Sub Untouched_documents_fail_every_task()
+        Doc201({1, 1, 1, 1})
+        Expect(1, False, 1, 2)
+        Gone(Docs("w02-02.pdf"))
+        NewDoc("紹介").Shapes.AddPicture(Temp("woman.jpg"))
+        Expect(2, False, 1, 2)
+        Doc206(False, Word.WdBorderDistanceFrom.wdBorderDistanceFromPageEdge).Sections(1).Borders.Enable = False
+        Expect(6, False, 1, 2)
+        Doc211(False, True)
+        Expect(11, False, 1, 2)
+        Doc213(Word.WdLineSpacing.wdLineSpaceSingle)
+        Expect(13, False, 1, 2)
+        Doc216(False, 0)
+        Expect(16, False, 1, 2)
+        ' Setup 155 turns contextual spelling on before the question.
+        Dim doc = NewDoc("ご案内", "詳しくは事務局まで")
+        MyApp.Options.ContextualSpeller = True
+        doc.Shapes.AddTextbox(Core.MsoTextOrientation.msoTextOrientationHorizontal, 50, 600, 300, 80, doc.Paragraphs(2).Range)
+        Expect(20, False, 1, 2)
+    End Sub
+
+End Class
