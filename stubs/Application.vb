@@ -44,6 +44,84 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub Quit(Optional SaveChanges As Object = Nothing, Optional OriginalFormat As Object = Nothing, Optional RouteDocument As Object = Nothing)
             Documents.Close(SaveChanges)
         End Sub
+
+        ' One window for each open document, in the order of Documents.
+        Public ReadOnly Property Windows As Windows
+            Get
+                Return New Windows(Documents)
+            End Get
+        End Property
+
+        Public ReadOnly Property AutoCorrect As New AutoCorrect
+    End Class
+
+    Public Class Windows
+        Implements IEnumerable
+        Private ReadOnly items As New List(Of Window)
+        Friend Sub New(documents As Documents)
+            For Each doc As Document In documents
+                items.Add(doc.ActiveWindow)
+            Next
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As Window
+            Get
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+    End Class
+
+    ' AutoCorrect's exception lists; only the Other Corrections list is kept.
+    Public Class AutoCorrect
+        Public ReadOnly Property OtherCorrectionsExceptions As New OtherCorrectionsExceptions
+    End Class
+
+    Public Class OtherCorrectionsExceptions
+        Implements IEnumerable
+        Friend ReadOnly Items As New List(Of OtherCorrectionsException)
+        Public ReadOnly Property Count As Integer
+            Get
+                Return Items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As OtherCorrectionsException
+            Get
+                If TypeOf Index Is String Then Return Items.First(Function(e) String.Equals(e.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
+                Return Items(CInt(Index) - 1)
+            End Get
+        End Property
+        Public Function Add(Name As String) As OtherCorrectionsException
+            Dim entry As New OtherCorrectionsException(Me, Name)
+            Items.Add(entry)
+            Return entry
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Items.ToList().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class OtherCorrectionsException
+        Private ReadOnly owner As OtherCorrectionsExceptions
+        Public ReadOnly Property Name As String
+        Friend Sub New(owner As OtherCorrectionsExceptions, name As String)
+            Me.owner = owner
+            Me.Name = name
+        End Sub
+        Public ReadOnly Property Index As Integer
+            Get
+                Return owner.Items.IndexOf(Me) + 1
+            End Get
+        End Property
+        Public Sub Delete()
+            owner.Items.Remove(Me)
+        End Sub
     End Class
 
     Public Class Documents
@@ -70,7 +148,7 @@ Namespace Microsoft.Office.Interop.Word
         End Property
 
         Public Function Add(Optional Template As Object = Nothing, Optional NewTemplate As Object = Nothing, Optional DocumentType As Object = Nothing, Optional Visible As Object = Nothing) As Document
-            Dim doc As New Document()
+            Dim doc = If(Template Is Nothing, New Document(), Document.FromTemplate(CStr(Template)))
             doc.Name = "文書" & (list.Count + 1)
             Attach(doc)
             Return doc
@@ -148,6 +226,15 @@ Namespace Microsoft.Office.Interop.Word
                 Return New Pane(Doc)
             End Get
         End Property
+
+        ' Where the window stands on the screen, in points; a new window is maximised.
+        Public Property WindowState As WdWindowState = WdWindowState.wdWindowStateMaximize
+        Public Property Left As Integer
+        Public Property Top As Integer
+        Public Property Width As Integer = 800
+        Public Property Height As Integer = 600
+        ' True while the window is split into two panes.
+        Public Property Split As Boolean
     End Class
 
     <Serializable>
@@ -159,6 +246,44 @@ Namespace Microsoft.Office.Interop.Word
         Public Property RevisionsMode As WdRevisionsMode = WdRevisionsMode.wdBalloonRevisions
         Public Property ShowFieldCodes As Boolean
         Public Property Zoom As New Zoom
+        Friend ReadOnly ReviewerShown As New Dictionary(Of String, Boolean)
+
+        ' The reviewers, by name; each is shown until hidden.
+        Public ReadOnly Property Reviewers As Reviewers
+            Get
+                Return New Reviewers(Me)
+            End Get
+        End Property
+    End Class
+
+    Public Class Reviewers
+        Private ReadOnly view As View
+        Friend Sub New(view As View)
+            Me.view = view
+        End Sub
+        Default Public ReadOnly Property Item(Index As Object) As Reviewer
+            Get
+                If Not TypeOf Index Is String Then Throw New COMException("The stand-in names reviewers by name only.")
+                Return New Reviewer(view, CStr(Index))
+            End Get
+        End Property
+    End Class
+
+    Public Class Reviewer
+        Private ReadOnly view As View
+        Private ReadOnly name As String
+        Friend Sub New(view As View, name As String)
+            Me.view = view
+            Me.name = name
+        End Sub
+        Public Property Visible As Boolean
+            Get
+                Return Not view.ReviewerShown.ContainsKey(name) OrElse view.ReviewerShown(name)
+            End Get
+            Set(value As Boolean)
+                view.ReviewerShown(name) = value
+            End Set
+        End Property
     End Class
 
     <Serializable>
@@ -251,6 +376,8 @@ Namespace Microsoft.Office.Interop.Word
                 paths(Path) = value
             End Set
         End Property
+
+        Public Property ContextualSpeller As Boolean = True
     End Class
 
 End Namespace

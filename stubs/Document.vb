@@ -194,6 +194,69 @@ Namespace Microsoft.Office.Interop.Word
             Next
             Return sections(sections.Count)
         End Function
+
+        Friend TemplateFile As String = ""
+        Friend ReadOnly Theme As New Microsoft.Office.Core.OfficeTheme
+        Friend TocFormat As WdTocFormat = WdTocFormat.wdTOCTemplate
+
+        ' A new document made from a template: a copy of the template saved by the stand-in (or
+        ' an empty one when there is no such file), not yet saved, attached to the template.
+        Friend Shared Function FromTemplate(template As String) As Document
+            Dim path = LocalPath(template)
+            Dim doc As New Document()
+            If File.Exists(path) Then
+                Using stream = File.OpenRead(path)
+                    doc = DirectCast(New BinaryFormatter().Deserialize(stream), Document)
+                End Using
+            End If
+            doc.fileName = ""
+            doc.Password = ""
+            doc.Saved = False
+            doc.TemplateFile = template
+            Return doc
+        End Function
+
+        ' The template the document was made from; Normal when none was named.
+        Public ReadOnly Property AttachedTemplate As Object
+            Get
+                Return New Template(If(TemplateFile = "", "Normal.dotm", TemplateFile))
+            End Get
+        End Property
+
+        Public ReadOnly Property DocumentTheme As Microsoft.Office.Core.OfficeTheme
+            Get
+                Return Theme
+            End Get
+        End Property
+
+        ' Writes the document to OutputFileName in the stand-in's serialized form; the document
+        ' keeps its own name and file, as after Word's export to PDF or XPS.
+        Public Sub ExportAsFixedFormat(OutputFileName As String, ExportFormat As WdExportFormat, Optional OpenAfterExport As Boolean = False, Optional OptimizeFor As Object = Nothing,
+                                       Optional Range As Object = Nothing, Optional From As Integer = 1, Optional [To] As Integer = 1, Optional Item As Object = Nothing,
+                                       Optional IncludeDocProps As Boolean = False, Optional KeepIRM As Boolean = True, Optional CreateBookmarks As Object = Nothing,
+                                       Optional DocStructureTags As Boolean = True, Optional BitmapMissingFonts As Boolean = True, Optional UseISO19005_1 As Boolean = False,
+                                       Optional FixedFormatExtClassPtr As Object = Nothing)
+            Using stream = File.Create(LocalPath(OutputFileName))
+                Call New BinaryFormatter().Serialize(stream, Me)
+            End Using
+        End Sub
+    End Class
+
+    Public Class Template
+        Public ReadOnly Property FullName As String
+        Friend Sub New(fullName As String)
+            Me.FullName = fullName
+        End Sub
+        Public ReadOnly Property Name As String
+            Get
+                Return IO.Path.GetFileName(Document.LocalPath(FullName))
+            End Get
+        End Property
+        Public ReadOnly Property Path As String
+            Get
+                Return IO.Path.GetDirectoryName(Document.LocalPath(FullName))
+            End Get
+        End Property
     End Class
 
     Public Class DocumentProperties
@@ -489,6 +552,9 @@ Namespace Microsoft.Office.Interop.Word
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Enumerable.Range(1, sideCount).Select(Function(i) Item(i)).GetEnumerator()
         End Function
+
+        ' Page borders: measured from the page edge unless set from the text.
+        Public Property DistanceFrom As WdBorderDistanceFrom = WdBorderDistanceFrom.wdBorderDistanceFromPageEdge
     End Class
 
     ' A border is visible once it has a line or an art style.

@@ -58,6 +58,7 @@ Namespace Microsoft.Office.Interop.Word
         wdFieldPage = 33
         wdFieldMergeField = 59
         wdFieldHyperlink = 88
+        wdFieldBibliography = 97
     End Enum
     Public Enum WdHeaderFooterIndex
         wdHeaderFooterPrimary = 1
@@ -194,6 +195,7 @@ Namespace Microsoft.Office.Interop.Word
         wdPrimaryFooterStory = 9
         wdFirstPageHeaderStory = 10
         wdFirstPageFooterStory = 11
+        wdTextFrameStory = 5
     End Enum
     Public Enum WdTabLeader
         wdTabLeaderSpaces = 0
@@ -310,6 +312,7 @@ Namespace Microsoft.Office.Interop.Word
         wdFormatDocumentDefault = 16
         wdFormatPDF = 17
         wdFormatXPS = 18
+        wdFormatXMLTemplate = 14
     End Enum
     Public Enum WdListGalleryType
         wdBulletGallery = 1
@@ -332,5 +335,111 @@ Namespace Microsoft.Office.Interop.Word
         wdAlignParagraphRight = 2
         wdAlignParagraphJustify = 3
         wdAlignParagraphDistribute = 4
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Interop.Word
+    Public Enum WdBorderDistanceFrom
+        wdBorderDistanceFromText = 0
+        wdBorderDistanceFromPageEdge = 1
+    End Enum
+    Public Enum WdTocFormat
+        wdTOCTemplate = 0
+        wdTOCClassic = 1
+        wdTOCDistinctive = 2
+        wdTOCFancy = 3
+        wdTOCModern = 4
+        wdTOCFormal = 5
+        wdTOCSimple = 6
+    End Enum
+    Public Enum WdInlineShapeType
+        wdInlineShapeEmbeddedOLEObject = 1
+        wdInlineShapeLinkedOLEObject = 2
+        wdInlineShapePicture = 3
+        wdInlineShapeLinkedPicture = 4
+        wdInlineShapeOLEControlObject = 5
+        wdInlineShapeHorizontalLine = 6
+        wdInlineShapePictureBullet = 9
+        wdInlineShapeChart = 12
+        wdInlineShapeSmartArt = 15
+    End Enum
+    Public Enum WdWindowState
+        wdWindowStateNormal = 0
+        wdWindowStateMaximize = 1
+        wdWindowStateMinimize = 2
+    End Enum
+    Public Enum WdRelativeHorizontalPosition
+        wdRelativeHorizontalPositionMargin = 0
+        wdRelativeHorizontalPositionPage = 1
+        wdRelativeHorizontalPositionColumn = 2
+        wdRelativeHorizontalPositionCharacter = 3
+        wdRelativeHorizontalPositionLeftMarginArea = 4
+        wdRelativeHorizontalPositionRightMarginArea = 5
+        wdRelativeHorizontalPositionInnerMarginArea = 6
+        wdRelativeHorizontalPositionOuterMarginArea = 7
+    End Enum
+    Public Enum WdShapePositionRelative
+        wdShapePositionRelativeNone = -999999
+    End Enum
+    Public Enum WdExportFormat
+        wdExportFormatPDF = 17
+        wdExportFormatXPS = 18
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Core
+    Public Enum MsoShapeType
+        msoShapeTypeMixed = -2
+        msoAutoShape = 1
+        msoCallout = 2
+        msoChart = 3
+        msoComment = 4
+        msoFreeform = 5
+        msoGroup = 6
+        msoEmbeddedOLEObject = 7
+        msoFormControl = 8
+        msoLine = 9
+        msoLinkedOLEObject = 10
+        msoLinkedPicture = 11
+        msoOLEControlObject = 12
+        msoPicture = 13
+        msoPlaceholder = 14
+        msoTextEffect = 15
+        msoMedia = 16
+        msoTextBox = 17
+        msoCanvas = 20
+    End Enum
+    Public Enum MsoAutoShapeType
+        msoShapeMixed = -2
+        msoShapeRectangle = 1
+        msoShapeRoundedRectangle = 5
+        msoShapeOval = 9
+        msoShapeHeart = 21
+        msoShapeTear = 160
+    End Enum
+    Public Enum MsoPresetTextEffect
+        msoTextEffectMixed = -2
+        msoTextEffect1 = 0
+        msoTextEffect2 = 1
+        msoTextEffect3 = 2
+    End Enum
+    Public Enum MsoTextOrientation
+        msoTextOrientationMixed = -2
+        msoTextOrientationHorizontal = 1
+        msoTextOrientationUpward = 2
+        msoTextOrientationDownward = 3
+        msoTextOrientationVerticalFarEast = 4
+        msoTextOrientationVertical = 5
+        msoTextOrientationHorizontalRotatedFarEast = 6
+    End Enum
+    Public Enum MsoGradientStyle
+        msoGradientMixed = -2
+        msoGradientHorizontal = 1
+        msoGradientVertical = 2
+        msoGradientDiagonalUp = 3
+        msoGradientDiagonalDown = 4
+        msoGradientFromCorner = 5
+        msoGradientFromTitle = 6
+        msoGradientFromCenter = 7
     End Enum
 End Namespace

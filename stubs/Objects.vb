@@ -62,7 +62,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public ReadOnly Property WordOpenXML As String
             Get
-                Return Content.WordOpenXML
+                Return Content.WordOpenXML.Replace("</pkg:package>", Theme.OpenXml() & "</pkg:package>")
             End Get
         End Property
 
@@ -76,6 +76,12 @@ Namespace Microsoft.Office.Interop.Word
                 Fields.Show(MainStory, span(0), span(1), shown, data)
             Next
         End Sub
+
+        Public ReadOnly Property Hyperlinks As Hyperlinks
+            Get
+                Return New Hyperlinks(MainStory)
+            End Get
+        End Property
     End Class
 
     Partial Public Class Range
@@ -338,10 +344,10 @@ Namespace Microsoft.Office.Interop.Word
             End Get
             Set(value As WdMailMergeActiveRecord)
                 Select Case value
-                    Case WdMailMergeActiveRecord.wdFirstRecord : current = 1
-                    Case WdMailMergeActiveRecord.wdLastRecord : current = records.Count
-                    Case WdMailMergeActiveRecord.wdNextRecord : current = Math.Min(current + 1, records.Count)
-                    Case WdMailMergeActiveRecord.wdPreviousRecord : current = Math.Max(current - 1, 1)
+                    Case WdMailMergeActiveRecord.wdFirstRecord : current = NextIncluded(0, 1)
+                    Case WdMailMergeActiveRecord.wdLastRecord : current = NextIncluded(records.Count + 1, -1)
+                    Case WdMailMergeActiveRecord.wdNextRecord : current = NextIncluded(current, 1)
+                    Case WdMailMergeActiveRecord.wdPreviousRecord : current = NextIncluded(current, -1)
                     Case Else : If value > 0 Then current = Math.Min(CInt(value), records.Count)
                 End Select
                 doc.RefreshMergeFields()
@@ -362,6 +368,29 @@ Namespace Microsoft.Office.Interop.Word
         Friend Function Value(fieldName As String) As String
             If current < 1 OrElse current > records.Count OrElse Not records(current - 1).ContainsKey(fieldName) Then Return ""
             Return records(current - 1)(fieldName)
+        End Function
+
+        Private ReadOnly excluded As New HashSet(Of Integer)
+
+        ' Whether the active record takes part in the merge; moving to the first, last, next or
+        ' previous record passes over the excluded ones.
+        Public Property Included As Boolean
+            Get
+                Return Not excluded.Contains(current)
+            End Get
+            Set(value As Boolean)
+                If value Then excluded.Remove(current) Else excluded.Add(current)
+            End Set
+        End Property
+
+        ' The first included record from one past start in direction step, or where it stands.
+        Private Function NextIncluded(start As Integer, [step] As Integer) As Integer
+            Dim i = start + [step]
+            While i >= 1 AndAlso i <= records.Count
+                If Not excluded.Contains(i) Then Return i
+                i += [step]
+            End While
+            Return If(start >= 1 AndAlso start <= records.Count, start, current)
         End Function
     End Class
 
@@ -417,6 +446,8 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub Delete()
             doc.CommentList.Remove(Me)
         End Sub
+
+        Public Property Initial As String = ""
     End Class
 
     Public Class Comments
@@ -528,6 +559,8 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub Delete()
             Range.Delete()
         End Sub
+
+        Public ReadOnly Property Type As WdInlineShapeType = WdInlineShapeType.wdInlineShapePicture
     End Class
 
     <Serializable>
@@ -535,6 +568,56 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Address As String = ""
         Public Property SubAddress As String = ""
         Public Property TextToDisplay As String = ""
+        Friend Story As Story
+
+        ' The characters the link is on: they carry it ("HL").
+        Public ReadOnly Property Range As Range
+            Get
+                Dim span = Story.SpanOf("HL", Me)
+                Return New Range(Story, span(0), span(1))
+            End Get
+        End Property
+    End Class
+
+    Public Class Hyperlinks
+        Implements IEnumerable
+        Private ReadOnly story As Story
+        Private ReadOnly items As List(Of Object)
+        Friend Sub New(story As Story)
+            Me.story = story
+            items = story.ValuesOf("HL", 0, story.Length)
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As Hyperlink
+            Get
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        ' Links a range of text (its text becomes TextToDisplay when given) or an inline picture.
+        Public Function Add(Anchor As Object, Optional Address As Object = Nothing, Optional SubAddress As Object = Nothing, Optional ScreenTip As Object = Nothing,
+                            Optional TextToDisplay As Object = Nothing, Optional Target As Object = Nothing) As Hyperlink
+            Dim link As New Hyperlink With {.Story = story, .Address = If(Address Is Nothing, "", CStr(Address)), .SubAddress = If(SubAddress Is Nothing, "", CStr(SubAddress))}
+            Dim where As Range
+            If TypeOf Anchor Is InlineShape Then
+                DirectCast(Anchor, InlineShape).Hyperlink = link
+                where = DirectCast(Anchor, InlineShape).Range
+            Else
+                where = DirectCast(Anchor, Range)
+                If TextToDisplay IsNot Nothing Then where.Text = CStr(TextToDisplay)
+            End If
+            For i = where.Start To where.End - 1
+                story.Props(i)("HL") = link
+            Next
+            link.TextToDisplay = where.Text
+            Return link
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
     End Class
 
     Public Class InlineShapes
@@ -584,6 +667,65 @@ Namespace Microsoft.Office.Interop.Word
                 Return New FillFormat(store, "Fill.")
             End Get
         End Property
+
+        Public Property AutoShapeType As Integer = Microsoft.Office.Core.MsoAutoShapeType.msoShapeRectangle
+        Public Property Rotation As Single
+        Public Property RelativeHorizontalPosition As WdRelativeHorizontalPosition = WdRelativeHorizontalPosition.wdRelativeHorizontalPositionColumn
+        ' A percentage of the RelativeHorizontalPosition area; none until set.
+        Public Property LeftRelative As Single = WdShapePositionRelative.wdShapePositionRelativeNone
+        Friend AnchorRange As Range
+        Private frame As TextFrame
+        Private effect As TextEffectFormat
+
+        ' The paragraph range the shape is anchored to (as given when it was added).
+        Public ReadOnly Property Anchor As Range
+            Get
+                Return AnchorRange
+            End Get
+        End Property
+
+        ' The shape's own text, a story of its own ending in a paragraph mark.
+        Public ReadOnly Property TextFrame As TextFrame
+            Get
+                If frame Is Nothing Then frame = New TextFrame(New Story(If(AnchorRange Is Nothing, Nothing, AnchorRange.Story.Doc), WdStoryType.wdTextFrameStory, True))
+                Return frame
+            End Get
+        End Property
+
+        Public ReadOnly Property TextEffect As TextEffectFormat
+            Get
+                If effect Is Nothing Then effect = New TextEffectFormat
+                Return effect
+            End Get
+        End Property
+    End Class
+
+    <Serializable>
+    Public Class TextFrame
+        Private ReadOnly story As Story
+        Friend Sub New(story As Story)
+            Me.story = story
+        End Sub
+        Public ReadOnly Property TextRange As Range
+            Get
+                Return New Range(story, 0, story.Length)
+            End Get
+        End Property
+        Public ReadOnly Property HasText As Integer
+            Get
+                Return If(story.Slice(0, story.Length).Trim(vbCr) <> "", Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoFalse)
+            End Get
+        End Property
+    End Class
+
+    ' WordArt: its text and font.
+    <Serializable>
+    Public Class TextEffectFormat
+        Public Property Text As String = ""
+        Public Property FontName As String = ""
+        Public Property FontSize As Single = 36
+        Public Property FontBold As Integer
+        Public Property FontItalic As Integer
     End Class
 
     <Serializable>
@@ -602,12 +744,43 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
         Public Function AddShape(Type As Integer, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
-            Dim s As New Shape With {.Type = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Shape " & (items.Count + 1)}
+            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoAutoShape, .AutoShapeType = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Shape " & (items.Count + 1), .AnchorRange = Anchor}
             items.Add(s)
             Return s
         End Function
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
+        End Function
+
+        Public Function AddPicture(FileName As String, Optional LinkToFile As Object = Nothing, Optional SaveWithDocument As Object = Nothing, Optional Left As Object = Nothing,
+                                   Optional Top As Object = Nothing, Optional Width As Object = Nothing, Optional Height As Object = Nothing, Optional Anchor As Object = Nothing) As Shape
+            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoPicture, .Name = "Picture " & (items.Count + 1), .AlternativeText = IO.Path.GetFileName(Document.LocalPath(FileName)), .AnchorRange = Anchor}
+            If Left IsNot Nothing Then s.Left = CSng(Left)
+            If Top IsNot Nothing Then s.Top = CSng(Top)
+            If Width IsNot Nothing Then s.Width = CSng(Width)
+            If Height IsNot Nothing Then s.Height = CSng(Height)
+            items.Add(s)
+            Return s
+        End Function
+
+        Public Function AddTextbox(Orientation As Integer, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
+            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoTextBox, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Text Box " & (items.Count + 1), .AnchorRange = Anchor}
+            items.Add(s)
+            Return s
+        End Function
+
+        Public Function AddTextEffect(PresetTextEffect As Integer, Text As String, FontName As String, FontSize As Single, FontBold As Integer, FontItalic As Integer,
+                                      Left As Single, Top As Single, Optional Anchor As Object = Nothing) As Shape
+            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoTextEffect, .Left = Left, .Top = Top, .Name = "WordArt " & (items.Count + 1), .AnchorRange = Anchor}
+            With s.TextEffect
+                .Text = Text
+                .FontName = FontName
+                .FontSize = FontSize
+                .FontBold = FontBold
+                .FontItalic = FontItalic
+            End With
+            items.Add(s)
+            Return s
         End Function
     End Class
 
@@ -868,12 +1041,15 @@ Namespace Microsoft.Office.Interop.Word
             Dim span = Story.SpanOf("TOC", Me)
             Dim entries = ""
             Dim doc = Story.Doc
+            Dim levels As New List(Of Integer)
             For Each p As Paragraph In doc.Paragraphs
                 Dim r = p.Range
                 If r.Start >= span(0) AndAlso r.Start < span(1) Then Continue For
-                If p.OutlineLevel >= UpperHeadingLevel AndAlso p.OutlineLevel <= LowerHeadingLevel Then
+                Dim level = EntryLevel(p)
+                If level > 0 Then
                     Dim page = doc.PageOf(r.Start)
                     entries &= r.Text.TrimEnd(vbCr, Chr(12)) & If(IncludePageNumbers, vbTab & page, "") & vbCr
+                    levels.Add(level)
                 End If
             Next
             If entries = "" Then entries = "目次項目が見つかりません。" & vbCr
@@ -881,11 +1057,32 @@ Namespace Microsoft.Office.Interop.Word
             For i = span(0) To span(0) + entries.Length - 1
                 Story.Props(i)("TOC") = Me
             Next
+            Dim mark = span(0) - 1
+            For Each level In levels
+                mark = Story.Text.ToString().IndexOf(vbCr, mark + 1)
+                Story.Props(mark)("P.Style") = "目次 " & level
+            Next
         End Sub
 
         Public Sub Delete()
             Range.Delete()
         End Sub
+
+        Friend UseHeadingStyles As Boolean = True
+        ' The \t switch: "style,level,style,level...".
+        Friend AddedStyles As String = ""
+
+        ' The TOC level of a paragraph: its heading level within Upper..Lower when heading styles
+        ' are used, or the level given to its style in AddedStyles; 0 when it is left out.
+        Private Function EntryLevel(p As Paragraph) As Integer
+            Dim level = 0
+            If UseHeadingStyles AndAlso p.OutlineLevel >= UpperHeadingLevel AndAlso p.OutlineLevel <= LowerHeadingLevel Then level = p.OutlineLevel
+            Dim parts = AddedStyles.Split(","c)
+            For i = 0 To parts.Length - 2 Step 2
+                If parts(i).Trim() = DirectCast(p.Style, Style).NameLocal Then level = CInt(parts(i + 1))
+            Next
+            Return level
+        End Function
     End Class
 
     Public Class TablesOfContents
@@ -908,8 +1105,11 @@ Namespace Microsoft.Office.Interop.Word
         End Property
         Public Function Add(Range As Range, Optional UseHeadingStyles As Object = Nothing, Optional UpperHeadingLevel As Object = Nothing, Optional LowerHeadingLevel As Object = Nothing,
                             Optional UseFields As Object = Nothing, Optional TableID As Object = Nothing, Optional RightAlignPageNumbers As Object = Nothing,
-                            Optional IncludePageNumbers As Object = Nothing) As TableOfContents
+                            Optional IncludePageNumbers As Object = Nothing, Optional AddedStyles As Object = Nothing, Optional UseHyperlinks As Object = Nothing,
+                            Optional HidePageNumbersInWeb As Object = Nothing, Optional UseOutlineLevels As Object = Nothing) As TableOfContents
             Dim toc As New TableOfContents With {.Story = doc.MainStory}
+            If UseHeadingStyles IsNot Nothing Then toc.UseHeadingStyles = CBool(UseHeadingStyles)
+            If AddedStyles IsNot Nothing Then toc.AddedStyles = CStr(AddedStyles)
             If UpperHeadingLevel IsNot Nothing Then toc.UpperHeadingLevel = CInt(UpperHeadingLevel)
             If LowerHeadingLevel IsNot Nothing Then toc.LowerHeadingLevel = CInt(LowerHeadingLevel)
             If RightAlignPageNumbers IsNot Nothing Then toc.RightAlignPageNumbers = CBool(RightAlignPageNumbers)
@@ -922,6 +1122,16 @@ Namespace Microsoft.Office.Interop.Word
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
         End Function
+
+        ' The format (Classic, Formal ...) of the document's tables of contents.
+        Public Property Format As WdTocFormat
+            Get
+                Return doc.TocFormat
+            End Get
+            Set(value As WdTocFormat)
+                doc.TocFormat = value
+            End Set
+        End Property
     End Class
 
     ' The runs of characters marked as spelling errors.
@@ -951,4 +1161,26 @@ Namespace Microsoft.Office.Interop.Word
         End Function
     End Class
 
+End Namespace
+
+Namespace Microsoft.Office.Core
+    ' A document's theme; only its font scheme is kept.
+    <Serializable>
+    Public Class OfficeTheme
+        Public ReadOnly Property ThemeFontScheme As New ThemeFontScheme
+        Friend Function OpenXml() As String
+            Return "<a:theme><a:fontScheme name=""" & Security.SecurityElement.Escape(ThemeFontScheme.SchemeName) & """/></a:theme>"
+        End Function
+    End Class
+
+    <Serializable>
+    Public Class ThemeFontScheme
+        Friend SchemeName As String = "Office"
+        ' Takes the font scheme of a theme fonts file (an a:fontScheme element): its name.
+        Public Sub Load(FileName As String)
+            Dim xml As New Xml.XmlDocument()
+            xml.Load(FileName.Replace("\"c, IO.Path.DirectorySeparatorChar))
+            SchemeName = xml.DocumentElement.GetAttribute("name")
+        End Sub
+    End Class
 End Namespace

@@ -584,7 +584,7 @@ Namespace Microsoft.Office.Interop.Word
                 Return New Style(CStr(name))
             End Get
             Set(value As Object)
-                SetP("Style", Style.NameFrom(value))
+                SetP("Style", Global.Microsoft.Office.Interop.Word.Style.NameFrom(value))
             End Set
         End Property
 
