@@ -657,10 +657,7 @@ Partial Module Answer2
             Exit For
         Next i
         If WinIndex = 0 Then Q2 = False
-        With MyApp.Windows.Item(WinIndex)
-            If .Split <> True Then Q2 = False
-            If .Panes.Count <> 2 Then Q2 = False
-        End With
+        If MyApp.Windows.Item(WinIndex).Split <> True Then Q2 = False
 
     End Function
 

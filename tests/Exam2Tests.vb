@@ -16,8 +16,8 @@ Public Class Exam2Tests
         Return GetFolderPath(5) & "\" & name
     End Function
 
-    Private Shared Sub Gone(file As String)
-        If File.Exists(file) Then File.Delete(file)
+    Private Shared Sub Gone(name As String)
+        If File.Exists(name) Then File.Delete(name)
     End Sub
 
     ' Grades question q of exam 2 and asserts each of its n tasks.
@@ -50,10 +50,12 @@ Public Class Exam2Tests
         Return doc
     End Function
 
-    ' w02-06: the link text at the end; page borders on every side as given.
+    ' w02-06: the link text at the end; once done, the link and a 1.5 pt box measured from the
+    ' given place.
     Private Shared Function Doc206(linked As Boolean, from As Word.WdBorderDistanceFrom) As Word.Document
         Dim doc = NewDoc("ミルクパン教室", "Webページはここをクリック")
-        If linked Then doc.Hyperlinks.Add(FindRange(doc, "Webページはここをクリック"), "http://www.milk-pan-xxx.com/")
+        If Not linked Then Return doc
+        doc.Hyperlinks.Add(FindRange(doc, "Webページはここをクリック"), "http://www.milk-pan-xxx.com/")
         With doc.Sections(1).Borders
             .DistanceFrom = from
             For side = Word.WdBorderType.wdBorderRight To Word.WdBorderType.wdBorderTop
@@ -66,7 +68,8 @@ Public Class Exam2Tests
 
     ' A template the stand-in saves, standing for a built-in one.
     Private Shared Function Template(name As String) As String
-        Dim tpl = NewDoc("[タイトル]", "[本文]")
+        Dim tpl = MyApp.Documents.Add()
+        tpl.Content.Text = "[タイトル]" & vbCr & "[本文]"
         tpl.SaveAs(Temp(name), Word.WdSaveFormat.wdFormatXMLTemplate)
         tpl.Close()
         Return Temp(name)
@@ -74,6 +77,7 @@ Public Class Exam2Tests
 
     ' NOFILE: a newsletter made from the template, titled, saved as given, footer at footer pt.
     Private Shared Sub Doc208(saveAs As String, footer As Single)
+        NewDoc()
         Dim tpl = Template("ニュースレター（オータム）.dotx")
         Dim doc = MyApp.Documents.Add(Template:=tpl)
         doc.Paragraphs(1).Range.Text = "モリミリア・ニュース"
@@ -139,8 +143,8 @@ Public Class Exam2Tests
     Private Shared Sub Doc219(left2 As Single, top2 As Single)
         Dim doc = NewDoc("立礼について", "表1 立礼の種類", "", "表2 座礼の種類")
         Dim table = doc.Tables.Add(doc.Paragraphs(3).Range, 2, 2)
-        table.Cell(1, 1).Range.Text = "種類" : table.Cell(1, 2).Range.Text = "角度"
-        table.Cell(2, 1).Range.Text = "会釈" : table.Cell(2, 2).Range.Text = "15度"
+        table.Cell(1, 1).Range.InsertBefore("種類") : table.Cell(1, 2).Range.InsertBefore("角度")
+        table.Cell(2, 1).Range.InsertBefore("会釈") : table.Cell(2, 2).Range.InsertBefore("15度")
         table.ConvertToText(Separator:="；")
         doc.SaveAs(Temp("w02-19.docx"))
         Dim other = MyApp.Documents.Add()
@@ -207,17 +211,18 @@ Public Class Exam2Tests
 
     <Fact> Public Sub Q205_passes_on_solved_document()
         ' 12 italic お茶 (replaced) and 2 plain 日本茶 among 22 paragraphs before the heading.
-        Dim lines = Paras(10, "お茶の話").Concat({"日本茶の歴史", "日本茶の産地"}).Concat(Paras(2, "お茶の作法")).Concat(Paras(8, "礼法")).ToList()
+        Dim lines = {"茶道の基本"}.Concat(Paras(10, "お茶の話")).Concat({"日本茶の歴史", "日本茶の産地"}).Concat(Paras(2, "お茶の作法")).Concat(Paras(7, "礼法")).ToList()
         lines.AddRange({"座礼の種類", "", "以上"})
         Dim doc = NewDoc(lines.ToArray())
-        For i = 1 To 14
+        For i = 1 To 15
             Dim p = doc.Paragraphs(i).Range
             If p.Text.StartsWith("お茶") Then doc.Range(p.Start, p.Start + 2).Font.Italic = True
         Next
-        doc.Tables.Add(doc.Paragraphs(20).Range, 2, 2)
+        ' Tables from the end, so that the paragraph numbers before them hold.
+        doc.Tables.Add(doc.Paragraphs(25).Range, 2, 2)
         Dim seat = doc.Tables.Add(doc.Paragraphs(24).Range, 4, 2)
         seat.Columns(1).Width = 141.75 : seat.Columns(2).Width = 141.75
-        doc.Tables.Add(doc.Paragraphs(doc.Paragraphs.Count).Range, 2, 2)
+        doc.Tables.Add(doc.Paragraphs(20).Range, 2, 2)
         Expect(5, True, 1, 2)
     End Sub
 
@@ -231,7 +236,9 @@ Public Class Exam2Tests
         With doc.MailMerge
             .MainDocumentType = Word.WdMailMergeMainDocType.wdEMail
             .OpenDataSource(GetFolderPath(5) & "\登録顧客.accdb")
-            .DataSource.SetRecords({"メールアドレス"}, {"user-a@x.jp"}, {"user-b@x.jp"}, {"commerce@mori-emailxxx.ne.jp"}, {"user-c@x.jp"}, {"user-d@x.jp"}, {"user-e@x.jp"}, {"user-f@x.jp"}, {"user-g@x.jp"}, {"user-h@x.jp"})
+            For Each user In {"user-a", "user-b", "commerce", "user-c", "user-d", "user-e", "user-f", "user-g", "user-h"}
+                .DataSource.StandInAddRecord("メールアドレス", user & "@mori-emailxxx.ne.jp")
+            Next
             Dim p2 = doc.Paragraphs(2).Range
             p2.SetRange(p2.Start, p2.End - 1)
             .Fields.Add(p2, "メールアドレス")
@@ -430,7 +437,7 @@ Public Class Exam2Tests
         Gone(Docs("w02-02.pdf"))
         NewDoc("紹介").Shapes.AddPicture(Temp("woman.jpg"))
         Expect(2, False, 1, 2)
-        Doc206(False, Word.WdBorderDistanceFrom.wdBorderDistanceFromPageEdge).Sections(1).Borders.Enable = False
+        Doc206(False, Word.WdBorderDistanceFrom.wdBorderDistanceFromPageEdge)
         Expect(6, False, 1, 2)
         Doc211(False, True)
         Expect(11, False, 1, 2)
