@@ -50,6 +50,76 @@ Public Class Exam2Tests
         Return doc
     End Function
 
+    ' w02-03: the two lines after the title spaced by spaced pt, and the picture-bulleted list.
+    Private Shared Function Doc203(spaced As Integer) As Word.Document
+        Dim doc = NewDoc("おいしくエコ・クッキング", "食材を無駄なく使う", "エネルギーを無駄にしない", "ポイント", "皮まで使う", "まとめて下ごしらえ", "余熱を使う", "ふたをする", "鍋底を拭く")
+        Range(doc, 2, 1 + spaced).Font.Spacing = 1
+        Dim list = Range(doc, 5, 9)
+        list.ListFormat.ApplyBulletDefault()
+        list.ListFormat.ListTemplate.ListLevels(1).ApplyPictureBullet(GetFolderPath(39) & "\コーヒーカップ.jpg")
+        Return doc
+    End Function
+
+    ' w02-05: 12 italic お茶 (replaced) and 2 plain 日本茶 among 22 paragraphs before the heading;
+    ' three tables, the second (2 by 4, columns width wide) after the heading.
+    Private Shared Function Doc205(width As Single) As Word.Document
+        Dim lines = {"茶道の基本"}.Concat(Paras(10, "お茶の話")).Concat({"日本茶の歴史", "日本茶の産地"}).Concat(Paras(2, "お茶の作法")).Concat(Paras(7, "礼法")).ToList()
+        lines.AddRange({"座礼の種類", "", "以上"})
+        Dim doc = NewDoc(lines.ToArray())
+        For i = 1 To 15
+            Dim p = doc.Paragraphs(i).Range
+            If p.Text.StartsWith("お茶") Then doc.Range(p.Start, p.Start + 2).Font.Italic = True
+        Next
+        ' Tables from the end, so that the paragraph numbers before them hold.
+        doc.Tables.Add(doc.Paragraphs(25).Range, 2, 2)
+        Dim seat = doc.Tables.Add(doc.Paragraphs(24).Range, 4, 2)
+        seat.Columns(1).Width = width : seat.Columns(2).Width = width
+        doc.Tables.Add(doc.Paragraphs(20).Range, 2, 2)
+        Return doc
+    End Function
+
+    ' w02-07: an e-mail merge with the address field, showing merged data; the commerce
+    ' record excluded when asked.
+    Private Shared Sub Doc207(exclude As Boolean)
+        Dim doc = NewDoc("モリミリア株式会社", "お客様の電子メールアドレス", "", "ニュースレターのご登録に関するご案内")
+        With doc.MailMerge
+            .MainDocumentType = Word.WdMailMergeMainDocType.wdEMail
+            .OpenDataSource(GetFolderPath(5) & "\登録顧客.accdb")
+            For Each user In {"user-a", "user-b", "commerce", "user-c", "user-d", "user-e", "user-f", "user-g", "user-h"}
+                .DataSource.StandInAddRecord("メールアドレス", user & "@mori-emailxxx.ne.jp")
+            Next
+            Dim p2 = doc.Paragraphs(2).Range
+            p2.SetRange(p2.Start, p2.End - 1)
+            .Fields.Add(p2, "メールアドレス")
+            .DataSource.ActiveRecord = 3
+            .DataSource.Included = Not exclude
+            .ViewMailMergeFieldCodes = False
+        End With
+        MyApp.CommandBars("Mail Merge Panes").Visible = True
+    End Sub
+
+    ' w02-10: hyperlink replacement off and a comment 検討 on the scope text.
+    Private Shared Function Doc210(scope As String) As Word.Document
+        Dim doc = NewDoc("情報の集め方", "ネットでも使える情報源", "図書館も便利")
+        MyApp.Options.AutoFormatAsYouTypeReplaceHyperlinks = False
+        MyApp.Options.AutoFormatReplaceHyperlinks = False
+        doc.Comments.Add(FindRange(doc, scope), "検討")
+        Return doc
+    End Function
+
+    ' w02-17: the linked picture, widow control off throughout, keep-together on the given
+    ' paragraphs.
+    Private Shared Sub Doc217(ParamArray kept() As Integer)
+        Dim lines = Paras(29, "お茶の種類").Concat({"番茶", "製法は煎茶と同様ですが、硬い葉を使います。", "代表的なハーブティー"}).ToArray()
+        Dim doc = NewDoc(lines)
+        doc.InlineShapes.AddPicture(Temp("herb.jpg"), Range:=doc.Range(0, 0))
+        doc.Hyperlinks.Add(doc.InlineShapes(1), SubAddress:="_代表的なハーブティー")
+        doc.Content.ParagraphFormat.WidowControl = False
+        For Each i In kept
+            doc.Paragraphs(i).KeepTogether = True
+        Next
+    End Sub
+
     ' w02-06: the link text at the end; once done, the link and a 1.5 pt box measured from the
     ' given place.
     Private Shared Function Doc206(linked As Boolean, from As Word.WdBorderDistanceFrom) As Word.Document
@@ -85,6 +155,22 @@ Public Class Exam2Tests
         doc.Sections(1).PageSetup.FooterDistance = footer
     End Sub
 
+    ' w02-09: the title with the gradient fill and double underline; the odd-page header with
+    ' title and date, its tools closed unless asked.
+    Private Shared Sub Doc209(toolsOpen As Boolean)
+        Dim doc = NewDoc("ビジネスマナー基礎編", "あいさつの基本")
+        With doc.Paragraphs(1).Range.Font
+            .Fill.Visible = Core.MsoTriState.msoTrue
+            .Fill.TwoColorGradient(Core.MsoGradientStyle.msoGradientHorizontal, 1)
+            .Fill.ForeColor.RGB = 16372670
+            .Fill.ForeColor.ObjectThemeColor = Word.WdThemeColorIndex.wdThemeColorAccent1
+            .Underline = Word.WdUnderline.wdUnderlineDouble
+        End With
+        doc.PageSetup.OddAndEvenPagesHeaderFooter = True
+        doc.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Text = "ビジネスマナー" & vbTab & "[日付を選択]"
+        MyApp.CommandBars("Header and Footer").Visible = toolsOpen
+    End Sub
+
     ' w02-11: two reviewers' comments; the Clarity font scheme when given.
     Private Shared Function Doc211(clarity As Boolean, otherVisible As Boolean) As Word.Document
         Dim doc = NewDoc("打ち合わせメモ", "日程の確認", "会場の手配")
@@ -104,22 +190,61 @@ Public Class Exam2Tests
         Return doc
     End Function
 
-    ' w02-12: headings of three levels; a classic TOC of levels 1 and 3 in place of the
-    ' placeholder; the watermark.
-    Private Shared Function Doc212(format As Word.WdTocFormat) As Word.Document
+    ' w02-12: headings of three levels; a TOC of the given format and levels in place of the
+    ' placeholder, tab leader dashes; the watermark of the given size (0: all left untouched).
+    ' Levels "" take heading levels 1 to 3.
+    Private Shared Sub Doc212(format As Word.WdTocFormat, levels As String, size As Single)
         Dim doc = NewDoc("研修報告書", "ここに目次が入る", "研修の概要", "目的", "対象者", "研修の成果", "まとめ")
-        doc.Paragraphs(3).Style = "見出し 1"
-        doc.Paragraphs(4).Style = "見出し 2"
-        doc.Paragraphs(5).Style = "見出し 3"
-        doc.Paragraphs(6).Style = "見出し 1"
-        doc.Paragraphs(7).Style = "見出し 3"
-        With doc.TablesOfContents.Add(FindRange(doc, "ここに目次が入る"), UseHeadingStyles:=False, AddedStyles:="見出し 1,1,見出し 3,2")
-            .TabLeader = Word.WdTabLeader.wdTabLeaderDashes
-        End With
+        Dim styles = {"見出し 1", "見出し 2", "見出し 3", "見出し 1", "見出し 3"}
+        For i = 0 To 4
+            doc.Paragraphs(3 + i).Style = styles(i)
+        Next
+        If size = 0 Then Return
+        Dim placeholder = FindRange(doc, "ここに目次が入る")
+        Dim toc = If(levels = "", doc.TablesOfContents.Add(placeholder, True, 1, 3), doc.TablesOfContents.Add(placeholder, UseHeadingStyles:=False, AddedStyles:=levels))
+        toc.TabLeader = Word.WdTabLeader.wdTabLeaderDashes
         doc.TablesOfContents.Format = format
-        doc.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Shapes.AddTextEffect(Core.MsoPresetTextEffect.msoTextEffect1, "校閲専用", "ＭＳ Ｐゴシック", 120, Core.MsoTriState.msoFalse, Core.MsoTriState.msoFalse, 0, 0)
-        Return doc
-    End Function
+        doc.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Shapes.AddTextEffect(Core.MsoPresetTextEffect.msoTextEffect1, "校閲専用", "ＭＳ Ｐゴシック", size, Core.MsoTriState.msoFalse, Core.MsoTriState.msoFalse, 0, 0)
+    End Sub
+
+    ' w02-14: the picture in line at the top; the post made as a new document, or the practice
+    ' file itself saved under the post's name; nothing done when not solved.
+    Private Shared Sub Doc214(solved As Boolean, newPost As Boolean)
+        Dim doc = NewDoc("", "コーラス発表会のお知らせ", "日時：5月10日")
+        If Not solved Then
+            doc.Shapes.AddPicture(Temp("chorus.jpg"), Anchor:=doc.Paragraphs(1).Range)
+            Return
+        End If
+        doc.InlineShapes.AddPicture(Temp("chorus.jpg"), Range:=doc.Range(0, 0))
+        doc.SaveAs(Temp("w02-14.docx"))
+        If newPost Then
+            doc = MyApp.Documents.Add()
+            doc.Content.Text = "コーラス発表会のお知らせ" & vbCr & "日時：5月10日"
+        End If
+        doc.SaveAs(Docs("コーラス.docx"))
+    End Sub
+
+    ' w02-15: a one-character indent on the given paragraphs; comments-only protection.
+    Private Shared Sub Doc215(ParamArray indented() As Integer)
+        Dim doc = NewDoc("おじぎの仕方", "背筋を伸ばし、腰から折るようにします。", "会釈")
+        For Each i In indented
+            doc.Paragraphs(i).CharacterUnitFirstLineIndent = 1
+        Next
+        doc.Protect(Word.WdProtectionType.wdAllowOnlyComments)
+    End Sub
+
+    ' w02-18: the practice file (split when asked) and, when made, the report from the template,
+    ' saved; the report is split instead when the practice file is not.
+    Private Shared Sub Doc218(made As Boolean, splitPractice As Boolean)
+        Dim doc = NewDoc("はじめに", "調査の方法")
+        doc.SaveAs(Temp("w02-18.docx"))
+        doc.ActiveWindow.Split = splitPractice
+        If Not made Then Return
+        Dim report = MyApp.Documents.Add(Template:=Template("レポート（スパイス）.dotx"))
+        report.Paragraphs(1).Range.Text = "参考資料"
+        report.SaveAs(Docs("レポート.docx"))
+        report.ActiveWindow.Split = Not splitPractice
+    End Sub
 
     ' w02-13: the closing paragraph with the given line spacing.
     Private Shared Function Doc213(rule As Word.WdLineSpacing) As Word.Document
@@ -139,18 +264,21 @@ Public Class Exam2Tests
         Return doc
     End Function
 
-    ' w02-19: the first table turned into text, and two windows placed at the given spots.
-    Private Shared Sub Doc219(left2 As Single, top2 As Single)
+    ' w02-19: when solved, the first table turned into text and the two windows placed at the
+    ' given spots.
+    Private Shared Sub Doc219(solved As Boolean, left2 As Single, top2 As Single)
         Dim doc = NewDoc("立礼について", "表1 立礼の種類", "", "表2 座礼の種類")
         Dim table = doc.Tables.Add(doc.Paragraphs(3).Range, 2, 2)
         table.Cell(1, 1).Range.InsertBefore("種類") : table.Cell(1, 2).Range.InsertBefore("角度")
         table.Cell(2, 1).Range.InsertBefore("会釈") : table.Cell(2, 2).Range.InsertBefore("15度")
-        table.ConvertToText(Separator:="；")
+        If solved Then table.ConvertToText(Separator:="；")
         doc.SaveAs(Temp("w02-19.docx"))
         Dim other = MyApp.Documents.Add()
         other.SaveAs(Temp("w02-19-2.docx"))
-        Place(doc.ActiveWindow, 0, 0)
-        Place(other.ActiveWindow, left2, top2)
+        If solved Then
+            Place(doc.ActiveWindow, 0, 0)
+            Place(other.ActiveWindow, left2, top2)
+        End If
         doc.Activate()
     End Sub
 
@@ -195,11 +323,7 @@ Public Class Exam2Tests
     End Sub
 
     <Fact> Public Sub Q203_passes_on_solved_document()
-        Dim doc = NewDoc("おいしくエコ・クッキング", "食材を無駄なく使う", "エネルギーを無駄にしない", "ポイント", "皮まで使う", "まとめて下ごしらえ", "余熱を使う", "ふたをする", "鍋底を拭く")
-        Range(doc, 2, 3).Font.Spacing = 1
-        Dim list = Range(doc, 5, 9)
-        list.ListFormat.ApplyBulletDefault()
-        list.ListFormat.ListTemplate.ListLevels(1).ApplyPictureBullet(GetFolderPath(39) & "\コーヒーカップ.jpg")
+        Doc203(2)
         Expect(3, True, 1, 2)
     End Sub
 
@@ -210,19 +334,7 @@ Public Class Exam2Tests
     End Sub
 
     <Fact> Public Sub Q205_passes_on_solved_document()
-        ' 12 italic お茶 (replaced) and 2 plain 日本茶 among 22 paragraphs before the heading.
-        Dim lines = {"茶道の基本"}.Concat(Paras(10, "お茶の話")).Concat({"日本茶の歴史", "日本茶の産地"}).Concat(Paras(2, "お茶の作法")).Concat(Paras(7, "礼法")).ToList()
-        lines.AddRange({"座礼の種類", "", "以上"})
-        Dim doc = NewDoc(lines.ToArray())
-        For i = 1 To 15
-            Dim p = doc.Paragraphs(i).Range
-            If p.Text.StartsWith("お茶") Then doc.Range(p.Start, p.Start + 2).Font.Italic = True
-        Next
-        ' Tables from the end, so that the paragraph numbers before them hold.
-        doc.Tables.Add(doc.Paragraphs(25).Range, 2, 2)
-        Dim seat = doc.Tables.Add(doc.Paragraphs(24).Range, 4, 2)
-        seat.Columns(1).Width = 141.75 : seat.Columns(2).Width = 141.75
-        doc.Tables.Add(doc.Paragraphs(20).Range, 2, 2)
+        Doc205(141.75)
         Expect(5, True, 1, 2)
     End Sub
 
@@ -232,21 +344,7 @@ Public Class Exam2Tests
     End Sub
 
     <Fact> Public Sub Q207_passes_on_solved_document()
-        Dim doc = NewDoc("モリミリア株式会社", "お客様の電子メールアドレス", "", "ニュースレターのご登録に関するご案内")
-        With doc.MailMerge
-            .MainDocumentType = Word.WdMailMergeMainDocType.wdEMail
-            .OpenDataSource(GetFolderPath(5) & "\登録顧客.accdb")
-            For Each user In {"user-a", "user-b", "commerce", "user-c", "user-d", "user-e", "user-f", "user-g", "user-h"}
-                .DataSource.StandInAddRecord("メールアドレス", user & "@mori-emailxxx.ne.jp")
-            Next
-            Dim p2 = doc.Paragraphs(2).Range
-            p2.SetRange(p2.Start, p2.End - 1)
-            .Fields.Add(p2, "メールアドレス")
-            .DataSource.ActiveRecord = 3
-            .DataSource.Included = False
-            .ViewMailMergeFieldCodes = False
-        End With
-        MyApp.CommandBars("Mail Merge Panes").Visible = True
+        Doc207(True)
         Expect(7, True, 1, 2, 3)
     End Sub
 
@@ -260,24 +358,12 @@ Public Class Exam2Tests
     End Sub
 
     <Fact> Public Sub Q209_passes_on_solved_document()
-        Dim doc = NewDoc("ビジネスマナー基礎編", "あいさつの基本")
-        With doc.Paragraphs(1).Range.Font
-            .Fill.Visible = Core.MsoTriState.msoTrue
-            .Fill.TwoColorGradient(Core.MsoGradientStyle.msoGradientHorizontal, 1)
-            .Fill.ForeColor.RGB = 16372670
-            .Fill.ForeColor.ObjectThemeColor = Word.WdThemeColorIndex.wdThemeColorAccent1
-            .Underline = Word.WdUnderline.wdUnderlineDouble
-        End With
-        doc.PageSetup.OddAndEvenPagesHeaderFooter = True
-        doc.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Text = "ビジネスマナー" & vbTab & "[日付を選択]"
+        Doc209(False)
         Expect(9, True, 1, 2)
     End Sub
 
     <Fact> Public Sub Q210_passes_on_solved_document()
-        Dim doc = NewDoc("情報の集め方", "ネットでも使える", "図書館も便利")
-        MyApp.Options.AutoFormatAsYouTypeReplaceHyperlinks = False
-        MyApp.Options.AutoFormatReplaceHyperlinks = False
-        doc.Comments.Add(FindRange(doc, "ネットでも使える"), "検討")
+        Doc210("ネットでも使える")
         Expect(10, True, 1, 2)
     End Sub
 
@@ -287,7 +373,7 @@ Public Class Exam2Tests
     End Sub
 
     <Fact> Public Sub Q212_passes_on_solved_document()
-        Doc212(Word.WdTocFormat.wdTOCClassic)
+        Doc212(Word.WdTocFormat.wdTOCClassic, "見出し 1,1,見出し 3,2", 120)
         Expect(12, True, 1, 2)
     End Sub
 
@@ -298,13 +384,8 @@ Public Class Exam2Tests
     End Sub
 
     <Fact> Public Sub Q214_passes_on_solved_document()
-        Dim doc = NewDoc("", "コーラス発表会のお知らせ", "日時：5月10日")
-        doc.InlineShapes.AddPicture(Temp("chorus.jpg"), Range:=doc.Range(0, 0))
-        doc.SaveAs(Temp("w02-14.docx"))
-        Dim post = MyApp.Documents.Add()
-        post.Content.Text = "コーラス発表会のお知らせ" & vbCr & "日時：5月10日"
         Try
-            post.SaveAs(Docs("コーラス.docx"))
+            Doc214(True, True)
             Expect(14, True, 1, 2)
         Finally
             Gone(Docs("コーラス.docx"))
@@ -312,9 +393,7 @@ Public Class Exam2Tests
     End Sub
 
     <Fact> Public Sub Q215_passes_on_solved_document()
-        Dim doc = NewDoc("おじぎの仕方", "背筋を伸ばし、腰から折るようにします。", "会釈")
-        doc.Paragraphs(2).CharacterUnitFirstLineIndent = 1
-        doc.Protect(Word.WdProtectionType.wdAllowOnlyComments)
+        Doc215(2)
         Expect(15, True, 1, 2)
     End Sub
 
@@ -324,23 +403,13 @@ Public Class Exam2Tests
     End Sub
 
     <Fact> Public Sub Q217_passes_on_solved_document()
-        Dim lines = Paras(29, "お茶の種類").Concat({"番茶", "製法は煎茶と同様ですが、硬い葉を使います。", "代表的なハーブティー"}).ToArray()
-        Dim doc = NewDoc(lines)
-        doc.InlineShapes.AddPicture(Temp("herb.jpg"), Range:=doc.Range(0, 0))
-        doc.Hyperlinks.Add(doc.InlineShapes(1), SubAddress:="_代表的なハーブティー")
-        doc.Content.ParagraphFormat.WidowControl = False
-        doc.Paragraphs(31).KeepTogether = True
+        Doc217(31)
         Expect(17, True, 1, 2)
     End Sub
 
     <Fact> Public Sub Q218_passes_on_solved_document()
-        Dim doc = NewDoc("はじめに", "調査の方法")
-        doc.SaveAs(Temp("w02-18.docx"))
-        doc.ActiveWindow.Split = True
-        Dim report = MyApp.Documents.Add(Template:=Template("レポート（スパイス）.dotx"))
-        report.Paragraphs(1).Range.Text = "参考資料"
         Try
-            report.SaveAs(Docs("レポート.docx"))
+            Doc218(True, True)
             Expect(18, True, 1, 2)
         Finally
             Gone(Docs("レポート.docx"))
@@ -348,7 +417,7 @@ Public Class Exam2Tests
     End Sub
 
     <Fact> Public Sub Q219_passes_on_solved_document()
-        Doc219(400, 0)
+        Doc219(True, 400, 0)
         Expect(19, True, 1, 2)
     End Sub
 
@@ -373,6 +442,23 @@ Public Class Exam2Tests
         ' The placeholder 文献目録 left beside the inserted bibliography.
         Doc216(True, 2)
         Expect(16, False, 2)
+        ' The commented text may run one character past the heading, not two.
+        Doc210("ネットでも使える情")
+        Expect(10, True, 2)
+        Doc210("ネットでも使える情報")
+        Expect(10, False, 2)
+    End Sub
+
+    <Fact> Public Sub Neighbouring_paragraphs_must_keep_their_format()
+        ' A third line spaced out, a third paragraph indented, the next paragraph kept together.
+        Doc203(3)
+        Expect(3, False, 1)
+        Expect(3, True, 2)
+        Doc215(2, 3)
+        Expect(15, False, 1)
+        Doc217(31, 32)
+        Expect(17, True, 1)
+        Expect(17, False, 2)
     End Sub
 
     <Fact> Public Sub Tolerances_end_where_stated()
@@ -393,6 +479,11 @@ Public Class Exam2Tests
         Expect(2, True, 1)
         photo.LeftRelative = 60.6
         Expect(2, False, 1)
+        ' Column width 50 mm = 141.75 pt, ±2 pt.
+        Doc205(143.75)
+        Expect(5, True, 1)
+        Doc205(143.8)
+        Expect(5, False, 1)
     End Sub
 
     <Fact> Public Sub Footer_task_needs_the_newsletter_of_task_one()
@@ -410,10 +501,15 @@ Public Class Exam2Tests
         Doc206(True, Word.WdBorderDistanceFrom.wdBorderDistanceFromPageEdge)
         Expect(6, True, 1)
         Expect(6, False, 2)
-        ' Formal instead of Classic TOC.
-        Doc212(Word.WdTocFormat.wdTOCFormal)
+        ' Formal instead of Classic; Heading 2 listed too (levels 1 to 3); a watermark of 100.
+        Doc212(Word.WdTocFormat.wdTOCFormal, "見出し 1,1,見出し 3,2", 120)
         Expect(12, False, 1)
         Expect(12, True, 2)
+        Doc212(Word.WdTocFormat.wdTOCClassic, "", 120)
+        Expect(12, False, 1)
+        Doc212(Word.WdTocFormat.wdTOCClassic, "見出し 1,1,見出し 3,2", 100)
+        Expect(12, True, 1)
+        Expect(12, False, 2)
         ' At least 36 pt instead of exactly.
         Doc213(Word.WdLineSpacing.wdLineSpaceAtLeast)
         Expect(13, False, 2)
@@ -422,13 +518,37 @@ Public Class Exam2Tests
         Expect(11, True, 1)
         Expect(11, False, 2)
         ' Windows stacked one above the other (Arrange All) instead of side by side.
-        Doc219(0, 600)
+        Doc219(True, 0, 600)
         Expect(19, True, 1)
         Expect(19, False, 2)
         ' Accent 1 instead of Accent 5.
         Doc220(False, Word.WdThemeColorIndex.wdThemeColorAccent1)
         Expect(20, True, 1)
         Expect(20, False, 2)
+    End Sub
+
+    <Fact> Public Sub Work_done_the_wrong_way_fails_that_task()
+        ' The commerce address left in the merge.
+        Doc207(False)
+        Expect(7, True, 1, 2)
+        Expect(7, False, 3)
+        ' The header tools left open.
+        Doc209(True)
+        Expect(9, True, 1)
+        Expect(9, False, 2)
+        Try
+            ' The practice file saved under the post's name instead of a new post.
+            Doc214(True, False)
+            Expect(14, True, 1)
+            Expect(14, False, 2)
+            ' The report split instead of the practice file.
+            Doc218(True, False)
+            Expect(18, True, 1)
+            Expect(18, False, 2)
+        Finally
+            Gone(Docs("コーラス.docx"))
+            Gone(Docs("レポート.docx"))
+        End Try
     End Sub
 
     <Fact> Public Sub Untouched_documents_fail_every_task()
@@ -441,10 +561,18 @@ Public Class Exam2Tests
         Expect(6, False, 1, 2)
         Doc211(False, True)
         Expect(11, False, 1, 2)
+        Doc212(Word.WdTocFormat.wdTOCTemplate, "", 0)
+        Expect(12, False, 1, 2)
         Doc213(Word.WdLineSpacing.wdLineSpaceSingle)
         Expect(13, False, 1, 2)
+        Doc214(False, False)
+        Expect(14, False, 1, 2)
         Doc216(False, 0)
         Expect(16, False, 1, 2)
+        Doc218(False, False)
+        Expect(18, False, 1, 2)
+        Doc219(False, 0, 0)
+        Expect(19, False, 1, 2)
         ' Setup 155 turns contextual spelling on before the question.
         Dim doc = NewDoc("ご案内", "詳しくは事務局まで")
         MyApp.Options.ContextualSpeller = True
