@@ -33,6 +33,8 @@ Public Class Exam2Tests
         Return Enumerable.Range(1, count).Select(Function(i) text & i).ToArray()
     End Function
 
+    Private Const LeftMarginArea = Word.WdRelativeHorizontalPosition.wdRelativeHorizontalPositionLeftMarginArea
+
     Private Shared Function Range(doc As Word.Document, first As Integer, last As Integer) As Word.Range
         Return doc.Range(doc.Paragraphs(first).Range.Start, doc.Paragraphs(last).Range.End)
     End Function
@@ -48,6 +50,14 @@ Public Class Exam2Tests
             doc.Paragraphs(3 + i).Range.ListFormat.ListLevelNumber = levels(i)
         Next
         Return doc
+    End Function
+
+    ' w02-02: the photo placed percent of the way across the given area.
+    Private Shared Function Doc202(area As Word.WdRelativeHorizontalPosition, percent As Single) As Word.Shape
+        Dim photo = NewDoc("新しいスタッフの紹介", "営業部に配属されました").Shapes.AddPicture(Temp("woman.jpg"))
+        photo.RelativeHorizontalPosition = area
+        photo.LeftRelative = percent
+        Return photo
     End Function
 
     ' w02-03: the two lines after the title spaced by spaced pt, and the picture-bulleted list.
@@ -254,11 +264,13 @@ Public Class Exam2Tests
         Return doc
     End Function
 
-    ' w02-16: the heading, a teardrop shape and the placeholder of the bibliography.
-    Private Shared Function Doc216(copied As Boolean, headings As Integer) As Word.Document
+    ' w02-16: the heading, a teardrop shape (the heading's text copied or moved into it) and the
+    ' bibliography replacing its placeholder (headings: 0 none, 2 placeholder left too).
+    Private Shared Function Doc216(copied As Boolean, headings As Integer, Optional moved As Boolean = False) As Word.Document
         Dim doc = NewDoc("足に合った靴で", "靴選びのポイント", "文献目録", "")
         doc.Shapes.AddShape(Core.MsoAutoShapeType.msoShapeTear, 300, 50, 120, 120)
-        If copied Then doc.Shapes(1).TextFrame.TextRange.Text = "足に合った靴で"
+        If copied Or moved Then doc.Shapes(1).TextFrame.TextRange.Text = "足に合った靴で"
+        If moved Then FindRange(doc, "足に合った靴で").Delete()
         If headings > 0 Then doc.Fields.Add(doc.Paragraphs(4).Range, Word.WdFieldType.wdFieldBibliography)
         If headings > 1 Then doc.Paragraphs(2).Range.InsertParagraphAfter() : doc.Paragraphs(3).Range.InsertBefore("文献目録")
         Return doc
@@ -266,12 +278,12 @@ Public Class Exam2Tests
 
     ' w02-19: when solved, the first table turned into text and the two windows placed at the
     ' given spots.
-    Private Shared Sub Doc219(solved As Boolean, left2 As Single, top2 As Single)
+    Private Shared Sub Doc219(solved As Boolean, left2 As Single, top2 As Single, Optional separator As String = "；")
         Dim doc = NewDoc("立礼について", "表1 立礼の種類", "", "表2 座礼の種類")
         Dim table = doc.Tables.Add(doc.Paragraphs(3).Range, 2, 2)
         table.Cell(1, 1).Range.InsertBefore("種類") : table.Cell(1, 2).Range.InsertBefore("角度")
         table.Cell(2, 1).Range.InsertBefore("会釈") : table.Cell(2, 2).Range.InsertBefore("15度")
-        If solved Then table.ConvertToText(Separator:="；")
+        If solved Then table.ConvertToText(Separator:=separator)
         doc.SaveAs(Temp("w02-19.docx"))
         Dim other = MyApp.Documents.Add()
         other.SaveAs(Temp("w02-19-2.docx"))
@@ -309,12 +321,8 @@ Public Class Exam2Tests
     End Sub
 
     <Fact> Public Sub Q202_passes_on_solved_document()
-        Dim doc = NewDoc("新しいスタッフの紹介", "営業部に配属されました")
-        With doc.Shapes.AddPicture(Temp("woman.jpg"))
-            .RelativeHorizontalPosition = Word.WdRelativeHorizontalPosition.wdRelativeHorizontalPositionLeftMarginArea
-            .LeftRelative = 60
-        End With
-        doc.ExportAsFixedFormat(Docs("w02-02.pdf"), Word.WdExportFormat.wdExportFormatPDF)
+        Doc202(LeftMarginArea, 60)
+        MyApp.ActiveDocument.ExportAsFixedFormat(Docs("w02-02.pdf"), Word.WdExportFormat.wdExportFormatPDF)
         Try
             Expect(2, True, 1, 2)
         Finally
@@ -472,10 +480,7 @@ Public Class Exam2Tests
             Gone(Docs("ニュースレター.docx"))
         End Try
         ' Relative position 60%, ±0.5.
-        Dim doc = NewDoc("紹介")
-        Dim photo = doc.Shapes.AddPicture(Temp("woman.jpg"))
-        photo.RelativeHorizontalPosition = Word.WdRelativeHorizontalPosition.wdRelativeHorizontalPositionLeftMarginArea
-        photo.LeftRelative = 60.5
+        Dim photo = Doc202(LeftMarginArea, 60.5)
         Expect(2, True, 1)
         photo.LeftRelative = 60.6
         Expect(2, False, 1)
@@ -525,6 +530,20 @@ Public Class Exam2Tests
         Doc220(False, Word.WdThemeColorIndex.wdThemeColorAccent1)
         Expect(20, True, 1)
         Expect(20, False, 2)
+        ' 60% of the page instead of the left margin.
+        Doc202(Word.WdRelativeHorizontalPosition.wdRelativeHorizontalPositionPage, 60)
+        Expect(2, False, 1)
+        ' The heading moved into the teardrop instead of copied.
+        Doc216(False, 1, True)
+        Expect(16, False, 1)
+        Expect(16, True, 2)
+        ' Columns separated by tabs.
+        Doc219(True, 400, 0, vbTab)
+        Expect(19, False, 1)
+        Expect(19, True, 2)
+        ' The link on part of the phrase only.
+        NewDoc("ミルクパン教室", "Webページはここをクリック").Hyperlinks.Add(FindRange(MyApp.ActiveDocument, "Webページ"), "http://www.milk-pan-xxx.com/")
+        Expect(6, False, 1)
     End Sub
 
     <Fact> Public Sub Work_done_the_wrong_way_fails_that_task()
@@ -536,6 +555,15 @@ Public Class Exam2Tests
         Doc209(True)
         Expect(9, True, 1)
         Expect(9, False, 2)
+        ' AutoRecover into the Pictures folder.
+        NewDoc("自動回復")
+        MyApp.Options.DefaultFilePath(Word.WdDefaultFilePath.wdAutoRecoverPath) = GetFolderPath(39) & "\MOS2010作業用"
+        Expect(4, False, 1)
+        ' Only the as-you-type replacement of addresses turned off.
+        Doc210("ネットでも使える")
+        MyApp.Options.AutoFormatReplaceHyperlinks = True
+        Expect(10, False, 1)
+        Expect(10, True, 2)
         Try
             ' The practice file saved under the post's name instead of a new post.
             Doc214(True, False)
@@ -555,7 +583,7 @@ Public Class Exam2Tests
         Doc201({1, 1, 1, 1})
         Expect(1, False, 1, 2)
         Gone(Docs("w02-02.pdf"))
-        NewDoc("紹介").Shapes.AddPicture(Temp("woman.jpg"))
+        NewDoc("新しいスタッフの紹介").Shapes.AddPicture(Temp("woman.jpg"))
         Expect(2, False, 1, 2)
         Doc206(False, Word.WdBorderDistanceFrom.wdBorderDistanceFromPageEdge)
         Expect(6, False, 1, 2)
@@ -578,6 +606,32 @@ Public Class Exam2Tests
         MyApp.Options.ContextualSpeller = True
         doc.Shapes.AddTextbox(Core.MsoTextOrientation.msoTextOrientationHorizontal, 50, 600, 300, 80, doc.Paragraphs(2).Range)
         Expect(20, False, 1, 2)
+    End Sub
+
+    <Fact> Public Sub Start_grades_questions_1_and_6_from_documents_saved_by_the_stand_in()
+        SourceDir = Temp("") & Path.DirectorySeparatorChar
+        MyApp = New Word.Application()
+        LoadExams()
+        Dim console0 = Console.Out
+        For Each solved In {True, False}
+            Doc201(If(solved, {1, 2, 2, 1}, {1, 1, 1, 1})).Shapes(1).Rotation = If(solved, 25, 0)
+            MyApp.ActiveDocument.SaveAs(SourceDir & "w02-01.docx")
+            Doc206(solved, Word.WdBorderDistanceFrom.wdBorderDistanceFromText).SaveAs(SourceDir & "w02-06.docx")
+            MyApp = New Word.Application()
+            Dim output As New StringWriter()
+            Dim won As Integer = 0, possible As Integer = 0
+            Try
+                Console.SetOut(output)
+                Console.SetIn(New StringReader(vbLf & vbLf))
+                RunQuestion(1, 0, won, possible)
+                RunQuestion(1, 5, won, possible)
+            Finally
+                Console.SetOut(console0)
+            End Try
+            Assert.Equal(4, possible)
+            Assert.Equal(If(solved, 4, 0), won)
+            Assert.Equal(If(solved, 0, 4), output.ToString().Split("×"c).Length - 1)
+        Next
     End Sub
 
 End Class
