@@ -195,39 +195,19 @@ Namespace Microsoft.Office.Interop.Word
             Return sections(sections.Count)
         End Function
 
-        Friend TemplateFile As String = ""
-        Friend ReadOnly Theme As New Microsoft.Office.Core.OfficeTheme
-        Friend TocFormat As WdTocFormat = WdTocFormat.wdTOCTemplate
+        Private attachedTemplatePath As String = "Normal.dotm"
 
-        ' A new document made from a template: a copy of the template saved by the stand-in (or
-        ' an empty one when there is no such file), not yet saved, attached to the template.
-        Friend Shared Function FromTemplate(template As String) As Document
-            Dim path = LocalPath(template)
-            Dim doc As New Document()
-            If File.Exists(path) Then
-                Using stream = File.OpenRead(path)
-                    doc = DirectCast(New BinaryFormatter().Deserialize(stream), Document)
-                End Using
-            End If
-            doc.fileName = ""
-            doc.Password = ""
-            doc.Saved = False
-            doc.TemplateFile = template
-            Return doc
-        End Function
-
-        ' The template the document was made from; Normal when none was named.
-        Public ReadOnly Property AttachedTemplate As Object
+        ' The template the document is based on; set by its name or path, or by a Template.
+        Public Property AttachedTemplate As Object
             Get
-                Return New Template(If(TemplateFile = "", "Normal.dotm", TemplateFile))
+                Return New Template(attachedTemplatePath)
             End Get
+            Set(value As Object)
+                attachedTemplatePath = If(TypeOf value Is Template, DirectCast(value, Template).FullName, CStr(value))
+            End Set
         End Property
 
-        Public ReadOnly Property DocumentTheme As Microsoft.Office.Core.OfficeTheme
-            Get
-                Return Theme
-            End Get
-        End Property
+        Public ReadOnly Property DocumentTheme As New Microsoft.Office.Core.OfficeTheme
 
         ' Writes the document to OutputFileName in the stand-in's serialized form; the document
         ' keeps its own name and file, as after Word's export to PDF or XPS.
@@ -240,23 +220,8 @@ Namespace Microsoft.Office.Interop.Word
                 Call New BinaryFormatter().Serialize(stream, Me)
             End Using
         End Sub
-    End Class
 
-    Public Class Template
-        Public ReadOnly Property FullName As String
-        Friend Sub New(fullName As String)
-            Me.FullName = fullName
-        End Sub
-        Public ReadOnly Property Name As String
-            Get
-                Return IO.Path.GetFileName(Document.LocalPath(FullName))
-            End Get
-        End Property
-        Public ReadOnly Property Path As String
-            Get
-                Return IO.Path.GetDirectoryName(Document.LocalPath(FullName))
-            End Get
-        End Property
+        Friend TocFormat As WdTocFormat = WdTocFormat.wdTOCTemplate
     End Class
 
     Public Class DocumentProperties
@@ -553,7 +518,8 @@ Namespace Microsoft.Office.Interop.Word
             Return Enumerable.Range(1, sideCount).Select(Function(i) Item(i)).GetEnumerator()
         End Function
 
-        ' Page borders: measured from the page edge unless set from the text.
+        Public Property Shadow As Boolean
+        ' Page borders: measured from the page's edge (Word's default) or from the text.
         Public Property DistanceFrom As WdBorderDistanceFrom = WdBorderDistanceFrom.wdBorderDistanceFromPageEdge
     End Class
 
@@ -576,6 +542,77 @@ Namespace Microsoft.Office.Interop.Word
                 ElseIf Not Visible Then
                     LineStyle = WdLineStyle.wdLineStyleSingle
                 End If
+            End Set
+        End Property
+    End Class
+
+    Public Class Template
+        Public ReadOnly Property FullName As String
+        Friend Sub New(fullName As String)
+            Me.FullName = fullName
+        End Sub
+        Public ReadOnly Property Name As String
+            Get
+                Return IO.Path.GetFileName(Document.LocalPath(FullName))
+            End Get
+        End Property
+    End Class
+
+End Namespace
+
+Namespace Microsoft.Office.Core
+
+    ' A document's theme; its colors start as those of Word's default theme (Office).
+    <Serializable>
+    Public Class OfficeTheme
+        Public ReadOnly Property ThemeColorScheme As New ThemeColorScheme
+        Public ReadOnly Property ThemeFontScheme As New ThemeFontScheme
+        ' The theme part of the document's Open XML (only the font scheme's name).
+        Friend Function OpenXml() As String
+            Return "<a:theme><a:fontScheme name=""" & Security.SecurityElement.Escape(ThemeFontScheme.SchemeName) & """/></a:theme>"
+        End Function
+    End Class
+
+    ' The theme's fonts: the name of the font scheme, Word's default (Office) until one is loaded.
+    <Serializable>
+    Public Class ThemeFontScheme
+        Friend SchemeName As String = "Office"
+        ' Takes the font scheme of a theme fonts file (an a:fontScheme element): its name.
+        Public Sub Load(FileName As String)
+            Dim xml As New Xml.XmlDocument()
+            xml.Load(Microsoft.Office.Interop.Word.Document.LocalPath(FileName))
+            SchemeName = xml.DocumentElement.GetAttribute("name")
+        End Sub
+    End Class
+
+    <Serializable>
+    Public Class ThemeColorScheme
+        Private Shared ReadOnly OfficeColors As Integer() = {&H0, &HFFFFFF, &H7D491F, &HE1ECEE, &HBD814F, &H4D50C0, &H59BB9B, &HA26480, &HC6AC4B, &H4696F7, &HFF0000, &H800080}
+        Private ReadOnly values As New Dictionary(Of Integer, Integer)
+        Public ReadOnly Property Count As Integer
+            Get
+                Return OfficeColors.Length
+            End Get
+        End Property
+        Public Function Colors(Index As MsoThemeColorSchemeIndex) As ThemeColor
+            If Not values.ContainsKey(Index) Then values(Index) = OfficeColors(Index - 1)
+            Return New ThemeColor(values, Index)
+        End Function
+    End Class
+
+    Public Class ThemeColor
+        Private ReadOnly values As Dictionary(Of Integer, Integer)
+        Public ReadOnly Property ThemeColorSchemeIndex As MsoThemeColorSchemeIndex
+        Friend Sub New(values As Dictionary(Of Integer, Integer), index As MsoThemeColorSchemeIndex)
+            Me.values = values
+            ThemeColorSchemeIndex = index
+        End Sub
+        Public Property RGB As Integer
+            Get
+                Return values(ThemeColorSchemeIndex)
+            End Get
+            Set(value As Integer)
+                values(ThemeColorSchemeIndex) = value
             End Set
         End Property
     End Class

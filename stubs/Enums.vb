@@ -339,30 +339,6 @@ Namespace Microsoft.Office.Interop.Word
 End Namespace
 
 Namespace Microsoft.Office.Interop.Word
-    Public Enum WdBorderDistanceFrom
-        wdBorderDistanceFromText = 0
-        wdBorderDistanceFromPageEdge = 1
-    End Enum
-    Public Enum WdTocFormat
-        wdTOCTemplate = 0
-        wdTOCClassic = 1
-        wdTOCDistinctive = 2
-        wdTOCFancy = 3
-        wdTOCModern = 4
-        wdTOCFormal = 5
-        wdTOCSimple = 6
-    End Enum
-    Public Enum WdInlineShapeType
-        wdInlineShapeEmbeddedOLEObject = 1
-        wdInlineShapeLinkedOLEObject = 2
-        wdInlineShapePicture = 3
-        wdInlineShapeLinkedPicture = 4
-        wdInlineShapeOLEControlObject = 5
-        wdInlineShapeHorizontalLine = 6
-        wdInlineShapePictureBullet = 9
-        wdInlineShapeChart = 12
-        wdInlineShapeSmartArt = 15
-    End Enum
     Public Enum WdWindowState
         wdWindowStateNormal = 0
         wdWindowStateMaximize = 1
@@ -378,12 +354,14 @@ Namespace Microsoft.Office.Interop.Word
         wdRelativeHorizontalPositionInnerMarginArea = 6
         wdRelativeHorizontalPositionOuterMarginArea = 7
     End Enum
-    Public Enum WdShapePositionRelative
-        wdShapePositionRelativeNone = -999999
+    Public Enum WdPreferredWidthType
+        wdPreferredWidthAuto = 1
+        wdPreferredWidthPercent = 2
+        wdPreferredWidthPoints = 3
     End Enum
-    Public Enum WdExportFormat
-        wdExportFormatPDF = 17
-        wdExportFormatXPS = 18
+    Public Enum WdBorderDistanceFrom
+        wdBorderDistanceFromText = 0
+        wdBorderDistanceFromPageEdge = 1
     End Enum
 End Namespace
 
@@ -407,24 +385,41 @@ Namespace Microsoft.Office.Core
         msoTextEffect = 15
         msoMedia = 16
         msoTextBox = 17
+        msoScriptAnchor = 18
+        msoTable = 19
         msoCanvas = 20
+        msoDiagram = 21
+        msoInk = 22
+        msoInkComment = 23
+        msoSmartArt = 24
     End Enum
     Public Enum MsoAutoShapeType
-        msoShapeMixed = -2
         msoShapeRectangle = 1
+        msoShapeParallelogram = 2
+        msoShapeTrapezoid = 3
+        msoShapeDiamond = 4
         msoShapeRoundedRectangle = 5
+        msoShapeOctagon = 6
+        msoShapeIsoscelesTriangle = 7
+        msoShapeRightTriangle = 8
         msoShapeOval = 9
-        msoShapeHeart = 21
         msoShapeTear = 160
     End Enum
-    Public Enum MsoPresetTextEffect
-        msoTextEffectMixed = -2
-        msoTextEffect1 = 0
-        msoTextEffect2 = 1
-        msoTextEffect3 = 2
+    Public Enum MsoThemeColorSchemeIndex
+        msoThemeDark1 = 1
+        msoThemeLight1 = 2
+        msoThemeDark2 = 3
+        msoThemeLight2 = 4
+        msoThemeAccent1 = 5
+        msoThemeAccent2 = 6
+        msoThemeAccent3 = 7
+        msoThemeAccent4 = 8
+        msoThemeAccent5 = 9
+        msoThemeAccent6 = 10
+        msoThemeHyperlink = 11
+        msoThemeFollowedHyperlink = 12
     End Enum
     Public Enum MsoTextOrientation
-        msoTextOrientationMixed = -2
         msoTextOrientationHorizontal = 1
         msoTextOrientationUpward = 2
         msoTextOrientationDownward = 3
@@ -432,6 +427,41 @@ Namespace Microsoft.Office.Core
         msoTextOrientationVertical = 5
         msoTextOrientationHorizontalRotatedFarEast = 6
     End Enum
+    Public Enum MsoPresetTextEffect
+        msoTextEffect1 = 0
+        msoTextEffect2 = 1
+        msoTextEffect3 = 2
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Interop.Word
+    Public Enum WdTocFormat
+        wdTOCTemplate = 0
+        wdTOCClassic = 1
+        wdTOCDistinctive = 2
+        wdTOCFancy = 3
+        wdTOCModern = 4
+        wdTOCFormal = 5
+        wdTOCSimple = 6
+    End Enum
+    Public Enum WdInlineShapeType
+        wdInlineShapeEmbeddedOLEObject = 1
+        wdInlineShapeLinkedOLEObject = 2
+        wdInlineShapePicture = 3
+        wdInlineShapeLinkedPicture = 4
+        wdInlineShapeOLEControlObject = 5
+        wdInlineShapeHorizontalLine = 6
+        wdInlineShapePictureBullet = 9
+        wdInlineShapeChart = 12
+        wdInlineShapeSmartArt = 15
+    End Enum
+    Public Enum WdExportFormat
+        wdExportFormatPDF = 17
+        wdExportFormatXPS = 18
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Core
     Public Enum MsoGradientStyle
         msoGradientMixed = -2
         msoGradientHorizontal = 1

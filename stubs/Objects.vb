@@ -62,7 +62,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public ReadOnly Property WordOpenXML As String
             Get
-                Return Content.WordOpenXML.Replace("</pkg:package>", Theme.OpenXml() & "</pkg:package>")
+                Return Content.WordOpenXML.Replace("</pkg:package>", DocumentTheme.OpenXml() & "</pkg:package>")
             End Get
         End Property
 
@@ -79,7 +79,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public ReadOnly Property Hyperlinks As Hyperlinks
             Get
-                Return New Hyperlinks(MainStory)
+                Return Content.Hyperlinks
             End Get
         End Property
     End Class
@@ -141,6 +141,12 @@ Namespace Microsoft.Office.Interop.Word
                 Story.Props(i)("SpellingError") = True
             Next
         End Sub
+
+        Public ReadOnly Property Hyperlinks As Hyperlinks
+            Get
+                Return New Hyperlinks(Me)
+            End Get
+        End Property
     End Class
 
     ' A field: its result is the span of characters carrying its FieldData ("F").
@@ -337,15 +343,16 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        ' Moves through the records: first, last, next, previous, or a record number.
+        ' Moves through the records: first, last, next, previous (over the included records), or a
+        ' record number.
         Public Property ActiveRecord As WdMailMergeActiveRecord
             Get
                 Return current
             End Get
             Set(value As WdMailMergeActiveRecord)
                 Select Case value
-                    Case WdMailMergeActiveRecord.wdFirstRecord : current = NextIncluded(0, 1)
-                    Case WdMailMergeActiveRecord.wdLastRecord : current = NextIncluded(records.Count + 1, -1)
+                    Case WdMailMergeActiveRecord.wdFirstRecord : current = Math.Max(1, NextIncluded(0, 1))
+                    Case WdMailMergeActiveRecord.wdLastRecord : current = Math.Min(records.Count, NextIncluded(records.Count + 1, -1))
                     Case WdMailMergeActiveRecord.wdNextRecord : current = NextIncluded(current, 1)
                     Case WdMailMergeActiveRecord.wdPreviousRecord : current = NextIncluded(current, -1)
                     Case Else : If value > 0 Then current = Math.Min(CInt(value), records.Count)
@@ -372,8 +379,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Private ReadOnly excluded As New HashSet(Of Integer)
 
-        ' Whether the active record takes part in the merge; moving to the first, last, next or
-        ' previous record passes over the excluded ones.
+        ' Whether the active record takes part in the merge; an excluded one is skipped.
         Public Property Included As Boolean
             Get
                 Return Not excluded.Contains(current)
@@ -383,14 +389,14 @@ Namespace Microsoft.Office.Interop.Word
             End Set
         End Property
 
-        ' The first included record from one past start in direction step, or where it stands.
-        Private Function NextIncluded(start As Integer, [step] As Integer) As Integer
-            Dim i = start + [step]
+        ' The nearest included record after "from" in direction (1 or -1), else "from".
+        Private Function NextIncluded(from As Integer, direction As Integer) As Integer
+            Dim i = from + direction
             While i >= 1 AndAlso i <= records.Count
                 If Not excluded.Contains(i) Then Return i
-                i += [step]
+                i += direction
             End While
-            Return If(start >= 1 AndAlso start <= records.Count, start, current)
+            Return from
         End Function
     End Class
 
@@ -570,54 +576,13 @@ Namespace Microsoft.Office.Interop.Word
         Public Property TextToDisplay As String = ""
         Friend Story As Story
 
-        ' The characters the link is on: they carry it ("HL").
+        ' A text hyperlink's characters: those carrying it ("HL").
         Public ReadOnly Property Range As Range
             Get
                 Dim span = Story.SpanOf("HL", Me)
                 Return New Range(Story, span(0), span(1))
             End Get
         End Property
-    End Class
-
-    Public Class Hyperlinks
-        Implements IEnumerable
-        Private ReadOnly story As Story
-        Private ReadOnly items As List(Of Object)
-        Friend Sub New(story As Story)
-            Me.story = story
-            items = story.ValuesOf("HL", 0, story.Length)
-        End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return items.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(Index As Object) As Hyperlink
-            Get
-                Return items(CInt(Index) - 1)
-            End Get
-        End Property
-        ' Links a range of text (its text becomes TextToDisplay when given) or an inline picture.
-        Public Function Add(Anchor As Object, Optional Address As Object = Nothing, Optional SubAddress As Object = Nothing, Optional ScreenTip As Object = Nothing,
-                            Optional TextToDisplay As Object = Nothing, Optional Target As Object = Nothing) As Hyperlink
-            Dim link As New Hyperlink With {.Story = story, .Address = If(Address Is Nothing, "", CStr(Address)), .SubAddress = If(SubAddress Is Nothing, "", CStr(SubAddress))}
-            Dim where As Range
-            If TypeOf Anchor Is InlineShape Then
-                DirectCast(Anchor, InlineShape).Hyperlink = link
-                where = DirectCast(Anchor, InlineShape).Range
-            Else
-                where = DirectCast(Anchor, Range)
-                If TextToDisplay IsNot Nothing Then where.Text = CStr(TextToDisplay)
-            End If
-            For i = where.Start To where.End - 1
-                story.Props(i)("HL") = link
-            Next
-            link.TextToDisplay = where.Text
-            Return link
-        End Function
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return items.GetEnumerator()
-        End Function
     End Class
 
     Public Class InlineShapes
@@ -671,36 +636,27 @@ Namespace Microsoft.Office.Interop.Word
         Public Property AutoShapeType As Integer = Microsoft.Office.Core.MsoAutoShapeType.msoShapeRectangle
         Public Property Rotation As Single
         Public Property RelativeHorizontalPosition As WdRelativeHorizontalPosition = WdRelativeHorizontalPosition.wdRelativeHorizontalPositionColumn
-        ' A percentage of the RelativeHorizontalPosition area; none until set.
-        Public Property LeftRelative As Single = WdShapePositionRelative.wdShapePositionRelativeNone
+        ' A position relative to RelativeHorizontalPosition, in percent; none by default.
+        Public Property LeftRelative As Single = -999999
         Friend AnchorRange As Range
-        Private frame As TextFrame
-        Private effect As TextEffectFormat
-
-        ' The paragraph range the shape is anchored to (as given when it was added).
         Public ReadOnly Property Anchor As Range
             Get
                 Return AnchorRange
             End Get
         End Property
+        Public Property Hyperlink As Hyperlink
+        Public ReadOnly Property TextEffect As New TextEffectFormat
+        Private frameStory As Story
 
-        ' The shape's own text, a story of its own ending in a paragraph mark.
+        ' The shape's own text (a text box's, or a drawing's added text).
         Public ReadOnly Property TextFrame As TextFrame
             Get
-                If frame Is Nothing Then frame = New TextFrame(New Story(If(AnchorRange Is Nothing, Nothing, AnchorRange.Story.Doc), WdStoryType.wdTextFrameStory, True))
-                Return frame
-            End Get
-        End Property
-
-        Public ReadOnly Property TextEffect As TextEffectFormat
-            Get
-                If effect Is Nothing Then effect = New TextEffectFormat
-                Return effect
+                If frameStory Is Nothing Then frameStory = New Story(If(Anchor Is Nothing, Nothing, Anchor.Story.Doc), WdStoryType.wdTextFrameStory, True)
+                Return New TextFrame(frameStory)
             End Get
         End Property
     End Class
 
-    <Serializable>
     Public Class TextFrame
         Private ReadOnly story As Story
         Friend Sub New(story As Story)
@@ -713,19 +669,62 @@ Namespace Microsoft.Office.Interop.Word
         End Property
         Public ReadOnly Property HasText As Integer
             Get
-                Return If(story.Slice(0, story.Length).Trim(vbCr) <> "", Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoFalse)
+                Return If(story.Slice(0, story.Length).Trim(vbCr) <> "", -1, 0)
             End Get
         End Property
     End Class
 
-    ' WordArt: its text and font.
+    ' WordArt's text and font (a watermark is WordArt in the header).
     <Serializable>
     Public Class TextEffectFormat
         Public Property Text As String = ""
         Public Property FontName As String = ""
-        Public Property FontSize As Single = 36
+        Public Property FontSize As Single
         Public Property FontBold As Integer
         Public Property FontItalic As Integer
+    End Class
+
+    Public Class Hyperlinks
+        Implements IEnumerable
+        Private ReadOnly range As Range
+        Private ReadOnly items As List(Of Object)
+        Friend Sub New(range As Range)
+            Me.range = range
+            items = range.Story.ValuesOf("HL", range.Start, range.End)
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Hyperlink
+            Get
+                Return items(Index - 1)
+            End Get
+        End Property
+        ' On a range, its characters become the link (showing TextToDisplay when given); on a
+        ' picture or shape, the object links.
+        Public Function Add(Anchor As Object, Optional Address As Object = Nothing, Optional SubAddress As Object = Nothing, Optional ScreenTip As Object = Nothing,
+                            Optional TextToDisplay As Object = Nothing, Optional Target As Object = Nothing) As Hyperlink
+            Dim link As New Hyperlink With {.Address = If(Address Is Nothing, "", CStr(Address)), .SubAddress = If(SubAddress Is Nothing, "", CStr(SubAddress))}
+            If TypeOf Anchor Is InlineShape Then
+                DirectCast(Anchor, InlineShape).Hyperlink = link
+            ElseIf TypeOf Anchor Is Shape Then
+                DirectCast(Anchor, Shape).Hyperlink = link
+            Else
+                Dim where = DirectCast(Anchor, Range)
+                If TextToDisplay IsNot Nothing Then where.Text = CStr(TextToDisplay)
+                link.Story = where.Story
+                link.TextToDisplay = where.Text
+                For i = where.Start To where.End - 1
+                    where.Story.Props(i)("HL") = link
+                Next
+            End If
+            Return link
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
     End Class
 
     <Serializable>
@@ -752,34 +751,36 @@ Namespace Microsoft.Office.Interop.Word
             Return items.GetEnumerator()
         End Function
 
+        Private Function Added(type As Microsoft.Office.Core.MsoShapeType, left As Object, top As Object, width As Object, height As Object, anchor As Object) As Shape
+            Dim s As New Shape With {.Type = type, .Name = "Shape " & (items.Count + 1), .AnchorRange = anchor}
+            If left IsNot Nothing Then s.Left = CSng(left)
+            If top IsNot Nothing Then s.Top = CSng(top)
+            If width IsNot Nothing Then s.Width = CSng(width)
+            If height IsNot Nothing Then s.Height = CSng(height)
+            items.Add(s)
+            Return s
+        End Function
+
         Public Function AddPicture(FileName As String, Optional LinkToFile As Object = Nothing, Optional SaveWithDocument As Object = Nothing, Optional Left As Object = Nothing,
                                    Optional Top As Object = Nothing, Optional Width As Object = Nothing, Optional Height As Object = Nothing, Optional Anchor As Object = Nothing) As Shape
-            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoPicture, .Name = "Picture " & (items.Count + 1), .AlternativeText = IO.Path.GetFileName(Document.LocalPath(FileName)), .AnchorRange = Anchor}
-            If Left IsNot Nothing Then s.Left = CSng(Left)
-            If Top IsNot Nothing Then s.Top = CSng(Top)
-            If Width IsNot Nothing Then s.Width = CSng(Width)
-            If Height IsNot Nothing Then s.Height = CSng(Height)
-            items.Add(s)
+            Dim s = Added(Microsoft.Office.Core.MsoShapeType.msoPicture, Left, Top, Width, Height, Anchor)
+            s.AlternativeText = IO.Path.GetFileName(Document.LocalPath(FileName))
             Return s
         End Function
 
-        Public Function AddTextbox(Orientation As Integer, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
-            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoTextBox, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Text Box " & (items.Count + 1), .AnchorRange = Anchor}
-            items.Add(s)
-            Return s
+        Public Function AddTextbox(Orientation As Microsoft.Office.Core.MsoTextOrientation, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
+            Return Added(Microsoft.Office.Core.MsoShapeType.msoTextBox, Left, Top, Width, Height, Anchor)
         End Function
 
-        Public Function AddTextEffect(PresetTextEffect As Integer, Text As String, FontName As String, FontSize As Single, FontBold As Integer, FontItalic As Integer,
-                                      Left As Single, Top As Single, Optional Anchor As Object = Nothing) As Shape
-            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoTextEffect, .Left = Left, .Top = Top, .Name = "WordArt " & (items.Count + 1), .AnchorRange = Anchor}
-            With s.TextEffect
-                .Text = Text
-                .FontName = FontName
-                .FontSize = FontSize
-                .FontBold = FontBold
-                .FontItalic = FontItalic
-            End With
-            items.Add(s)
+        Public Function AddTextEffect(PresetTextEffect As Microsoft.Office.Core.MsoPresetTextEffect, Text As String, FontName As String, FontSize As Single,
+                                      FontBold As Microsoft.Office.Core.MsoTriState, FontItalic As Microsoft.Office.Core.MsoTriState, Left As Single, Top As Single,
+                                      Optional Anchor As Object = Nothing) As Shape
+            Dim s = Added(Microsoft.Office.Core.MsoShapeType.msoTextEffect, Left, Top, Nothing, Nothing, Anchor)
+            s.TextEffect.Text = Text
+            s.TextEffect.FontName = FontName
+            s.TextEffect.FontSize = FontSize
+            s.TextEffect.FontBold = FontBold
+            s.TextEffect.FontItalic = FontItalic
             Return s
         End Function
     End Class
@@ -1072,8 +1073,8 @@ Namespace Microsoft.Office.Interop.Word
         ' The \t switch: "style,level,style,level...".
         Friend AddedStyles As String = ""
 
-        ' The TOC level of a paragraph: its heading level within Upper..Lower when heading styles
-        ' are used, or the level given to its style in AddedStyles; 0 when it is left out.
+        ' A paragraph's TOC level: its heading level within Upper..Lower when heading styles are
+        ' used, or the level AddedStyles gives its style; 0 when it is left out.
         Private Function EntryLevel(p As Paragraph) As Integer
             Dim level = 0
             If UseHeadingStyles AndAlso p.OutlineLevel >= UpperHeadingLevel AndAlso p.OutlineLevel <= LowerHeadingLevel Then level = p.OutlineLevel
@@ -1161,26 +1162,4 @@ Namespace Microsoft.Office.Interop.Word
         End Function
     End Class
 
-End Namespace
-
-Namespace Microsoft.Office.Core
-    ' A document's theme; only its font scheme is kept.
-    <Serializable>
-    Public Class OfficeTheme
-        Public ReadOnly Property ThemeFontScheme As New ThemeFontScheme
-        Friend Function OpenXml() As String
-            Return "<a:theme><a:fontScheme name=""" & Security.SecurityElement.Escape(ThemeFontScheme.SchemeName) & """/></a:theme>"
-        End Function
-    End Class
-
-    <Serializable>
-    Public Class ThemeFontScheme
-        Friend SchemeName As String = "Office"
-        ' Takes the font scheme of a theme fonts file (an a:fontScheme element): its name.
-        Public Sub Load(FileName As String)
-            Dim xml As New Xml.XmlDocument()
-            xml.Load(FileName.Replace("\"c, IO.Path.DirectorySeparatorChar))
-            SchemeName = xml.DocumentElement.GetAttribute("name")
-        End Sub
-    End Class
 End Namespace
