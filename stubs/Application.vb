@@ -294,6 +294,8 @@ Namespace Microsoft.Office.Interop.Word
                 paths(Path) = value
             End Set
         End Property
+
+        Public Property ContextualSpeller As Boolean = True
     End Class
 
     Public Class Panes

@@ -252,6 +252,8 @@ Namespace Microsoft.Office.Interop.Word
                 Call New BinaryFormatter().Serialize(stream, Me)
             End Using
         End Sub
+
+        Friend TocFormat As WdTocFormat = WdTocFormat.wdTOCTemplate
     End Class
 
     Public Class DocumentProperties

@@ -58,6 +58,7 @@ Namespace Microsoft.Office.Interop.Word
         wdFieldPage = 33
         wdFieldMergeField = 59
         wdFieldHyperlink = 88
+        wdFieldBibliography = 97
     End Enum
     Public Enum WdHeaderFooterIndex
         wdHeaderFooterPrimary = 1
@@ -312,6 +313,7 @@ Namespace Microsoft.Office.Interop.Word
         wdFormatDocumentDefault = 16
         wdFormatPDF = 17
         wdFormatXPS = 18
+        wdFormatXMLTemplate = 14
     End Enum
     Public Enum WdListGalleryType
         wdBulletGallery = 1
@@ -402,6 +404,7 @@ Namespace Microsoft.Office.Core
         msoShapeIsoscelesTriangle = 7
         msoShapeRightTriangle = 8
         msoShapeOval = 9
+        msoShapeTear = 160
     End Enum
     Public Enum MsoThemeColorSchemeIndex
         msoThemeDark1 = 1
@@ -489,6 +492,26 @@ Namespace Microsoft.Office.Interop.Word
         wdTypeTextBox = 10
         wdTypeCustomTextBox = 24
     End Enum
+    Public Enum WdTocFormat
+        wdTOCTemplate = 0
+        wdTOCClassic = 1
+        wdTOCDistinctive = 2
+        wdTOCFancy = 3
+        wdTOCModern = 4
+        wdTOCFormal = 5
+        wdTOCSimple = 6
+    End Enum
+    Public Enum WdInlineShapeType
+        wdInlineShapeEmbeddedOLEObject = 1
+        wdInlineShapeLinkedOLEObject = 2
+        wdInlineShapePicture = 3
+        wdInlineShapeLinkedPicture = 4
+        wdInlineShapeOLEControlObject = 5
+        wdInlineShapeHorizontalLine = 6
+        wdInlineShapePictureBullet = 9
+        wdInlineShapeChart = 12
+        wdInlineShapeSmartArt = 15
+    End Enum
     Public Enum WdExportFormat
         wdExportFormatPDF = 17
         wdExportFormatXPS = 18
@@ -513,5 +536,15 @@ Namespace Microsoft.Office.Core
         msoCameraIsometricOffAxis2Left = 31
         msoCameraIsometricOffAxis2Right = 32
         msoCameraIsometricOffAxis2Top = 33
+    End Enum
+    Public Enum MsoGradientStyle
+        msoGradientMixed = -2
+        msoGradientHorizontal = 1
+        msoGradientVertical = 2
+        msoGradientDiagonalUp = 3
+        msoGradientDiagonalDown = 4
+        msoGradientFromCorner = 5
+        msoGradientFromTitle = 6
+        msoGradientFromCenter = 7
     End Enum
 End Namespace

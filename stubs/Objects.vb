@@ -76,6 +76,7 @@ Namespace Microsoft.Office.Interop.Word
                 Fields.Show(MainStory, span(0), span(1), shown, data)
             Next
         End Sub
+
     End Class
 
     Partial Public Class Range
@@ -446,6 +447,8 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub Delete()
             doc.CommentList.Remove(Me)
         End Sub
+
+        Public Property Initial As String = ""
     End Class
 
     Public Class Comments
@@ -557,6 +560,8 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub Delete()
             Range.Delete()
         End Sub
+
+        Public ReadOnly Property Type As WdInlineShapeType = WdInlineShapeType.wdInlineShapePicture
     End Class
 
     <Serializable>
@@ -1035,12 +1040,15 @@ Namespace Microsoft.Office.Interop.Word
             Dim span = Story.SpanOf("TOC", Me)
             Dim entries = ""
             Dim doc = Story.Doc
+            Dim levels As New List(Of Integer)
             For Each p As Paragraph In doc.Paragraphs
                 Dim r = p.Range
                 If r.Start >= span(0) AndAlso r.Start < span(1) Then Continue For
-                If p.OutlineLevel >= UpperHeadingLevel AndAlso p.OutlineLevel <= LowerHeadingLevel Then
+                Dim level = EntryLevel(p)
+                If level > 0 Then
                     Dim page = doc.PageOf(r.Start)
                     entries &= r.Text.TrimEnd(vbCr, Chr(12)) & If(IncludePageNumbers, vbTab & page, "") & vbCr
+                    levels.Add(level)
                 End If
             Next
             If entries = "" Then entries = "目次項目が見つかりません。" & vbCr
@@ -1048,11 +1056,32 @@ Namespace Microsoft.Office.Interop.Word
             For i = span(0) To span(0) + entries.Length - 1
                 Story.Props(i)("TOC") = Me
             Next
+            Dim mark = span(0) - 1
+            For Each level In levels
+                mark = Story.Text.ToString().IndexOf(vbCr, mark + 1)
+                Story.Props(mark)("P.Style") = "目次 " & level
+            Next
         End Sub
 
         Public Sub Delete()
             Range.Delete()
         End Sub
+
+        Friend UseHeadingStyles As Boolean = True
+        ' The \t switch: "style,level,style,level...".
+        Friend AddedStyles As String = ""
+
+        ' A paragraph's TOC level: its heading level within Upper..Lower when heading styles are
+        ' used, or the level AddedStyles gives its style; 0 when it is left out.
+        Private Function EntryLevel(p As Paragraph) As Integer
+            Dim level = 0
+            If UseHeadingStyles AndAlso p.OutlineLevel >= UpperHeadingLevel AndAlso p.OutlineLevel <= LowerHeadingLevel Then level = p.OutlineLevel
+            Dim parts = AddedStyles.Split(","c)
+            For i = 0 To parts.Length - 2 Step 2
+                If parts(i).Trim() = DirectCast(p.Style, Style).NameLocal Then level = CInt(parts(i + 1))
+            Next
+            Return level
+        End Function
     End Class
 
     Public Class TablesOfContents
@@ -1075,8 +1104,11 @@ Namespace Microsoft.Office.Interop.Word
         End Property
         Public Function Add(Range As Range, Optional UseHeadingStyles As Object = Nothing, Optional UpperHeadingLevel As Object = Nothing, Optional LowerHeadingLevel As Object = Nothing,
                             Optional UseFields As Object = Nothing, Optional TableID As Object = Nothing, Optional RightAlignPageNumbers As Object = Nothing,
-                            Optional IncludePageNumbers As Object = Nothing) As TableOfContents
+                            Optional IncludePageNumbers As Object = Nothing, Optional AddedStyles As Object = Nothing, Optional UseHyperlinks As Object = Nothing,
+                            Optional HidePageNumbersInWeb As Object = Nothing, Optional UseOutlineLevels As Object = Nothing) As TableOfContents
             Dim toc As New TableOfContents With {.Story = doc.MainStory}
+            If UseHeadingStyles IsNot Nothing Then toc.UseHeadingStyles = CBool(UseHeadingStyles)
+            If AddedStyles IsNot Nothing Then toc.AddedStyles = CStr(AddedStyles)
             If UpperHeadingLevel IsNot Nothing Then toc.UpperHeadingLevel = CInt(UpperHeadingLevel)
             If LowerHeadingLevel IsNot Nothing Then toc.LowerHeadingLevel = CInt(LowerHeadingLevel)
             If RightAlignPageNumbers IsNot Nothing Then toc.RightAlignPageNumbers = CBool(RightAlignPageNumbers)
@@ -1089,6 +1121,16 @@ Namespace Microsoft.Office.Interop.Word
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
         End Function
+
+        ' The format (Classic, Formal ...) of the document's tables of contents.
+        Public Property Format As WdTocFormat
+            Get
+                Return doc.TocFormat
+            End Get
+            Set(value As WdTocFormat)
+                doc.TocFormat = value
+            End Set
+        End Property
     End Class
 
     ' The runs of characters marked as spelling errors.
