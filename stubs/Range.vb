@@ -44,8 +44,10 @@ Namespace Microsoft.Office.Interop.Word
                 Return Story.Slice(startPos, endPos)
             End Get
             Set(value As String)
-                Story.Replace(startPos, endPos, value)
-                endPos = Math.Min(startPos + value.Length, Story.Length)
+                ' A cell's range keeps its end-of-cell mark, as in Word.
+                Dim kept = If(endPos - startPos >= 2 AndAlso Story.Slice(endPos - 2, endPos) = vbCr & Chr(7) AndAlso Story.CharProps(startPos).ContainsKey("T"), 2, 0)
+                Story.Replace(startPos, endPos - kept, value)
+                endPos = Math.Min(startPos + value.Length + kept, Story.Length)
             End Set
         End Property
 
