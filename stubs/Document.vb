@@ -139,6 +139,8 @@ Namespace Microsoft.Office.Interop.Word
             Dim path = LocalPath(If(FileName Is Nothing, documentName, CStr(FileName)))
             If IO.Path.GetExtension(path) = "" Then path &= ".docx"
             If Password IsNot Nothing Then Me.Password = CStr(Password)
+            If WritePassword IsNot Nothing Then WritePasswordValue = CStr(WritePassword)
+            If FileFormat IsNot Nothing Then SaveFormatValue = CInt(FileFormat)
             SetFile(path)
             Write(path)
         End Sub
@@ -195,28 +197,72 @@ Namespace Microsoft.Office.Interop.Word
             Return sections(sections.Count)
         End Function
 
+        Private attachedTemplatePath As String = "Normal.dotm"
+
+        ' The template the document is based on; set by its name or path, or by a Template.
+        Public Property AttachedTemplate As Object
+            Get
+                Return New Template(attachedTemplatePath)
+            End Get
+            Set(value As Object)
+                attachedTemplatePath = If(TypeOf value Is Template, DirectCast(value, Template).FullName, CStr(value))
+            End Set
+        End Property
+
+        Public ReadOnly Property DocumentTheme As New Microsoft.Office.Core.OfficeTheme
+
+        ' The write password (kept, as Word keeps it, with the saved file), the file format and
+        ' the footnotes' number style.
+        Friend WritePasswordValue As String = ""
+        Friend SaveFormatValue As Integer = WdSaveFormat.wdFormatXMLDocument
+        Friend FootnoteNumberStyle As WdNoteNumberStyle = WdNoteNumberStyle.wdNoteNumberStyleArabic
+
+        Public ReadOnly Property WriteReserved As Boolean
+            Get
+                Return WritePasswordValue <> ""
+            End Get
+        End Property
+
+        Public ReadOnly Property SaveFormat As Integer
+            Get
+                Return SaveFormatValue
+            End Get
+        End Property
+
+        Public ReadOnly Property Hyperlinks As Hyperlinks
+            Get
+                Return Content.Hyperlinks
+            End Get
+        End Property
+
+        Public ReadOnly Property Footnotes As Footnotes
+            Get
+                Return New Footnotes(Me)
+            End Get
+        End Property
+
+        ' Writes the document to OutputFileName in the stand-in's own form; the document keeps its
+        ' own name and file.
+        Public Sub ExportAsFixedFormat(OutputFileName As String, ExportFormat As WdExportFormat, Optional OpenAfterExport As Boolean = False,
+                                       Optional OptimizeFor As Object = Nothing, Optional Range As Object = Nothing, Optional From As Object = Nothing,
+                                       Optional [To] As Object = Nothing, Optional Item As Object = Nothing, Optional IncludeDocProps As Boolean = False,
+                                       Optional KeepIRM As Boolean = True, Optional CreateBookmarks As Object = Nothing, Optional DocStructureTags As Boolean = True,
+                                       Optional BitmapMissingFonts As Boolean = True, Optional UseISO19005_1 As Boolean = False, Optional FixedFormatExtClassPtr As Object = Nothing)
+            Using stream = File.Create(LocalPath(OutputFileName))
+                Call New BinaryFormatter().Serialize(stream, Me)
+            End Using
+        End Sub
+
+        Friend TocFormat As WdTocFormat = WdTocFormat.wdTOCTemplate
+
         ' The list formatting of styles, by local name (Style.LinkToListTemplate).
         Friend ReadOnly StyleLists As New Dictionary(Of String, ListTemplate)
-        Private ReadOnly theme As New Microsoft.Office.Core.OfficeTheme
 
         Public ReadOnly Property Styles As Styles
             Get
                 Return New Styles(Me)
             End Get
         End Property
-
-        Public ReadOnly Property DocumentTheme As Microsoft.Office.Core.OfficeTheme
-            Get
-                Return theme
-            End Get
-        End Property
-
-        ' The theme part of the document's Open XML: the names of its font and effect schemes.
-        Friend Function ThemeXml() As String
-            Return "<pkg:part pkg:name=""/word/theme/theme1.xml""><a:theme name=""Office Theme""><a:themeElements><a:fontScheme name=""" &
-                Security.SecurityElement.Escape(theme.ThemeFontScheme.Name) & """/><a:fmtScheme name=""" & Security.SecurityElement.Escape(theme.ThemeEffectScheme.Name) &
-                """/></a:themeElements></a:theme></pkg:part>"
-        End Function
     End Class
 
     Public Class DocumentProperties
@@ -476,6 +522,7 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub SetCount(NumColumns As Integer)
             Count = NumColumns
         End Sub
+        Public Property LineBetween As Integer
     End Class
 
     ' Borders by side: index 1 to 4 are top, left, bottom, right; or a WdBorderType.
@@ -512,6 +559,10 @@ Namespace Microsoft.Office.Interop.Word
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Enumerable.Range(1, sideCount).Select(Function(i) Item(i)).GetEnumerator()
         End Function
+
+        Public Property Shadow As Boolean
+        ' Page borders: measured from the page's edge (Word's default) or from the text.
+        Public Property DistanceFrom As WdBorderDistanceFrom = WdBorderDistanceFrom.wdBorderDistanceFromPageEdge
     End Class
 
     ' A border is visible once it has a line or an art style.
@@ -537,30 +588,102 @@ Namespace Microsoft.Office.Interop.Word
         End Property
     End Class
 
+    Public Class Template
+        Public ReadOnly Property FullName As String
+        Friend Sub New(fullName As String)
+            Me.FullName = fullName
+        End Sub
+        Public ReadOnly Property Name As String
+            Get
+                Return IO.Path.GetFileName(Document.LocalPath(FullName))
+            End Get
+        End Property
+        Public ReadOnly Property BuildingBlockEntries As New BuildingBlockEntries
+    End Class
+
 End Namespace
 
 Namespace Microsoft.Office.Core
-    ' A document's theme. Loading a scheme file takes the scheme's name from the file's name, as
-    ' Word's own scheme files are named after their schemes (Theme Fonts\Angles.xml ...).
+
+    ' A document's theme; its colors start as those of Word's default theme (Office).
     <Serializable>
     Public Class OfficeTheme
+        Public ReadOnly Property ThemeColorScheme As New ThemeColorScheme
         Public ReadOnly Property ThemeFontScheme As New ThemeFontScheme
+
+        ' The theme part of the document's Open XML: the names of its color, font and effect schemes.
+        Friend Function OpenXml() As String
+            Return "<pkg:part pkg:name=""/word/theme/theme1.xml""><a:theme><a:themeElements><a:clrScheme name=""" & Security.SecurityElement.Escape(ThemeColorScheme.Name) &
+                """/><a:fontScheme name=""" & Security.SecurityElement.Escape(ThemeFontScheme.Name) & """/><a:fmtScheme name=""" & Security.SecurityElement.Escape(ThemeEffectScheme.Name) &
+                """/></a:themeElements></a:theme></pkg:part>"
+        End Function
+
+        ' The name attribute of the theme file's first element of that tag.
+        Friend Shared Function SchemeName(fileName As String, tag As String) As String
+            Dim content = IO.File.ReadAllText(Microsoft.Office.Interop.Word.Document.LocalPath(fileName))
+            Dim m = System.Text.RegularExpressions.Regex.Match(content, "<" & tag & "\s[^>]*?\bname=""([^""]*)""")
+            If Not m.Success Then Throw New System.Runtime.InteropServices.COMException("Not a theme file: " & fileName)
+            Return m.Groups(1).Value
+        End Function
         Public ReadOnly Property ThemeEffectScheme As New ThemeEffectScheme
     End Class
 
     <Serializable>
-    Public Class ThemeFontScheme
+    Public Class ThemeColorScheme
+        Private Shared ReadOnly OfficeColors As Integer() = {&H0, &HFFFFFF, &H7D491F, &HE1ECEE, &HBD814F, &H4D50C0, &H59BB9B, &HA26480, &HC6AC4B, &H4696F7, &HFF0000, &H800080}
+        Private ReadOnly values As New Dictionary(Of Integer, Integer)
+        Public ReadOnly Property Count As Integer
+            Get
+                Return OfficeColors.Length
+            End Get
+        End Property
+        Public Function Colors(Index As MsoThemeColorSchemeIndex) As ThemeColor
+            If Not values.ContainsKey(Index) Then values(Index) = OfficeColors(Index - 1)
+            Return New ThemeColor(values, Index)
+        End Function
+
+        ' Loading a theme colors file (Theme Colors\*.xml) takes its scheme's name.
         Friend Name As String = "Office"
         Public Sub Load(FileName As String)
-            Name = IO.Path.GetFileNameWithoutExtension(FileName.Replace("\"c, "/"c))
+            Name = OfficeTheme.SchemeName(FileName, "a:clrScheme")
         End Sub
     End Class
 
+    Public Class ThemeColor
+        Private ReadOnly values As Dictionary(Of Integer, Integer)
+        Public ReadOnly Property ThemeColorSchemeIndex As MsoThemeColorSchemeIndex
+        Friend Sub New(values As Dictionary(Of Integer, Integer), index As MsoThemeColorSchemeIndex)
+            Me.values = values
+            ThemeColorSchemeIndex = index
+        End Sub
+        Public Property RGB As Integer
+            Get
+                Return values(ThemeColorSchemeIndex)
+            End Get
+            Set(value As Integer)
+                values(ThemeColorSchemeIndex) = value
+            End Set
+        End Property
+    End Class
+
+    ' The theme's fonts; loading a theme fonts file (Theme Fonts\*.xml) takes its scheme's name.
+    <Serializable>
+    Public Class ThemeFontScheme
+        Friend Name As String = "Office"
+        Public Sub Load(FileName As String)
+            Name = OfficeTheme.SchemeName(FileName, "a:fontScheme")
+        End Sub
+    End Class
+
+
+    ' The theme's effects; loading a theme effects file (Theme Effects\*.eftx) takes its scheme's
+    ' name (its format scheme).
     <Serializable>
     Public Class ThemeEffectScheme
         Friend Name As String = "Office"
         Public Sub Load(FileName As String)
-            Name = IO.Path.GetFileNameWithoutExtension(FileName.Replace("\"c, "/"c))
+            Name = OfficeTheme.SchemeName(FileName, "a:fmtScheme")
         End Sub
     End Class
+
 End Namespace

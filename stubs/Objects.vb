@@ -62,7 +62,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public ReadOnly Property WordOpenXML As String
             Get
-                Return Content.WordOpenXML
+                Return Content.WordOpenXML.Replace("</pkg:package>", DocumentTheme.OpenXml() & "</pkg:package>")
             End Get
         End Property
 
@@ -77,11 +77,6 @@ Namespace Microsoft.Office.Interop.Word
             Next
         End Sub
 
-        Public ReadOnly Property Hyperlinks As Hyperlinks
-            Get
-                Return Content.Hyperlinks
-            End Get
-        End Property
     End Class
 
     Partial Public Class Range
@@ -130,7 +125,7 @@ Namespace Microsoft.Office.Interop.Word
                     Next
                     xml.Append("<w:t>" & Security.SecurityElement.Escape(p.Range.Text) & "</w:t></w:p>")
                 Next
-                Return xml.Append("</w:body>" & If(Story.Doc Is Nothing, "", Story.Doc.ThemeXml()) & "</pkg:package>").ToString()
+                Return xml.Append("</w:body></pkg:package>").ToString()
             End Get
         End Property
 
@@ -144,7 +139,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public ReadOnly Property Hyperlinks As Hyperlinks
             Get
-                Return New Hyperlinks(Story, Start, [End])
+                Return New Hyperlinks(Me)
             End Get
         End Property
     End Class
@@ -343,17 +338,18 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        ' Moves through the records: first, last, next, previous, or a record number.
+        ' Moves through the records: first, last, next, previous (over the included records), or a
+        ' record number.
         Public Property ActiveRecord As WdMailMergeActiveRecord
             Get
                 Return current
             End Get
             Set(value As WdMailMergeActiveRecord)
                 Select Case value
-                    Case WdMailMergeActiveRecord.wdFirstRecord : current = 1
-                    Case WdMailMergeActiveRecord.wdLastRecord : current = records.Count
-                    Case WdMailMergeActiveRecord.wdNextRecord : current = Math.Min(current + 1, records.Count)
-                    Case WdMailMergeActiveRecord.wdPreviousRecord : current = Math.Max(current - 1, 1)
+                    Case WdMailMergeActiveRecord.wdFirstRecord : current = Math.Max(1, NextIncluded(0, 1))
+                    Case WdMailMergeActiveRecord.wdLastRecord : current = Math.Min(records.Count, NextIncluded(records.Count + 1, -1))
+                    Case WdMailMergeActiveRecord.wdNextRecord : current = NextIncluded(current, 1)
+                    Case WdMailMergeActiveRecord.wdPreviousRecord : current = NextIncluded(current, -1)
                     Case Else : If value > 0 Then current = Math.Min(CInt(value), records.Count)
                 End Select
                 doc.RefreshMergeFields()
@@ -374,6 +370,28 @@ Namespace Microsoft.Office.Interop.Word
         Friend Function Value(fieldName As String) As String
             If current < 1 OrElse current > records.Count OrElse Not records(current - 1).ContainsKey(fieldName) Then Return ""
             Return records(current - 1)(fieldName)
+        End Function
+
+        Private ReadOnly excluded As New HashSet(Of Integer)
+
+        ' Whether the active record takes part in the merge; an excluded one is skipped.
+        Public Property Included As Boolean
+            Get
+                Return Not excluded.Contains(current)
+            End Get
+            Set(value As Boolean)
+                If value Then excluded.Remove(current) Else excluded.Add(current)
+            End Set
+        End Property
+
+        ' The nearest included record after "from" in direction (1 or -1), else "from".
+        Private Function NextIncluded(from As Integer, direction As Integer) As Integer
+            Dim i = from + direction
+            While i >= 1 AndAlso i <= records.Count
+                If Not excluded.Contains(i) Then Return i
+                i += direction
+            End While
+            Return from
         End Function
     End Class
 
@@ -429,6 +447,8 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub Delete()
             doc.CommentList.Remove(Me)
         End Sub
+
+        Public Property Initial As String = ""
     End Class
 
     Public Class Comments
@@ -541,6 +561,8 @@ Namespace Microsoft.Office.Interop.Word
             Range.Delete()
         End Sub
 
+        Public ReadOnly Property Type As WdInlineShapeType = WdInlineShapeType.wdInlineShapePicture
+
         Private ReadOnly pictureStore As New PlainStore
         Private recolor As String = ""
         Public ReadOnly Property Fill As FillFormat
@@ -576,20 +598,15 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Address As String = ""
         Public Property SubAddress As String = ""
         Public Property TextToDisplay As String = ""
-
-        ' A hyperlink in the text: the characters carrying it ("HL").
         Friend Story As Story
+
+        ' A text hyperlink's characters: those carrying it ("HL").
         Public ReadOnly Property Range As Range
             Get
                 Dim span = Story.SpanOf("HL", Me)
                 Return New Range(Story, span(0), span(1))
             End Get
         End Property
-        Public Sub Delete()
-            For Each p In Story.Props
-                If p.ContainsKey("HL") AndAlso p("HL") Is Me Then p.Remove("HL")
-            Next
-        End Sub
     End Class
 
     Public Class InlineShapes
@@ -640,15 +657,114 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Private frame As TextFrame
-        Public ReadOnly Property WrapFormat As New WrapFormat
-        ' The shape's text (a text box's, or WordArt's).
-        Public ReadOnly Property TextFrame As TextFrame
+        Public Property AutoShapeType As Integer = Microsoft.Office.Core.MsoAutoShapeType.msoShapeRectangle
+        Public Property Rotation As Single
+        Public Property RelativeHorizontalPosition As WdRelativeHorizontalPosition = WdRelativeHorizontalPosition.wdRelativeHorizontalPositionColumn
+        ' A position relative to RelativeHorizontalPosition, in percent; none by default.
+        Public Property LeftRelative As Single = -999999
+        Friend AnchorRange As Range
+        Public ReadOnly Property Anchor As Range
             Get
-                If frame Is Nothing Then frame = New TextFrame
-                Return frame
+                Return AnchorRange
             End Get
         End Property
+        Public Property Hyperlink As Hyperlink
+        Public ReadOnly Property TextEffect As New TextEffectFormat
+        Private frameStory As Story
+
+        ' The shape's own text (a text box's, or a drawing's added text).
+        Public ReadOnly Property TextFrame As TextFrame
+            Get
+                If frameStory Is Nothing Then frameStory = New Story(If(Anchor Is Nothing, Nothing, Anchor.Story.Doc), WdStoryType.wdTextFrameStory, True)
+                Return New TextFrame(frameStory) With {.Owner = Me}
+            End Get
+        End Property
+        Public ReadOnly Property ThreeD As New ThreeDFormat
+        Public ReadOnly Property WrapFormat As New WrapFormat
+        Public ReadOnly Property SoftEdge As New SoftEdgeFormat
+
+        ' What belongs to the shape's text frame (its orientation).
+        Friend ReadOnly FrameStore As New PlainStore
+    End Class
+
+    Public Class TextFrame
+        Private ReadOnly story As Story
+        Friend Sub New(story As Story)
+            Me.story = story
+        End Sub
+        Public ReadOnly Property TextRange As Range
+            Get
+                Return New Range(story, 0, story.Length)
+            End Get
+        End Property
+        Public ReadOnly Property HasText As Integer
+            Get
+                Return If(story.Slice(0, story.Length).Trim(vbCr) <> "", -1, 0)
+            End Get
+        End Property
+
+        Friend Owner As Shape
+        Public Property Orientation As Microsoft.Office.Core.MsoTextOrientation
+            Get
+                Return If(Owner Is Nothing, Microsoft.Office.Core.MsoTextOrientation.msoTextOrientationHorizontal, Owner.FrameStore.GetValue("Orientation", Microsoft.Office.Core.MsoTextOrientation.msoTextOrientationHorizontal))
+            End Get
+            Set(value As Microsoft.Office.Core.MsoTextOrientation)
+                Owner.FrameStore.SetValue("Orientation", value)
+            End Set
+        End Property
+    End Class
+
+    ' WordArt's text and font (a watermark is WordArt in the header).
+    <Serializable>
+    Public Class TextEffectFormat
+        Public Property Text As String = ""
+        Public Property FontName As String = ""
+        Public Property FontSize As Single
+        Public Property FontBold As Integer
+        Public Property FontItalic As Integer
+    End Class
+
+    Public Class Hyperlinks
+        Implements IEnumerable
+        Private ReadOnly range As Range
+        Private ReadOnly items As List(Of Object)
+        Friend Sub New(range As Range)
+            Me.range = range
+            items = range.Story.ValuesOf("HL", range.Start, range.End)
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Hyperlink
+            Get
+                Return items(Index - 1)
+            End Get
+        End Property
+        ' On a range, its characters become the link (showing TextToDisplay when given); on a
+        ' picture or shape, the object links.
+        Public Function Add(Anchor As Object, Optional Address As Object = Nothing, Optional SubAddress As Object = Nothing, Optional ScreenTip As Object = Nothing,
+                            Optional TextToDisplay As Object = Nothing, Optional Target As Object = Nothing) As Hyperlink
+            Dim link As New Hyperlink With {.Address = If(Address Is Nothing, "", CStr(Address)), .SubAddress = If(SubAddress Is Nothing, "", CStr(SubAddress))}
+            If TypeOf Anchor Is InlineShape Then
+                DirectCast(Anchor, InlineShape).Hyperlink = link
+            ElseIf TypeOf Anchor Is Shape Then
+                DirectCast(Anchor, Shape).Hyperlink = link
+            Else
+                Dim where = DirectCast(Anchor, Range)
+                If TextToDisplay IsNot Nothing Then where.Text = CStr(TextToDisplay)
+                link.Story = where.Story
+                link.TextToDisplay = where.Text
+                For i = where.Start To where.End - 1
+                    where.Story.Props(i)("HL") = link
+                Next
+            End If
+            Return link
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
     End Class
 
     <Serializable>
@@ -667,7 +783,7 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
         Public Function AddShape(Type As Integer, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
-            Dim s As New Shape With {.Type = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Shape " & (items.Count + 1)}
+            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoAutoShape, .AutoShapeType = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Shape " & (items.Count + 1), .AnchorRange = Anchor}
             items.Add(s)
             Return s
         End Function
@@ -675,10 +791,38 @@ Namespace Microsoft.Office.Interop.Word
             Return items.GetEnumerator()
         End Function
 
+        Private Function Added(type As Microsoft.Office.Core.MsoShapeType, left As Object, top As Object, width As Object, height As Object, anchor As Object) As Shape
+            Dim s As New Shape With {.Type = type, .Name = "Shape " & (items.Count + 1), .AnchorRange = anchor}
+            If left IsNot Nothing Then s.Left = CSng(left)
+            If top IsNot Nothing Then s.Top = CSng(top)
+            If width IsNot Nothing Then s.Width = CSng(width)
+            If height IsNot Nothing Then s.Height = CSng(height)
+            items.Add(s)
+            Return s
+        End Function
+
+        Public Function AddPicture(FileName As String, Optional LinkToFile As Object = Nothing, Optional SaveWithDocument As Object = Nothing, Optional Left As Object = Nothing,
+                                   Optional Top As Object = Nothing, Optional Width As Object = Nothing, Optional Height As Object = Nothing, Optional Anchor As Object = Nothing) As Shape
+            Dim s = Added(Microsoft.Office.Core.MsoShapeType.msoPicture, Left, Top, Width, Height, Anchor)
+            s.AlternativeText = IO.Path.GetFileName(Document.LocalPath(FileName))
+            Return s
+        End Function
+
         Public Function AddTextbox(Orientation As Microsoft.Office.Core.MsoTextOrientation, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
-            Dim s = AddShape(17, Left, Top, Width, Height, Anchor)
-            s.Name = "Text Box " & items.Count
+            Dim s = Added(Microsoft.Office.Core.MsoShapeType.msoTextBox, Left, Top, Width, Height, Anchor)
             s.TextFrame.Orientation = Orientation
+            Return s
+        End Function
+
+        Public Function AddTextEffect(PresetTextEffect As Microsoft.Office.Core.MsoPresetTextEffect, Text As String, FontName As String, FontSize As Single,
+                                      FontBold As Microsoft.Office.Core.MsoTriState, FontItalic As Microsoft.Office.Core.MsoTriState, Left As Single, Top As Single,
+                                      Optional Anchor As Object = Nothing) As Shape
+            Dim s = Added(Microsoft.Office.Core.MsoShapeType.msoTextEffect, Left, Top, Nothing, Nothing, Anchor)
+            s.TextEffect.Text = Text
+            s.TextEffect.FontName = FontName
+            s.TextEffect.FontSize = FontSize
+            s.TextEffect.FontBold = FontBold
+            s.TextEffect.FontItalic = FontItalic
             Return s
         End Function
     End Class
@@ -953,12 +1097,15 @@ Namespace Microsoft.Office.Interop.Word
             Dim span = Story.SpanOf("TOC", Me)
             Dim entries = ""
             Dim doc = Story.Doc
+            Dim levels As New List(Of Integer)
             For Each p As Paragraph In doc.Paragraphs
                 Dim r = p.Range
                 If r.Start >= span(0) AndAlso r.Start < span(1) Then Continue For
-                If p.OutlineLevel >= UpperHeadingLevel AndAlso p.OutlineLevel <= LowerHeadingLevel Then
+                Dim level = EntryLevel(p)
+                If level > 0 Then
                     Dim page = doc.PageOf(r.Start)
                     entries &= r.Text.TrimEnd(vbCr, Chr(12)) & If(IncludePageNumbers, vbTab & page, "") & vbCr
+                    levels.Add(level)
                 End If
             Next
             If entries = "" Then entries = "目次項目が見つかりません。" & vbCr
@@ -966,11 +1113,32 @@ Namespace Microsoft.Office.Interop.Word
             For i = span(0) To span(0) + entries.Length - 1
                 Story.Props(i)("TOC") = Me
             Next
+            Dim mark = span(0) - 1
+            For Each level In levels
+                mark = Story.Text.ToString().IndexOf(vbCr, mark + 1)
+                Story.Props(mark)("P.Style") = "目次 " & level
+            Next
         End Sub
 
         Public Sub Delete()
             Range.Delete()
         End Sub
+
+        Friend UseHeadingStyles As Boolean = True
+        ' The \t switch: "style,level,style,level...".
+        Friend AddedStyles As String = ""
+
+        ' A paragraph's TOC level: its heading level within Upper..Lower when heading styles are
+        ' used, or the level AddedStyles gives its style; 0 when it is left out.
+        Private Function EntryLevel(p As Paragraph) As Integer
+            Dim level = 0
+            If UseHeadingStyles AndAlso p.OutlineLevel >= UpperHeadingLevel AndAlso p.OutlineLevel <= LowerHeadingLevel Then level = p.OutlineLevel
+            Dim parts = AddedStyles.Split(","c)
+            For i = 0 To parts.Length - 2 Step 2
+                If parts(i).Trim() = DirectCast(p.Style, Style).NameLocal Then level = CInt(parts(i + 1))
+            Next
+            Return level
+        End Function
     End Class
 
     Public Class TablesOfContents
@@ -993,8 +1161,11 @@ Namespace Microsoft.Office.Interop.Word
         End Property
         Public Function Add(Range As Range, Optional UseHeadingStyles As Object = Nothing, Optional UpperHeadingLevel As Object = Nothing, Optional LowerHeadingLevel As Object = Nothing,
                             Optional UseFields As Object = Nothing, Optional TableID As Object = Nothing, Optional RightAlignPageNumbers As Object = Nothing,
-                            Optional IncludePageNumbers As Object = Nothing) As TableOfContents
+                            Optional IncludePageNumbers As Object = Nothing, Optional AddedStyles As Object = Nothing, Optional UseHyperlinks As Object = Nothing,
+                            Optional HidePageNumbersInWeb As Object = Nothing, Optional UseOutlineLevels As Object = Nothing) As TableOfContents
             Dim toc As New TableOfContents With {.Story = doc.MainStory}
+            If UseHeadingStyles IsNot Nothing Then toc.UseHeadingStyles = CBool(UseHeadingStyles)
+            If AddedStyles IsNot Nothing Then toc.AddedStyles = CStr(AddedStyles)
             If UpperHeadingLevel IsNot Nothing Then toc.UpperHeadingLevel = CInt(UpperHeadingLevel)
             If LowerHeadingLevel IsNot Nothing Then toc.LowerHeadingLevel = CInt(LowerHeadingLevel)
             If RightAlignPageNumbers IsNot Nothing Then toc.RightAlignPageNumbers = CBool(RightAlignPageNumbers)
@@ -1007,6 +1178,16 @@ Namespace Microsoft.Office.Interop.Word
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
         End Function
+
+        ' The format (Classic, Formal ...) of the document's tables of contents.
+        Public Property Format As WdTocFormat
+            Get
+                Return doc.TocFormat
+            End Get
+            Set(value As WdTocFormat)
+                doc.TocFormat = value
+            End Set
+        End Property
     End Class
 
     ' The runs of characters marked as spelling errors.
@@ -1036,36 +1217,62 @@ Namespace Microsoft.Office.Interop.Word
         End Function
     End Class
 
+    ' A footnote: its reference mark is a Chr(2) in the text carrying the note ("FN").
+    <Serializable>
+    Public Class Footnote
+        Friend ReadOnly Story As Story
+        Private ReadOnly main As Story
+        Friend Sub New(main As Story, text As String)
+            Me.main = main
+            Story = New Story(main.Doc, WdStoryType.wdFootnotesStory, False)
+            Story.Replace(0, 0, text)
+        End Sub
+        Public ReadOnly Property Range As Range
+            Get
+                Return New Range(Story, 0, Story.Length)
+            End Get
+        End Property
+        Public ReadOnly Property Reference As Range
+            Get
+                Dim span = main.SpanOf("FN", Me)
+                Return New Range(main, span(0), span(1))
+            End Get
+        End Property
+    End Class
 
-    ' The hyperlinks among a range's characters, in text order.
-    Public Class Hyperlinks
+    ' The document's footnotes; their number style is the document's.
+    Public Class Footnotes
         Implements IEnumerable
-        Private ReadOnly story As Story
+        Private ReadOnly doc As Document
         Private ReadOnly items As List(Of Object)
-        Friend Sub New(story As Story, start As Integer, [end] As Integer)
-            Me.story = story
-            items = story.ValuesOf("HL", start, [end])
+        Friend Sub New(doc As Document)
+            Me.doc = doc
+            items = doc.MainStory.ValuesOf("FN", 0, doc.MainStory.Length)
         End Sub
         Public ReadOnly Property Count As Integer
             Get
                 Return items.Count
             End Get
         End Property
-        Default Public ReadOnly Property Item(Index As Object) As Hyperlink
+        Default Public ReadOnly Property Item(Index As Integer) As Footnote
             Get
-                Return items(CInt(Index) - 1)
+                Return items(Index - 1)
             End Get
         End Property
-        ' Makes the anchor's text (replaced by TextToDisplay when given) a link.
-        Public Function Add(Anchor As Object, Optional Address As Object = Nothing, Optional SubAddress As Object = Nothing, Optional ScreenTip As Object = Nothing,
-                            Optional TextToDisplay As Object = Nothing, Optional Target As Object = Nothing) As Hyperlink
-            Dim r As Range = DirectCast(Anchor, Range)
-            If TextToDisplay IsNot Nothing Then r.Text = CStr(TextToDisplay)
-            Dim link As New Hyperlink With {.Story = r.Story, .Address = If(Address Is Nothing, "", CStr(Address)), .SubAddress = If(SubAddress Is Nothing, "", CStr(SubAddress)), .TextToDisplay = r.Text}
-            For i = r.Start To r.End - 1
-                r.Story.Props(i)("HL") = link
-            Next
-            Return link
+        Public Property NumberStyle As WdNoteNumberStyle
+            Get
+                Return doc.FootnoteNumberStyle
+            End Get
+            Set(value As WdNoteNumberStyle)
+                doc.FootnoteNumberStyle = value
+            End Set
+        End Property
+        ' Puts the reference mark at the end of the range.
+        Public Function Add(Range As Range, Optional Reference As Object = Nothing, Optional Text As Object = Nothing) As Footnote
+            Dim note As New Footnote(doc.MainStory, If(Text Is Nothing, "", CStr(Text)))
+            doc.MainStory.Replace(Range.End, Range.End, Chr(2))
+            doc.MainStory.Props(Range.End)("FN") = note
+            Return note
         End Function
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
@@ -1073,23 +1280,21 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     <Serializable>
-    Public Class TextFrame
-        Private ReadOnly story As New Story(Nothing, WdStoryType.wdTextFrameStory, True)
-        Public Property Orientation As Microsoft.Office.Core.MsoTextOrientation = Microsoft.Office.Core.MsoTextOrientation.msoTextOrientationHorizontal
-        Public ReadOnly Property TextRange As Range
-            Get
-                Return New Range(story, 0, story.Length)
-            End Get
-        End Property
-        Public ReadOnly Property HasText As Boolean
-            Get
-                Return story.Length > 1
-            End Get
-        End Property
+    Public Class ThreeDFormat
+        Public ReadOnly Property PresetCamera As Microsoft.Office.Core.MsoPresetCamera = Microsoft.Office.Core.MsoPresetCamera.msoCameraOrthographicFront
+        Public Sub SetPresetCamera(PresetCamera As Microsoft.Office.Core.MsoPresetCamera)
+            _PresetCamera = PresetCamera
+        End Sub
     End Class
 
     <Serializable>
     Public Class WrapFormat
-        Public Property Type As WdWrapType = WdWrapType.wdWrapFront
+        Public Property Type As WdWrapType = WdWrapType.wdWrapNone
     End Class
+
+    <Serializable>
+    Public Class SoftEdgeFormat
+        Public Property Radius As Single
+    End Class
+
 End Namespace

@@ -44,8 +44,10 @@ Namespace Microsoft.Office.Interop.Word
                 Return Story.Slice(startPos, endPos)
             End Get
             Set(value As String)
-                Story.Replace(startPos, endPos, value)
-                endPos = Math.Min(startPos + value.Length, Story.Length)
+                ' A cell's range keeps its end-of-cell mark, as in Word.
+                Dim kept = If(endPos - startPos >= 2 AndAlso Story.Slice(endPos - 2, endPos) = vbCr & Chr(7) AndAlso Story.CharProps(startPos).ContainsKey("T"), 2, 0)
+                Story.Replace(startPos, endPos - kept, value)
+                endPos = Math.Min(startPos + value.Length + kept, Story.Length)
             End Set
         End Property
 
@@ -100,7 +102,10 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
 
         Public Overridable Sub [Select]()
-            If Story.Doc IsNot Nothing Then Story.Doc.ActiveWindow.Selection.SetRange(startPos, endPos)
+            If Story.Doc Is Nothing Then Return
+            ' The selection moves into the range's story (a footnote, a header ...).
+            Story.Doc.ActiveWindow.Selection.Story = Story
+            Story.Doc.ActiveWindow.Selection.SetRange(startPos, endPos)
         End Sub
 
         Public ReadOnly Property Find As Find
@@ -306,6 +311,33 @@ Namespace Microsoft.Office.Interop.Word
             Get
                 Return New FillFormat(Store, "Fill.")
             End Get
+        End Property
+
+        Public Property EmphasisMark As WdEmphasisMark
+            Get
+                Return Store.GetValue("EmphasisMark", WdEmphasisMark.wdEmphasisMarkNone)
+            End Get
+            Set(value As WdEmphasisMark)
+                Store.SetValue("EmphasisMark", value)
+            End Set
+        End Property
+
+        Public Property NameFarEast As String
+            Get
+                Return Store.GetValue("NameFarEast", "ＭＳ 明朝")
+            End Get
+            Set(value As String)
+                Store.SetValue("NameFarEast", value)
+            End Set
+        End Property
+
+        Public Property Color As WdColor
+            Get
+                Return Store.GetValue("Color", WdColor.wdColorAutomatic)
+            End Get
+            Set(value As WdColor)
+                Store.SetValue("Color", value)
+            End Set
         End Property
 
         ' The text outline (Word 2010).
@@ -614,6 +646,12 @@ Namespace Microsoft.Office.Interop.Word
             End Set
         End Property
 
+        Public ReadOnly Property Shading As Shading
+            Get
+                Return New Shading(New PrefixStore(Store, "P.Shading."))
+            End Get
+        End Property
+
         Public ReadOnly Property TabStops As TabStops
             Get
                 Return New TabStops(Store)
@@ -707,7 +745,6 @@ Namespace Microsoft.Office.Interop.Word
             Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
         End Function
     End Class
-
 
     ' The tab stops of the paragraphs behind a paragraph format, kept on their marks as one value
     ' ("P.TabStops": position|alignment|leader;... by position), so alike paragraphs read alike.

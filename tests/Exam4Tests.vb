@@ -123,6 +123,9 @@ Public Class Exam4Tests
         doc.Comments.Add(FindRange(doc, "キャンプ場"), "日程を確認").Author = "谷本"
         doc.Comments.Add(FindRange(doc, "広場"), "写真を追加").Author = "佐藤"
         doc.Comments.Add(FindRange(doc, "予約"), "料金も記載").Author = "谷本"
+        ' The document's reviewers, both shown until the learner hides one.
+        MyApp.ActiveWindow.View.Reviewers("谷本").Visible = True
+        MyApp.ActiveWindow.View.Reviewers("佐藤").Visible = True
         If solved Then
             doc.Sections(1).Footers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Text = "自然の家"
             MyApp.ActiveWindow.View.Reviewers("佐藤").Visible = False
@@ -256,12 +259,19 @@ Public Class Exam4Tests
     Private Function Doc418(solved As Boolean, Optional fonts As String = "Angles") As Word.Document
         Dim doc = NewDoc("春のセール", "全品10%オフ")
         If solved Then
-            Dim themes = "C:\Program Files\Microsoft Office\Document Themes 14\"
-            doc.DocumentTheme.ThemeFontScheme.Load(themes & "Theme Fonts\" & fonts & ".xml")
-            doc.DocumentTheme.ThemeEffectScheme.Load(themes & "Theme Effects\Straw.eftx")
+            doc.DocumentTheme.ThemeFontScheme.Load(ThemeFile(fonts & ".xml", "a:fontScheme", fonts))
+            doc.DocumentTheme.ThemeEffectScheme.Load(ThemeFile("Straw.eftx", "a:fmtScheme", "Straw"))
             File.WriteAllText(Keep(MyApp.Options.DefaultFilePath(Word.WdDefaultFilePath.wdUserTemplatesPath) & "\Document Themes\チラシ用.thmx"), "theme")
         End If
         Return doc
+    End Function
+
+    ' A theme scheme file as Office ships them (Theme Fonts\*.xml, Theme Effects\*.eftx), named in its
+    ' scheme element.
+    Private Function ThemeFile(name As String, tag As String, scheme As String) As String
+        Dim f = Keep(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & "-" & name))
+        File.WriteAllText(f, "<" & tag & " xmlns:a=""http://schemas.openxmlformats.org/drawingml/2006/main"" name=""" & scheme & """/>")
+        Return f
     End Function
 
     ' w04-19 (a new document): A-ONE 26503 labels, 12 a sheet: 郵便番号, 住所, a blank line and
@@ -521,6 +531,10 @@ Public Class Exam4Tests
         Assert.Equal("××", Results(6))
         Doc406(True).Shapes(1).TextFrame.TextRange.Text = "ブルームガーデン２"
         Assert.Equal("×○", Results(6))
+        Doc405(True)
+        MyApp.ActiveWindow.View.Reviewers("谷本").Visible = False
+        MyApp.ActiveWindow.View.Reviewers("佐藤").Visible = True
+        Assert.Equal("○×", Results(5))
         Doc405(True).Sections(1).Footers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.InsertAfter("[テキストを入力]")
         MyApp.ActiveWindow.View.ShowComments = False
         Assert.Equal("××", Results(5))
@@ -536,7 +550,7 @@ Public Class Exam4Tests
         Assert.Equal("○×", Results(12))
         Doc418(True, "Apex")
         Assert.Equal("×○", Results(18))
-        Doc418(True).DocumentTheme.ThemeEffectScheme.Load("Paper.eftx")
+        Doc418(True).DocumentTheme.ThemeEffectScheme.Load(ThemeFile("Paper.eftx", "a:fmtScheme", "Paper"))
         Assert.Equal("×○", Results(18))
         Doc407(True).Protect(Word.WdProtectionType.wdAllowOnlyFormFields, Password:="pass")
         Assert.Equal("○×", Results(7))
