@@ -149,13 +149,15 @@ Namespace Microsoft.Office.Interop.Word
             Return New Cell(Me, CellSpans().First(Function(s) s(0) = Row AndAlso s(1) = Column))
         End Function
 
-        ' Each cell becomes a paragraph, or the cells of a row are joined by Separator.
+        ' Each row becomes a paragraph, its cells joined by Separator.
         Public Function ConvertToText(Optional Separator As Object = Nothing, Optional NestedTables As Object = Nothing) As Range
             Dim spans = CellSpans()
             Dim s = spans.First()(2), e = spans.Last()(3)
+            ' A character, or wdSeparateByParagraphs (0), wdSeparateByTabs (1, the default) or wdSeparateByCommas (2).
+            Dim between = If(Separator Is Nothing, vbTab, If(TypeOf Separator Is String, CStr(Separator), {vbCr, vbTab, ","}(CInt(Separator))))
             For Each span In spans.AsEnumerable().Reverse()
                 Dim lastInRow = Not spans.Any(Function(o) o(0) = span(0) AndAlso o(1) > span(1))
-                Story.Replace(span(3) - 2, span(3), If(lastInRow OrElse Separator Is Nothing, vbCr, CStr(Separator)))
+                Story.Replace(span(3) - 2, span(3), If(lastInRow, vbCr, between))
                 e -= 1
             Next
             For i = s To e - 1
