@@ -45,6 +45,24 @@ Namespace Microsoft.Office.Interop.Word
             Documents.Close(SaveChanges)
         End Sub
 
+        ' The windows of the open documents, one a document.
+        Public ReadOnly Property Windows As Windows
+            Get
+                Return New Windows(Documents)
+            End Get
+        End Property
+
+        Public ReadOnly Property AutoCorrect As New AutoCorrect
+
+        Private templatesObject As Templates
+
+        Public ReadOnly Property Templates As Templates
+            Get
+                If templatesObject Is Nothing Then templatesObject = New Templates
+                Return templatesObject
+            End Get
+        End Property
+
         Public ReadOnly Property SmartArtLayouts As Microsoft.Office.Core.SmartArtLayouts
             Get
                 Return New Microsoft.Office.Core.SmartArtLayouts
@@ -78,11 +96,13 @@ Namespace Microsoft.Office.Interop.Word
         Public Function Add(Optional Template As Object = Nothing, Optional NewTemplate As Object = Nothing, Optional DocumentType As Object = Nothing, Optional Visible As Object = Nothing) As Document
             Dim doc As New Document()
             doc.Name = "文書" & (list.Count + 1)
+            If Template IsNot Nothing Then doc.AttachedTemplate = Template
             Attach(doc)
             Return doc
         End Function
 
-        ' Reads a document saved by the stand-in; a document with a password opens only with it.
+        ' Reads a document saved by the stand-in; a document with a password opens only with it,
+        ' and a wrong write password is refused.
         Public Function Open(FileName As Object, Optional ConfirmConversions As Object = Nothing, Optional [ReadOnly] As Object = Nothing, Optional AddToRecentFiles As Object = Nothing,
                              Optional PasswordDocument As Object = Nothing, Optional PasswordTemplate As Object = Nothing, Optional Revert As Object = Nothing,
                              Optional WritePasswordDocument As Object = Nothing, Optional WritePasswordTemplate As Object = Nothing, Optional Format As Object = Nothing,
@@ -100,6 +120,7 @@ Namespace Microsoft.Office.Interop.Word
                 Throw New COMException("Word cannot open this file: " & path)
             End Try
             If doc.Password <> "" AndAlso CStr(PasswordDocument) <> doc.Password Then Throw New COMException("The password is incorrect. Word cannot open the document.")
+            If doc.WritePasswordValue <> "" AndAlso WritePasswordDocument IsNot Nothing AndAlso CStr(WritePasswordDocument) <> doc.WritePasswordValue Then Throw New COMException("The password is incorrect.")
             doc.SetFile(path)
             Attach(doc)
             Return doc
@@ -145,9 +166,12 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public Function Panes(Index As Integer) As Pane
-            Return New Pane(Doc) With {.Window = Me, .PaneIndex = Index}
-        End Function
+        ' One pane, or two while the window is split.
+        Public ReadOnly Property Panes As Panes
+            Get
+                Return New Panes(Me)
+            End Get
+        End Property
 
         Public ReadOnly Property ActivePane As Pane
             Get
@@ -155,18 +179,19 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        ' A split window has a second pane with its own insertion point.
-        Friend SecondSelection As Selection
-        Private isSplit As Boolean
+        Public Property WindowState As WdWindowState = WdWindowState.wdWindowStateMaximize
+        Public Property Left As Integer
+        Public Property Top As Integer
+        Public Property Width As Integer
+        Public Property Height As Integer
         Public Property Split As Boolean
-            Get
-                Return isSplit
-            End Get
-            Set(value As Boolean)
-                isSplit = value
-                If Not value Then SecondSelection = Nothing
-            End Set
-        End Property
+
+        ' Side by side with another document's window (Windows.CompareSideBySideWith).
+        <NonSerialized> Friend SideBySide As Boolean
+        <NonSerialized> Friend SyncScrolling As Boolean
+
+        ' A split window's second pane has its own insertion point.
+        Friend SecondSelection As Selection
     End Class
 
     <Serializable>
@@ -178,6 +203,14 @@ Namespace Microsoft.Office.Interop.Word
         Public Property RevisionsMode As WdRevisionsMode = WdRevisionsMode.wdBalloonRevisions
         Public Property ShowFieldCodes As Boolean
         Public Property Zoom As New Zoom
+        Private ReadOnly reviewerShown As New Dictionary(Of String, Boolean)
+
+        ' The reviewers by name (a comment's author); each is shown until hidden.
+        Public ReadOnly Property Reviewers As Reviewers
+            Get
+                Return New Reviewers(reviewerShown)
+            End Get
+        End Property
     End Class
 
     <Serializable>
@@ -283,6 +316,276 @@ Namespace Microsoft.Office.Interop.Word
                 paths(Path) = value
             End Set
         End Property
+
+        Public Property ContextualSpeller As Boolean = True
+    End Class
+
+    Public Class Panes
+        Implements IEnumerable
+        Private ReadOnly window As Window
+        Friend Sub New(window As Window)
+            Me.window = window
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return If(window.Split, 2, 1)
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Pane
+            Get
+                If Index < 1 OrElse Index > Count Then Throw New COMException("The requested member of the collection does not exist.")
+                Return New Pane(window.Doc) With {.Window = window, .PaneIndex = Index}
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Windows
+        Implements IEnumerable
+        Private ReadOnly items As New List(Of Window)
+        Friend Sub New(documents As Documents)
+            For Each doc As Document In documents
+                items.Add(doc.ActiveWindow)
+            Next
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        ' By number, or by the caption or the document's name.
+        Default Public ReadOnly Property Item(Index As Object) As Window
+            Get
+                If TypeOf Index Is String Then Return items.First(Function(w) w.Caption = CStr(Index) OrElse w.Doc.Name = CStr(Index))
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+
+        ' Shows the active document's window and the document's side by side, scrolling together.
+        Public Function CompareSideBySideWith(Document As Object) As Boolean
+            Dim other = DirectCast(Document, Document)
+            Dim active = other.App.ActiveDocument
+            If active Is other Then Throw New COMException("A document cannot be compared with itself.")
+            For Each w In {active.ActiveWindow, other.ActiveWindow}
+                w.SideBySide = True
+                w.SyncScrolling = True
+            Next
+            Return True
+        End Function
+
+        Public Sub BreakSideBySide()
+            For Each w In items
+                w.SideBySide = False
+                w.SyncScrolling = False
+            Next
+        End Sub
+
+        ' Scrolling together exists only while two windows are side by side.
+        Public Property SyncScrollingSideBySide As Boolean
+            Get
+                Return items.Where(Function(w) w.SideBySide AndAlso w.SyncScrolling).Count() >= 2
+            End Get
+            Set(value As Boolean)
+                For Each w In items.Where(Function(x) x.SideBySide)
+                    w.SyncScrolling = value
+                Next
+            End Set
+        End Property
+    End Class
+
+    Public Class Reviewers
+        Implements IEnumerable
+        Private ReadOnly shown As Dictionary(Of String, Boolean)
+        Friend Sub New(shown As Dictionary(Of String, Boolean))
+            Me.shown = shown
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return shown.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As Reviewer
+            Get
+                If TypeOf Index Is String Then
+                    If Not shown.ContainsKey(CStr(Index)) Then shown(CStr(Index)) = True
+                    Return New Reviewer(shown, CStr(Index))
+                End If
+                Return New Reviewer(shown, shown.Keys.ElementAt(CInt(Index) - 1))
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return shown.Keys.Select(Function(k) New Reviewer(shown, k)).ToList().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Reviewer
+        Private ReadOnly shown As Dictionary(Of String, Boolean)
+        Private ReadOnly name As String
+        Friend Sub New(shown As Dictionary(Of String, Boolean), name As String)
+            Me.shown = shown
+            Me.name = name
+        End Sub
+        Public Property Visible As Boolean
+            Get
+                Return shown(name)
+            End Get
+            Set(value As Boolean)
+                shown(name) = value
+            End Set
+        End Property
+    End Class
+
+    ' AutoCorrect: the words that "other corrections" leave alone.
+    Public Class AutoCorrect
+        Public ReadOnly Property OtherCorrectionsExceptions As New OtherCorrectionsExceptions
+        Public Property ReplaceText As Boolean = True
+        Public ReadOnly Property Entries As New AutoCorrectEntries
+    End Class
+
+    Public Class OtherCorrectionsExceptions
+        Implements IEnumerable
+        Private ReadOnly items As New List(Of OtherCorrectionsException)
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As OtherCorrectionsException
+            Get
+                If TypeOf Index Is String Then Return items.First(Function(e) e.Name = CStr(Index))
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        Public Function Add(Name As String) As OtherCorrectionsException
+            Dim e As New OtherCorrectionsException(items, Name)
+            items.Add(e)
+            Return e
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.ToList().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class OtherCorrectionsException
+        Private ReadOnly owner As List(Of OtherCorrectionsException)
+        Public ReadOnly Property Name As String
+        Friend Sub New(owner As List(Of OtherCorrectionsException), name As String)
+            Me.owner = owner
+            Me.Name = name
+        End Sub
+        Public Sub Delete()
+            owner.Remove(Me)
+        End Sub
+    End Class
+
+    Public Class AutoCorrectEntries
+        Implements IEnumerable
+        Private ReadOnly items As New List(Of AutoCorrectEntry)
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        ' By number, or by the entry's name.
+        Default Public ReadOnly Property Item(Index As Object) As AutoCorrectEntry
+            Get
+                If TypeOf Index Is String Then
+                    Dim found = items.FirstOrDefault(Function(e) e.Name = CStr(Index))
+                    If found Is Nothing Then Throw New COMException("The requested member of the collection does not exist.")
+                    Return found
+                End If
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        ' An entry of the same name is replaced.
+        Public Function Add(Name As String, Value As String) As AutoCorrectEntry
+            items.RemoveAll(Function(e) e.Name = Name)
+            Dim entry As New AutoCorrectEntry(items) With {.Name = Name, .Value = Value}
+            items.Add(entry)
+            Return entry
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.ToList().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class AutoCorrectEntry
+        Private ReadOnly owner As List(Of AutoCorrectEntry)
+        Public Property Name As String
+        Public Property Value As String
+        Friend Sub New(owner As List(Of AutoCorrectEntry))
+            Me.owner = owner
+        End Sub
+        Public Sub Delete()
+            owner.Remove(Me)
+        End Sub
+    End Class
+
+    ' The loaded templates: Normal.dotm, and Building Blocks.dotx once the building blocks are
+    ' loaded.
+    Public Class Templates
+        Implements IEnumerable
+        Private ReadOnly items As New List(Of Template) From {New Template("Normal.dotm")}
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As Template
+            Get
+                If TypeOf Index Is String Then Return items.First(Function(t) t.Name = CStr(Index) OrElse t.FullName = CStr(Index))
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        Public Sub LoadBuildingBlocks()
+            If Not items.Any(Function(t) t.Name = "Building Blocks.dotx") Then items.Add(New Template("Building Blocks.dotx"))
+        End Sub
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.ToList().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class BuildingBlockEntries
+        Implements IEnumerable
+        Private ReadOnly items As New List(Of BuildingBlock)
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Object) As BuildingBlock
+            Get
+                If TypeOf Index Is String Then Return items.First(Function(b) b.Name = CStr(Index))
+                Return items(CInt(Index) - 1)
+            End Get
+        End Property
+        ' The building block holds the text of the range.
+        Public Function Add(Name As String, Type As WdBuildingBlockTypes, Category As String, Range As Range, Optional Description As Object = Nothing, Optional InsertOptions As Object = Nothing) As BuildingBlock
+            Dim block As New BuildingBlock With {.Name = Name, .Type = New BuildingBlockType(Type), .Value = Range.Text}
+            items.Add(block)
+            Return block
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.ToList().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class BuildingBlock
+        Public Property Name As String
+        Public Property Value As String
+        Public Property Type As BuildingBlockType
+    End Class
+
+    Public Class BuildingBlockType
+        Public ReadOnly Property Index As Integer
+        Friend Sub New(index As Integer)
+            Me.Index = index
+        End Sub
     End Class
 
 End Namespace

@@ -139,7 +139,8 @@ Namespace Microsoft.Office.Interop.Word
             Dim path = LocalPath(If(FileName Is Nothing, documentName, CStr(FileName)))
             If IO.Path.GetExtension(path) = "" Then path &= ".docx"
             If Password IsNot Nothing Then Me.Password = CStr(Password)
-            If FileFormat IsNot Nothing Then savedFormat = CInt(FileFormat)
+            If WritePassword IsNot Nothing Then WritePasswordValue = CStr(WritePassword)
+            If FileFormat IsNot Nothing Then SaveFormatValue = CInt(FileFormat)
             SetFile(path)
             Write(path)
         End Sub
@@ -196,14 +197,35 @@ Namespace Microsoft.Office.Interop.Word
             Return sections(sections.Count)
         End Function
 
-        Public Property Final As Boolean
-        Private savedFormat As Integer = WdSaveFormat.wdFormatXMLDocument
-        Private themeName As String = "Office Theme"
+        Private attachedTemplatePath As String = "Normal.dotm"
 
-        ' The format the document was last saved in (SaveAs's FileFormat).
+        ' The template the document is based on; set by its name or path, or by a Template.
+        Public Property AttachedTemplate As Object
+            Get
+                Return New Template(attachedTemplatePath)
+            End Get
+            Set(value As Object)
+                attachedTemplatePath = If(TypeOf value Is Template, DirectCast(value, Template).FullName, CStr(value))
+            End Set
+        End Property
+
+        Public ReadOnly Property DocumentTheme As New Microsoft.Office.Core.OfficeTheme
+
+        ' The write password (kept, as Word keeps it, with the saved file), the file format and
+        ' the footnotes' number style.
+        Friend WritePasswordValue As String = ""
+        Friend SaveFormatValue As Integer = WdSaveFormat.wdFormatXMLDocument
+        Friend FootnoteNumberStyle As WdNoteNumberStyle = WdNoteNumberStyle.wdNoteNumberStyleArabic
+
+        Public ReadOnly Property WriteReserved As Boolean
+            Get
+                Return WritePasswordValue <> ""
+            End Get
+        End Property
+
         Public ReadOnly Property SaveFormat As Integer
             Get
-                Return savedFormat
+                Return SaveFormatValue
             End Get
         End Property
 
@@ -213,15 +235,48 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        ' Stand-in note: no theme file is read; the theme takes the name of the file applied.
-        Public Sub ApplyDocumentTheme(FileName As String)
-            themeName = IO.Path.GetFileNameWithoutExtension(LocalPath(FileName))
+        Public ReadOnly Property Footnotes As Footnotes
+            Get
+                Return New Footnotes(Me)
+            End Get
+        End Property
+
+        ' Writes the document to OutputFileName in the stand-in's own form; the document keeps its
+        ' own name and file.
+        Public Sub ExportAsFixedFormat(OutputFileName As String, ExportFormat As WdExportFormat, Optional OpenAfterExport As Boolean = False,
+                                       Optional OptimizeFor As Object = Nothing, Optional Range As Object = Nothing, Optional From As Object = Nothing,
+                                       Optional [To] As Object = Nothing, Optional Item As Object = Nothing, Optional IncludeDocProps As Boolean = False,
+                                       Optional KeepIRM As Boolean = True, Optional CreateBookmarks As Object = Nothing, Optional DocStructureTags As Boolean = True,
+                                       Optional BitmapMissingFonts As Boolean = True, Optional UseISO19005_1 As Boolean = False, Optional FixedFormatExtClassPtr As Object = Nothing)
+            Using stream = File.Create(LocalPath(OutputFileName))
+                Call New BinaryFormatter().Serialize(stream, Me)
+            End Using
         End Sub
 
-        ' The theme part of the document's Open XML.
-        Friend Function ThemePart() As String
-            Return "<pkg:part pkg:name=""/word/theme/theme1.xml""><pkg:xmlData><a:theme xmlns:a=""http://schemas.openxmlformats.org/drawingml/2006/main"" name=""" & Security.SecurityElement.Escape(themeName) & """/></pkg:xmlData></pkg:part>"
-        End Function
+        Friend TocFormat As WdTocFormat = WdTocFormat.wdTOCTemplate
+
+        ' The list formatting of styles, by local name (Style.LinkToListTemplate).
+        Friend ReadOnly StyleLists As New Dictionary(Of String, ListTemplate)
+
+        Public ReadOnly Property Styles As Styles
+            Get
+                Return New Styles(Me)
+            End Get
+        End Property
+
+        Public Property Final As Boolean
+
+        ' A theme file (the stand-in reads it as its theme XML) gives the theme its name and, where
+        ' it has them, its color, font and effect schemes.
+        Public Sub ApplyDocumentTheme(FileName As String)
+            DocumentTheme.Name = Microsoft.Office.Core.OfficeTheme.SchemeName(FileName, "a:theme")
+            Try
+                DocumentTheme.ThemeColorScheme.Load(FileName)
+                DocumentTheme.ThemeFontScheme.Load(FileName)
+                DocumentTheme.ThemeEffectScheme.Load(FileName)
+            Catch ex As COMException
+            End Try
+        End Sub
     End Class
 
     Public Class DocumentProperties
@@ -481,6 +536,7 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub SetCount(NumColumns As Integer)
             Count = NumColumns
         End Sub
+        Public Property LineBetween As Integer
     End Class
 
     ' Borders by side: index 1 to 4 are top, left, bottom, right; or a WdBorderType.
@@ -517,6 +573,10 @@ Namespace Microsoft.Office.Interop.Word
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Enumerable.Range(1, sideCount).Select(Function(i) Item(i)).GetEnumerator()
         End Function
+
+        Public Property Shadow As Boolean
+        ' Page borders: measured from the page's edge (Word's default) or from the text.
+        Public Property DistanceFrom As WdBorderDistanceFrom = WdBorderDistanceFrom.wdBorderDistanceFromPageEdge
     End Class
 
     ' A border is visible once it has a line or an art style.
@@ -540,6 +600,106 @@ Namespace Microsoft.Office.Interop.Word
                 End If
             End Set
         End Property
+    End Class
+
+    Public Class Template
+        Public ReadOnly Property FullName As String
+        Friend Sub New(fullName As String)
+            Me.FullName = fullName
+        End Sub
+        Public ReadOnly Property Name As String
+            Get
+                Return IO.Path.GetFileName(Document.LocalPath(FullName))
+            End Get
+        End Property
+        Public ReadOnly Property BuildingBlockEntries As New BuildingBlockEntries
+    End Class
+
+End Namespace
+
+Namespace Microsoft.Office.Core
+
+    ' A document's theme; its colors start as those of Word's default theme (Office).
+    <Serializable>
+    Public Class OfficeTheme
+        Public ReadOnly Property ThemeColorScheme As New ThemeColorScheme
+        Public ReadOnly Property ThemeFontScheme As New ThemeFontScheme
+
+        ' The theme part of the document's Open XML: the names of its color, font and effect schemes.
+        Friend Function OpenXml() As String
+            Return "<pkg:part pkg:name=""/word/theme/theme1.xml""><a:theme name=""" & Security.SecurityElement.Escape(Name) & """><a:themeElements><a:clrScheme name=""" & Security.SecurityElement.Escape(ThemeColorScheme.Name) &
+                """/><a:fontScheme name=""" & Security.SecurityElement.Escape(ThemeFontScheme.Name) & """/><a:fmtScheme name=""" & Security.SecurityElement.Escape(ThemeEffectScheme.Name) &
+                """/></a:themeElements></a:theme></pkg:part>"
+        End Function
+
+        ' The name attribute of the theme file's first element of that tag.
+        Friend Shared Function SchemeName(fileName As String, tag As String) As String
+            Dim content = IO.File.ReadAllText(Microsoft.Office.Interop.Word.Document.LocalPath(fileName))
+            Dim m = System.Text.RegularExpressions.Regex.Match(content, "<" & tag & "\s[^>]*?\bname=""([^""]*)""")
+            If Not m.Success Then Throw New System.Runtime.InteropServices.COMException("Not a theme file: " & fileName)
+            Return m.Groups(1).Value
+        End Function
+        Public ReadOnly Property ThemeEffectScheme As New ThemeEffectScheme
+
+        Friend Name As String = "Office Theme"
+    End Class
+
+    <Serializable>
+    Public Class ThemeColorScheme
+        Private Shared ReadOnly OfficeColors As Integer() = {&H0, &HFFFFFF, &H7D491F, &HE1ECEE, &HBD814F, &H4D50C0, &H59BB9B, &HA26480, &HC6AC4B, &H4696F7, &HFF0000, &H800080}
+        Private ReadOnly values As New Dictionary(Of Integer, Integer)
+        Public ReadOnly Property Count As Integer
+            Get
+                Return OfficeColors.Length
+            End Get
+        End Property
+        Public Function Colors(Index As MsoThemeColorSchemeIndex) As ThemeColor
+            If Not values.ContainsKey(Index) Then values(Index) = OfficeColors(Index - 1)
+            Return New ThemeColor(values, Index)
+        End Function
+
+        ' Loading a theme colors file (Theme Colors\*.xml) takes its scheme's name.
+        Friend Name As String = "Office"
+        Public Sub Load(FileName As String)
+            Name = OfficeTheme.SchemeName(FileName, "a:clrScheme")
+        End Sub
+    End Class
+
+    Public Class ThemeColor
+        Private ReadOnly values As Dictionary(Of Integer, Integer)
+        Public ReadOnly Property ThemeColorSchemeIndex As MsoThemeColorSchemeIndex
+        Friend Sub New(values As Dictionary(Of Integer, Integer), index As MsoThemeColorSchemeIndex)
+            Me.values = values
+            ThemeColorSchemeIndex = index
+        End Sub
+        Public Property RGB As Integer
+            Get
+                Return values(ThemeColorSchemeIndex)
+            End Get
+            Set(value As Integer)
+                values(ThemeColorSchemeIndex) = value
+            End Set
+        End Property
+    End Class
+
+    ' The theme's fonts; loading a theme fonts file (Theme Fonts\*.xml) takes its scheme's name.
+    <Serializable>
+    Public Class ThemeFontScheme
+        Friend Name As String = "Office"
+        Public Sub Load(FileName As String)
+            Name = OfficeTheme.SchemeName(FileName, "a:fontScheme")
+        End Sub
+    End Class
+
+
+    ' The theme's effects; loading a theme effects file (Theme Effects\*.eftx) takes its scheme's
+    ' name (its format scheme).
+    <Serializable>
+    Public Class ThemeEffectScheme
+        Friend Name As String = "Office"
+        Public Sub Load(FileName As String)
+            Name = OfficeTheme.SchemeName(FileName, "a:fmtScheme")
+        End Sub
     End Class
 
 End Namespace

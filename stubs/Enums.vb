@@ -58,6 +58,8 @@ Namespace Microsoft.Office.Interop.Word
         wdFieldPage = 33
         wdFieldMergeField = 59
         wdFieldHyperlink = 88
+        wdFieldBibliography = 97
+        wdFieldNext = 41
     End Enum
     Public Enum WdHeaderFooterIndex
         wdHeaderFooterPrimary = 1
@@ -148,6 +150,7 @@ Namespace Microsoft.Office.Interop.Word
         wdPageNumberStyleUppercaseLetter = 3
         wdPageNumberStyleLowercaseLetter = 4
         wdPageNumberStyleArabicFullWidth = 14
+        wdPageNumberStyleNumberInDash = 57
     End Enum
     Public Enum WdPaperSize
         wdPaper10x14 = 0
@@ -188,13 +191,13 @@ Namespace Microsoft.Office.Interop.Word
         wdFootnotesStory = 2
         wdEndnotesStory = 3
         wdCommentsStory = 4
-        wdTextFrameStory = 5
         wdEvenPagesHeaderStory = 6
         wdPrimaryHeaderStory = 7
         wdEvenPagesFooterStory = 8
         wdPrimaryFooterStory = 9
         wdFirstPageHeaderStory = 10
         wdFirstPageFooterStory = 11
+        wdTextFrameStory = 5
     End Enum
     Public Enum WdTabLeader
         wdTabLeaderSpaces = 0
@@ -312,6 +315,7 @@ Namespace Microsoft.Office.Interop.Word
         wdFormatDocumentDefault = 16
         wdFormatPDF = 17
         wdFormatXPS = 18
+        wdFormatXMLTemplate = 14
     End Enum
     Public Enum WdListGalleryType
         wdBulletGallery = 1
@@ -338,13 +342,216 @@ Namespace Microsoft.Office.Interop.Word
 End Namespace
 
 Namespace Microsoft.Office.Interop.Word
+    Public Enum WdWindowState
+        wdWindowStateNormal = 0
+        wdWindowStateMaximize = 1
+        wdWindowStateMinimize = 2
+    End Enum
+    Public Enum WdRelativeHorizontalPosition
+        wdRelativeHorizontalPositionMargin = 0
+        wdRelativeHorizontalPositionPage = 1
+        wdRelativeHorizontalPositionColumn = 2
+        wdRelativeHorizontalPositionCharacter = 3
+        wdRelativeHorizontalPositionLeftMarginArea = 4
+        wdRelativeHorizontalPositionRightMarginArea = 5
+        wdRelativeHorizontalPositionInnerMarginArea = 6
+        wdRelativeHorizontalPositionOuterMarginArea = 7
+    End Enum
+    Public Enum WdPreferredWidthType
+        wdPreferredWidthAuto = 1
+        wdPreferredWidthPercent = 2
+        wdPreferredWidthPoints = 3
+    End Enum
+    Public Enum WdBorderDistanceFrom
+        wdBorderDistanceFromText = 0
+        wdBorderDistanceFromPageEdge = 1
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Core
+    Public Enum MsoShapeType
+        msoShapeTypeMixed = -2
+        msoAutoShape = 1
+        msoCallout = 2
+        msoChart = 3
+        msoComment = 4
+        msoFreeform = 5
+        msoGroup = 6
+        msoEmbeddedOLEObject = 7
+        msoFormControl = 8
+        msoLine = 9
+        msoLinkedOLEObject = 10
+        msoLinkedPicture = 11
+        msoOLEControlObject = 12
+        msoPicture = 13
+        msoPlaceholder = 14
+        msoTextEffect = 15
+        msoMedia = 16
+        msoTextBox = 17
+        msoScriptAnchor = 18
+        msoTable = 19
+        msoCanvas = 20
+        msoDiagram = 21
+        msoInk = 22
+        msoInkComment = 23
+        msoSmartArt = 24
+    End Enum
+    Public Enum MsoAutoShapeType
+        msoShapeRectangle = 1
+        msoShapeParallelogram = 2
+        msoShapeTrapezoid = 3
+        msoShapeDiamond = 4
+        msoShapeRoundedRectangle = 5
+        msoShapeOctagon = 6
+        msoShapeIsoscelesTriangle = 7
+        msoShapeRightTriangle = 8
+        msoShapeOval = 9
+        msoShapeTear = 160
+    End Enum
+    Public Enum MsoThemeColorSchemeIndex
+        msoThemeDark1 = 1
+        msoThemeLight1 = 2
+        msoThemeDark2 = 3
+        msoThemeLight2 = 4
+        msoThemeAccent1 = 5
+        msoThemeAccent2 = 6
+        msoThemeAccent3 = 7
+        msoThemeAccent4 = 8
+        msoThemeAccent5 = 9
+        msoThemeAccent6 = 10
+        msoThemeHyperlink = 11
+        msoThemeFollowedHyperlink = 12
+    End Enum
+    Public Enum MsoTextOrientation
+        msoTextOrientationHorizontal = 1
+        msoTextOrientationUpward = 2
+        msoTextOrientationDownward = 3
+        msoTextOrientationVerticalFarEast = 4
+        msoTextOrientationVertical = 5
+        msoTextOrientationHorizontalRotatedFarEast = 6
+    End Enum
+    Public Enum MsoPresetTextEffect
+        msoTextEffect1 = 0
+        msoTextEffect2 = 1
+        msoTextEffect3 = 2
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Interop.Word
+    Public Enum WdEmphasisMark
+        wdEmphasisMarkNone = 0
+        wdEmphasisMarkOverSolidCircle = 1
+        wdEmphasisMarkOverComma = 2
+        wdEmphasisMarkOverWhiteCircle = 3
+        wdEmphasisMarkUnderSolidCircle = 4
+    End Enum
+    Public Enum WdColor
+        wdColorAutomatic = -16777216
+        wdColorBlack = 0
+        wdColorRed = 255
+        wdColorGreen = 32768
+        wdColorBlue = 16711680
+        wdColorWhite = 16777215
+    End Enum
+    Public Enum WdShapePosition
+        wdShapeTop = -999999
+        wdShapeLeft = -999998
+        wdShapeBottom = -999997
+        wdShapeRight = -999996
+        wdShapeCenter = -999995
+        wdShapeInside = -999994
+        wdShapeOutside = -999993
+    End Enum
+    Public Enum WdWrapType
+        wdWrapSquare = 0
+        wdWrapTight = 1
+        wdWrapThrough = 2
+        wdWrapNone = 3
+        wdWrapTopBottom = 4
+        wdWrapBehind = 5
+        wdWrapFront = 6
+        wdWrapInline = 7
+    End Enum
+    Public Enum WdNoteNumberStyle
+        wdNoteNumberStyleArabic = 0
+        wdNoteNumberStyleUppercaseRoman = 1
+        wdNoteNumberStyleLowercaseRoman = 2
+        wdNoteNumberStyleUppercaseLetter = 3
+        wdNoteNumberStyleLowercaseLetter = 4
+        wdNoteNumberStyleSymbol = 9
+        wdNoteNumberStyleArabicFullWidth = 14
+    End Enum
+    Public Enum WdBuildingBlockTypes
+        wdTypeQuickParts = 1
+        wdTypeCoverPage = 2
+        wdTypeEquations = 3
+        wdTypeFooters = 4
+        wdTypeHeaders = 5
+        wdTypePageNumber = 6
+        wdTypeTables = 7
+        wdTypeWatermarks = 8
+        wdTypeAutoText = 9
+        wdTypeTextBox = 10
+        wdTypeCustomTextBox = 24
+    End Enum
+    Public Enum WdTocFormat
+        wdTOCTemplate = 0
+        wdTOCClassic = 1
+        wdTOCDistinctive = 2
+        wdTOCFancy = 3
+        wdTOCModern = 4
+        wdTOCFormal = 5
+        wdTOCSimple = 6
+    End Enum
     Public Enum WdInlineShapeType
         wdInlineShapeEmbeddedOLEObject = 1
         wdInlineShapeLinkedOLEObject = 2
         wdInlineShapePicture = 3
         wdInlineShapeLinkedPicture = 4
+        wdInlineShapeOLEControlObject = 5
+        wdInlineShapeHorizontalLine = 6
+        wdInlineShapePictureBullet = 9
+        wdInlineShapeChart = 12
         wdInlineShapeSmartArt = 15
     End Enum
+    Public Enum WdExportFormat
+        wdExportFormatPDF = 17
+        wdExportFormatXPS = 18
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Core
+    Public Enum MsoPresetCamera
+        msoPresetCameraMixed = -2
+        msoCameraOrthographicFront = 19
+        msoCameraIsometricTopUp = 20
+        msoCameraIsometricTopDown = 21
+        msoCameraIsometricBottomUp = 22
+        msoCameraIsometricBottomDown = 23
+        msoCameraIsometricLeftUp = 24
+        msoCameraIsometricLeftDown = 25
+        msoCameraIsometricRightUp = 26
+        msoCameraIsometricRightDown = 27
+        msoCameraIsometricOffAxis1Left = 28
+        msoCameraIsometricOffAxis1Right = 29
+        msoCameraIsometricOffAxis1Top = 30
+        msoCameraIsometricOffAxis2Left = 31
+        msoCameraIsometricOffAxis2Right = 32
+        msoCameraIsometricOffAxis2Top = 33
+    End Enum
+    Public Enum MsoGradientStyle
+        msoGradientMixed = -2
+        msoGradientHorizontal = 1
+        msoGradientVertical = 2
+        msoGradientDiagonalUp = 3
+        msoGradientDiagonalDown = 4
+        msoGradientFromCorner = 5
+        msoGradientFromTitle = 6
+        msoGradientFromCenter = 7
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Interop.Word
     Public Enum WdTabAlignment
         wdAlignTabLeft = 0
         wdAlignTabCenter = 1
@@ -353,34 +560,21 @@ Namespace Microsoft.Office.Interop.Word
         wdAlignTabBar = 4
         wdAlignTabList = 6
     End Enum
+    Public Enum WdRowAlignment
+        wdAlignRowLeft = 0
+        wdAlignRowCenter = 1
+        wdAlignRowRight = 2
+    End Enum
 End Namespace
 
 Namespace Microsoft.Office.Core
-    Public Enum MsoVerticalAnchor
-        msoVerticalAnchorMixed = -2
-        msoAnchorTop = 1
-        msoAnchorTopBaseline = 2
-        msoAnchorMiddle = 3
-        msoAnchorBottom = 4
-        msoAnchorBottomBaseLine = 5
-    End Enum
-    Public Enum MsoShapeType
-        msoShapeTypeMixed = -2
-        msoAutoShape = 1
-        msoPicture = 13
-        msoTextEffect = 15
-        msoTextBox = 17
-        msoSmartArt = 24
-    End Enum
-    Public Enum MsoTextOrientation
-        msoTextOrientationHorizontal = 1
-        msoTextOrientationUpward = 2
-        msoTextOrientationDownward = 3
-        msoTextOrientationVerticalFarEast = 4
-    End Enum
-    Public Enum MsoPresetTextEffect
-        msoTextEffect1 = 0
-        msoTextEffect2 = 1
+    Public Enum MsoLineStyle
+        msoLineStyleMixed = -2
+        msoLineSingle = 1
+        msoLineThinThin = 2
+        msoLineThinThick = 3
+        msoLineThickThin = 4
+        msoLineThickBetweenThin = 5
     End Enum
     Public Enum MsoPictureEffectType
         msoEffectNone = 0
@@ -411,6 +605,17 @@ Namespace Microsoft.Office.Core
         msoEffectSharpenSoften = 25
         msoEffectTexturizer = 26
         msoEffectWatercolorSponge = 27
+    End Enum
+End Namespace
+
+Namespace Microsoft.Office.Core
+    Public Enum MsoVerticalAnchor
+        msoVerticalAnchorMixed = -2
+        msoAnchorTop = 1
+        msoAnchorTopBaseline = 2
+        msoAnchorMiddle = 3
+        msoAnchorBottom = 4
+        msoAnchorBottomBaseLine = 5
     End Enum
     Public Enum MsoSmartArtNodePosition
         msoSmartArtNodeDefault = 1

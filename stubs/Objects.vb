@@ -62,7 +62,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public ReadOnly Property WordOpenXML As String
             Get
-                Return Content.WordOpenXML.Replace("</pkg:package>", ThemePart() & "</pkg:package>")
+                Return Content.WordOpenXML.Replace("</pkg:package>", DocumentTheme.OpenXml() & "</pkg:package>")
             End Get
         End Property
 
@@ -76,6 +76,7 @@ Namespace Microsoft.Office.Interop.Word
                 Fields.Show(MainStory, span(0), span(1), shown, data)
             Next
         End Sub
+
     End Class
 
     Partial Public Class Range
@@ -135,6 +136,12 @@ Namespace Microsoft.Office.Interop.Word
                 Story.Props(i)("SpellingError") = True
             Next
         End Sub
+
+        Public ReadOnly Property Hyperlinks As Hyperlinks
+            Get
+                Return New Hyperlinks(Me)
+            End Get
+        End Property
     End Class
 
     ' A field: its result is the span of characters carrying its FieldData ("F").
@@ -331,17 +338,18 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        ' Moves through the records: first, last, next, previous, or a record number.
+        ' Moves through the records: first, last, next, previous (over the included records), or a
+        ' record number.
         Public Property ActiveRecord As WdMailMergeActiveRecord
             Get
                 Return current
             End Get
             Set(value As WdMailMergeActiveRecord)
                 Select Case value
-                    Case WdMailMergeActiveRecord.wdFirstRecord : current = 1
-                    Case WdMailMergeActiveRecord.wdLastRecord : current = records.Count
-                    Case WdMailMergeActiveRecord.wdNextRecord : current = Math.Min(current + 1, records.Count)
-                    Case WdMailMergeActiveRecord.wdPreviousRecord : current = Math.Max(current - 1, 1)
+                    Case WdMailMergeActiveRecord.wdFirstRecord : current = Math.Max(1, NextIncluded(0, 1))
+                    Case WdMailMergeActiveRecord.wdLastRecord : current = Math.Min(records.Count, NextIncluded(records.Count + 1, -1))
+                    Case WdMailMergeActiveRecord.wdNextRecord : current = NextIncluded(current, 1)
+                    Case WdMailMergeActiveRecord.wdPreviousRecord : current = NextIncluded(current, -1)
                     Case Else : If value > 0 Then current = Math.Min(CInt(value), records.Count)
                 End Select
                 doc.RefreshMergeFields()
@@ -363,6 +371,28 @@ Namespace Microsoft.Office.Interop.Word
             If current < 1 OrElse current > records.Count OrElse Not records(current - 1).ContainsKey(fieldName) Then Return ""
             Return records(current - 1)(fieldName)
         End Function
+
+        Private ReadOnly excluded As New HashSet(Of Integer)
+
+        ' Whether the active record takes part in the merge; an excluded one is skipped.
+        Public Property Included As Boolean
+            Get
+                Return Not excluded.Contains(current)
+            End Get
+            Set(value As Boolean)
+                If value Then excluded.Remove(current) Else excluded.Add(current)
+            End Set
+        End Property
+
+        ' The nearest included record after "from" in direction (1 or -1), else "from".
+        Private Function NextIncluded(from As Integer, direction As Integer) As Integer
+            Dim i = from + direction
+            While i >= 1 AndAlso i <= records.Count
+                If Not excluded.Contains(i) Then Return i
+                i += direction
+            End While
+            Return from
+        End Function
     End Class
 
     Public Class MailMergeFields
@@ -371,7 +401,7 @@ Namespace Microsoft.Office.Interop.Word
         Private ReadOnly items As List(Of FieldData)
         Friend Sub New(doc As Document)
             Me.doc = doc
-            items = doc.MainStory.ValuesOf("F", 0, doc.MainStory.Length).Cast(Of FieldData)().Where(Function(f) f.MergeName IsNot Nothing).ToList()
+            items = doc.MainStory.ValuesOf("F", 0, doc.MainStory.Length).Cast(Of FieldData)().Where(Function(f) f.MergeName IsNot Nothing OrElse f.Type = WdFieldType.wdFieldNext).ToList()
         End Sub
         Public ReadOnly Property Count As Integer
             Get
@@ -417,6 +447,8 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub Delete()
             doc.CommentList.Remove(Me)
         End Sub
+
+        Public Property Initial As String = ""
     End Class
 
     Public Class Comments
@@ -517,7 +549,7 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Hyperlink As Hyperlink
         Friend FileName As String = ""
         Friend Function OpenXml() As String
-            Return "<pic:cNvPr name=""" & Security.SecurityElement.Escape(IO.Path.GetFileName(FileName)) & """ descr=""" & Security.SecurityElement.Escape(AlternativeText) & """/>"
+            Return "<pic:cNvPr name=""" & Security.SecurityElement.Escape(IO.Path.GetFileName(FileName)) & """ descr=""" & Security.SecurityElement.Escape(AlternativeText) & """/>" & EffectsXml()
         End Function
         Public ReadOnly Property Range As Range
             Get
@@ -529,13 +561,37 @@ Namespace Microsoft.Office.Interop.Word
             Range.Delete()
         End Sub
 
-        Public Property Type As WdInlineShapeType = WdInlineShapeType.wdInlineShapePicture
-        Private ReadOnly fillStore As New PlainStore
+        Public ReadOnly Property Type As WdInlineShapeType = WdInlineShapeType.wdInlineShapePicture
+
+        Private ReadOnly pictureStore As New PlainStore
+        Private recolor As String = ""
         Public ReadOnly Property Fill As FillFormat
             Get
-                Return New FillFormat(fillStore, "Fill.")
+                Return New FillFormat(pictureStore, "Fill.")
             End Get
         End Property
+
+        ' Stand-in only (Word 2010 has no member for the Recolor gallery): recolours the picture
+        ' with a theme accent colour, its light variation or its dark one.
+        Public Sub StandInRecolor(ThemeColor As WdThemeColorIndex, Light As Boolean)
+            Dim name = "accent" & (ThemeColor - WdThemeColorIndex.wdThemeColorAccent1 + 1)
+            ' As Word writes the gallery's colours: a duotone from the shaded colour to white
+            ' (light), or from black to the tinted colour (dark).
+            recolor = If(Light, "<a:duotone><a:schemeClr val=""" & name & """><a:shade val=""45000""/><a:satMod val=""135000""/></a:schemeClr><a:prstClr val=""white""/></a:duotone>",
+                         "<a:duotone><a:prstClr val=""black""/><a:schemeClr val=""" & name & """><a:tint val=""45000""/><a:satMod val=""400000""/></a:schemeClr></a:duotone>")
+        End Sub
+
+        ' The recolouring and the picture effects, as the blip of the picture carries them.
+        Private Function EffectsXml() As String
+            Dim xml = recolor
+            For Each t In Fill.PictureEffects.Types()
+                Dim name = t.ToString().Substring(9)
+                If Not {"BackgroundRemoval", "BrightnessContrast", "ColorTemperature", "Saturation", "SharpenSoften", "None"}.Contains(name) Then name = "artistic" & name
+                xml &= "<a14:imgEffect><a14:" & Char.ToLowerInvariant(name(0)) & name.Substring(1) & "/></a14:imgEffect>"
+            Next
+            Return xml
+        End Function
+
         ' Word 2010 adds SmartArt only as a floating shape.
         Public ReadOnly Property HasSmartArt As Integer
             Get
@@ -554,15 +610,17 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Address As String = ""
         Public Property SubAddress As String = ""
         Public Property TextToDisplay As String = ""
-
-        ' A hyperlink in the text: the characters carrying it ("HL").
         Friend Story As Story
+
+        ' A text hyperlink's characters: those carrying it ("HL").
         Public ReadOnly Property Range As Range
             Get
                 Dim span = Story.SpanOf("HL", Me)
                 Return New Range(Story, span(0), span(1))
             End Get
         End Property
+
+        ' Removes the link; the text stays.
         Public Sub Delete()
             For i = 0 To Story.Length - 1
                 If Story.Props(i).ContainsKey("HL") AndAlso Story.Props(i)("HL") Is Me Then Story.Props(i).Remove("HL")
@@ -618,24 +676,37 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Friend TextStory As Story
-        Friend AnchorRange As Range
-        Friend TextAnchor As Integer = Microsoft.Office.Core.MsoVerticalAnchor.msoAnchorMiddle
-        Friend SmartArtData As Microsoft.Office.Core.SmartArt
+        Public Property AutoShapeType As Integer = Microsoft.Office.Core.MsoAutoShapeType.msoShapeRectangle
         Public Property Rotation As Single
-        Public ReadOnly Property Shadow As New ShadowFormat
-        Public ReadOnly Property TextEffect As New TextEffectFormat
-        Public ReadOnly Property TextFrame As TextFrame
-            Get
-                Return New TextFrame(Me)
-            End Get
-        End Property
-        ' The range the shape is anchored to, when it was given one.
+        Public Property RelativeHorizontalPosition As WdRelativeHorizontalPosition = WdRelativeHorizontalPosition.wdRelativeHorizontalPositionColumn
+        ' A position relative to RelativeHorizontalPosition, in percent; none by default.
+        Public Property LeftRelative As Single = -999999
+        Friend AnchorRange As Range
         Public ReadOnly Property Anchor As Range
             Get
                 Return AnchorRange
             End Get
         End Property
+        Public Property Hyperlink As Hyperlink
+        Public ReadOnly Property TextEffect As New TextEffectFormat
+        Private frameStory As Story
+
+        ' The shape's own text (a text box's, or a drawing's added text).
+        Public ReadOnly Property TextFrame As TextFrame
+            Get
+                If frameStory Is Nothing Then frameStory = New Story(If(Anchor Is Nothing, Nothing, Anchor.Story.Doc), WdStoryType.wdTextFrameStory, True)
+                Return New TextFrame(frameStory) With {.Owner = Me}
+            End Get
+        End Property
+        Public ReadOnly Property ThreeD As New ThreeDFormat
+        Public ReadOnly Property WrapFormat As New WrapFormat
+        Public ReadOnly Property SoftEdge As New SoftEdgeFormat
+
+        ' What belongs to the shape's text frame (its orientation).
+        Friend ReadOnly FrameStore As New PlainStore
+
+        Public ReadOnly Property Shadow As New ShadowFormat
+        Friend SmartArtData As Microsoft.Office.Core.SmartArt
         Public ReadOnly Property HasSmartArt As Integer
             Get
                 Return If(SmartArtData Is Nothing, Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoTriState.msoTrue)
@@ -647,6 +718,97 @@ Namespace Microsoft.Office.Interop.Word
                 Return SmartArtData
             End Get
         End Property
+    End Class
+
+    Public Class TextFrame
+        Private ReadOnly story As Story
+        Friend Sub New(story As Story)
+            Me.story = story
+        End Sub
+        Public ReadOnly Property TextRange As Range
+            Get
+                Return New Range(story, 0, story.Length)
+            End Get
+        End Property
+        Public ReadOnly Property HasText As Integer
+            Get
+                Return If(story.Slice(0, story.Length).Trim(vbCr) <> "", -1, 0)
+            End Get
+        End Property
+
+        Friend Owner As Shape
+        Public Property Orientation As Microsoft.Office.Core.MsoTextOrientation
+            Get
+                Return If(Owner Is Nothing, Microsoft.Office.Core.MsoTextOrientation.msoTextOrientationHorizontal, Owner.FrameStore.GetValue("Orientation", Microsoft.Office.Core.MsoTextOrientation.msoTextOrientationHorizontal))
+            End Get
+            Set(value As Microsoft.Office.Core.MsoTextOrientation)
+                Owner.FrameStore.SetValue("Orientation", value)
+            End Set
+        End Property
+
+        ' Where the text sits vertically: a text box's at the top, a drawing's in the middle.
+        Public Property VerticalAnchor As Microsoft.Office.Core.MsoVerticalAnchor
+            Get
+                Dim byDefault = If(Owner IsNot Nothing AndAlso Owner.Type = Microsoft.Office.Core.MsoShapeType.msoTextBox, Microsoft.Office.Core.MsoVerticalAnchor.msoAnchorTop, Microsoft.Office.Core.MsoVerticalAnchor.msoAnchorMiddle)
+                Return If(Owner Is Nothing, byDefault, Owner.FrameStore.GetValue("VerticalAnchor", byDefault))
+            End Get
+            Set(value As Microsoft.Office.Core.MsoVerticalAnchor)
+                Owner.FrameStore.SetValue("VerticalAnchor", value)
+            End Set
+        End Property
+    End Class
+
+    ' WordArt's text and font (a watermark is WordArt in the header).
+    <Serializable>
+    Public Class TextEffectFormat
+        Public Property Text As String = ""
+        Public Property FontName As String = ""
+        Public Property FontSize As Single
+        Public Property FontBold As Integer
+        Public Property FontItalic As Integer
+    End Class
+
+    Public Class Hyperlinks
+        Implements IEnumerable
+        Private ReadOnly range As Range
+        Private ReadOnly items As List(Of Object)
+        Friend Sub New(range As Range)
+            Me.range = range
+            items = range.Story.ValuesOf("HL", range.Start, range.End)
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return items.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Hyperlink
+            Get
+                Return items(Index - 1)
+            End Get
+        End Property
+        ' On a range, its characters become the link (showing TextToDisplay when given); on a
+        ' picture or shape, the object links.
+        Public Function Add(Anchor As Object, Optional Address As Object = Nothing, Optional SubAddress As Object = Nothing, Optional ScreenTip As Object = Nothing,
+                            Optional TextToDisplay As Object = Nothing, Optional Target As Object = Nothing) As Hyperlink
+            Dim link As New Hyperlink With {.Address = If(Address Is Nothing, "", CStr(Address)), .SubAddress = If(SubAddress Is Nothing, "", CStr(SubAddress))}
+            If TypeOf Anchor Is InlineShape Then
+                DirectCast(Anchor, InlineShape).Hyperlink = link
+            ElseIf TypeOf Anchor Is Shape Then
+                DirectCast(Anchor, Shape).Hyperlink = link
+            Else
+                Dim where = DirectCast(Anchor, Range)
+                If TextToDisplay IsNot Nothing Then where.Text = CStr(TextToDisplay)
+                link.Story = where.Story
+                link.TextToDisplay = where.Text
+                For i = where.Start To where.End - 1
+                    where.Story.Props(i)("HL") = link
+                Next
+            End If
+            Return link
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
     End Class
 
     <Serializable>
@@ -665,7 +827,7 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
         Public Function AddShape(Type As Integer, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
-            Dim s As New Shape With {.Type = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Shape " & (items.Count + 1)}
+            Dim s As New Shape With {.Type = Microsoft.Office.Core.MsoShapeType.msoAutoShape, .AutoShapeType = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height, .Name = "Shape " & (items.Count + 1), .AnchorRange = Anchor}
             items.Add(s)
             Return s
         End Function
@@ -673,31 +835,44 @@ Namespace Microsoft.Office.Interop.Word
             Return items.GetEnumerator()
         End Function
 
-        Private Function AddOf(type As Integer, left As Single, top As Single, width As Single, height As Single, anchor As Object, name As String) As Shape
-            Dim s As New Shape With {.Type = type, .Left = left, .Top = top, .Width = width, .Height = height, .Name = name & " " & (items.Count + 1), .AnchorRange = TryCast(anchor, Range)}
+        Private Function Added(type As Microsoft.Office.Core.MsoShapeType, left As Object, top As Object, width As Object, height As Object, anchor As Object) As Shape
+            Dim s As New Shape With {.Type = type, .Name = "Shape " & (items.Count + 1), .AnchorRange = anchor}
+            If left IsNot Nothing Then s.Left = CSng(left)
+            If top IsNot Nothing Then s.Top = CSng(top)
+            If width IsNot Nothing Then s.Width = CSng(width)
+            If height IsNot Nothing Then s.Height = CSng(height)
             items.Add(s)
             Return s
         End Function
-        Public Function AddTextbox(Orientation As Microsoft.Office.Core.MsoTextOrientation, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
-            Dim s = AddOf(Microsoft.Office.Core.MsoShapeType.msoTextBox, Left, Top, Width, Height, Anchor, "Text Box")
-            s.TextAnchor = Microsoft.Office.Core.MsoVerticalAnchor.msoAnchorTop
+
+        Public Function AddPicture(FileName As String, Optional LinkToFile As Object = Nothing, Optional SaveWithDocument As Object = Nothing, Optional Left As Object = Nothing,
+                                   Optional Top As Object = Nothing, Optional Width As Object = Nothing, Optional Height As Object = Nothing, Optional Anchor As Object = Nothing) As Shape
+            Dim s = Added(Microsoft.Office.Core.MsoShapeType.msoPicture, Left, Top, Width, Height, Anchor)
+            s.AlternativeText = IO.Path.GetFileName(Document.LocalPath(FileName))
             Return s
         End Function
-        Public Function AddTextEffect(PresetTextEffect As Microsoft.Office.Core.MsoPresetTextEffect, Text As String, FontName As String, FontSize As Single, FontBold As Microsoft.Office.Core.MsoTriState,
-                                      FontItalic As Microsoft.Office.Core.MsoTriState, Left As Single, Top As Single, Optional Anchor As Object = Nothing) As Shape
-            Dim s = AddOf(Microsoft.Office.Core.MsoShapeType.msoTextEffect, Left, Top, 0, 0, Anchor, "WordArt")
+
+        Public Function AddTextbox(Orientation As Microsoft.Office.Core.MsoTextOrientation, Left As Single, Top As Single, Width As Single, Height As Single, Optional Anchor As Object = Nothing) As Shape
+            Dim s = Added(Microsoft.Office.Core.MsoShapeType.msoTextBox, Left, Top, Width, Height, Anchor)
+            s.TextFrame.Orientation = Orientation
+            Return s
+        End Function
+
+        Public Function AddTextEffect(PresetTextEffect As Microsoft.Office.Core.MsoPresetTextEffect, Text As String, FontName As String, FontSize As Single,
+                                      FontBold As Microsoft.Office.Core.MsoTriState, FontItalic As Microsoft.Office.Core.MsoTriState, Left As Single, Top As Single,
+                                      Optional Anchor As Object = Nothing) As Shape
+            Dim s = Added(Microsoft.Office.Core.MsoShapeType.msoTextEffect, Left, Top, Nothing, Nothing, Anchor)
             s.TextEffect.Text = Text
             s.TextEffect.FontName = FontName
             s.TextEffect.FontSize = FontSize
+            s.TextEffect.FontBold = FontBold
+            s.TextEffect.FontItalic = FontItalic
             Return s
         End Function
-        Public Function AddPicture(FileName As String, Optional LinkToFile As Object = Nothing, Optional SaveWithDocument As Object = Nothing, Optional Left As Object = Nothing,
-                                   Optional Top As Object = Nothing, Optional Width As Object = Nothing, Optional Height As Object = Nothing, Optional Anchor As Object = Nothing) As Shape
-            Return AddOf(Microsoft.Office.Core.MsoShapeType.msoPicture, If(Left Is Nothing, 0!, CSng(Left)), If(Top Is Nothing, 0!, CSng(Top)), If(Width Is Nothing, 0!, CSng(Width)), If(Height Is Nothing, 0!, CSng(Height)), Anchor, "Picture")
-        End Function
+
         Public Function AddSmartArt(Layout As Microsoft.Office.Core.SmartArtLayout, Optional Left As Object = Nothing, Optional Top As Object = Nothing, Optional Width As Object = Nothing,
                                     Optional Height As Object = Nothing, Optional Anchor As Object = Nothing) As Shape
-            Dim s = AddOf(Microsoft.Office.Core.MsoShapeType.msoSmartArt, If(Left Is Nothing, 0!, CSng(Left)), If(Top Is Nothing, 0!, CSng(Top)), If(Width Is Nothing, 0!, CSng(Width)), If(Height Is Nothing, 0!, CSng(Height)), Anchor, "Diagram")
+            Dim s = Added(Microsoft.Office.Core.MsoShapeType.msoSmartArt, Left, Top, Width, Height, Anchor)
             s.SmartArtData = New Microsoft.Office.Core.SmartArt(Layout)
             Return s
         End Function
@@ -718,6 +893,13 @@ Namespace Microsoft.Office.Interop.Word
                 If level.PictureFile <> "" Then xml &= "<w:numPicBullet><pic:cNvPr name=""" & Security.SecurityElement.Escape(IO.Path.GetFileName(level.PictureFile)) & """/></w:numPicBullet>"
             Next
             Return xml
+        End Function
+
+        ' An outline template whose levels mix numbers and bullets is a mixed (hybrid) list.
+        Friend Function Kind() As WdListType
+            If Type <> WdListType.wdListOutlineNumbering Then Return Type
+            Dim bullets = ListLevels.All().Count(Function(l) l.NumberStyle = WdListNumberStyle.wdListNumberStyleBullet)
+            Return If(bullets > 0 AndAlso bullets < ListLevels.All().Count(), WdListType.wdListMixedNumbering, Type)
         End Function
     End Class
 
@@ -774,7 +956,7 @@ Namespace Microsoft.Office.Interop.Word
             Get
                 If ListId = 0 Then Return WdListType.wdListNoNumbering
                 If ListTemplate.ListLevels(ListLevelNumber).PictureFile <> "" Then Return WdListType.wdListPictureBullet
-                Return ListTemplate.Type
+                Return ListTemplate.Kind()
             End Get
         End Property
         Public Property ListLevelNumber As Integer
@@ -814,8 +996,14 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub ApplyListTemplate(ListTemplate As ListTemplate, Optional ContinuePreviousList As Object = Nothing, Optional ApplyTo As Object = Nothing, Optional DefaultListBehavior As Object = Nothing)
             Dim doc = range.Story.Doc
             Dim id = doc.NextId
-            doc.NextId += 1
-            doc.ListData(id) = Document.CloneData(ListTemplate)
+            ' ContinuePreviousList joins the list of the nearest listed paragraph before the range.
+            Dim previous = range.Story.ParagraphSpans().Where(Function(p) p(1) <= range.Start AndAlso range.Story.Props(p(1) - 1).ContainsKey("P.List") AndAlso CInt(range.Story.Props(p(1) - 1)("P.List")) <> 0).LastOrDefault()
+            If ContinuePreviousList IsNot Nothing AndAlso CBool(ContinuePreviousList) AndAlso previous IsNot Nothing Then
+                id = CInt(range.Story.Props(previous(1) - 1)("P.List"))
+            Else
+                doc.NextId += 1
+                doc.ListData(id) = Document.CloneData(ListTemplate)
+            End If
             range.ParagraphFormat.Store.SetValue("P.List", id)
             range.ParagraphFormat.Store.SetValue("P.ListLevel", 1)
         End Sub
@@ -962,12 +1150,15 @@ Namespace Microsoft.Office.Interop.Word
             Dim span = Story.SpanOf("TOC", Me)
             Dim entries = ""
             Dim doc = Story.Doc
+            Dim levels As New List(Of Integer)
             For Each p As Paragraph In doc.Paragraphs
                 Dim r = p.Range
                 If r.Start >= span(0) AndAlso r.Start < span(1) Then Continue For
-                If p.OutlineLevel >= UpperHeadingLevel AndAlso p.OutlineLevel <= LowerHeadingLevel Then
+                Dim level = EntryLevel(p)
+                If level > 0 Then
                     Dim page = doc.PageOf(r.Start)
                     entries &= r.Text.TrimEnd(vbCr, Chr(12)) & If(IncludePageNumbers, vbTab & page, "") & vbCr
+                    levels.Add(level)
                 End If
             Next
             If entries = "" Then entries = "目次項目が見つかりません。" & vbCr
@@ -975,11 +1166,32 @@ Namespace Microsoft.Office.Interop.Word
             For i = span(0) To span(0) + entries.Length - 1
                 Story.Props(i)("TOC") = Me
             Next
+            Dim mark = span(0) - 1
+            For Each level In levels
+                mark = Story.Text.ToString().IndexOf(vbCr, mark + 1)
+                Story.Props(mark)("P.Style") = "目次 " & level
+            Next
         End Sub
 
         Public Sub Delete()
             Range.Delete()
         End Sub
+
+        Friend UseHeadingStyles As Boolean = True
+        ' The \t switch: "style,level,style,level...".
+        Friend AddedStyles As String = ""
+
+        ' A paragraph's TOC level: its heading level within Upper..Lower when heading styles are
+        ' used, or the level AddedStyles gives its style; 0 when it is left out.
+        Private Function EntryLevel(p As Paragraph) As Integer
+            Dim level = 0
+            If UseHeadingStyles AndAlso p.OutlineLevel >= UpperHeadingLevel AndAlso p.OutlineLevel <= LowerHeadingLevel Then level = p.OutlineLevel
+            Dim parts = AddedStyles.Split(","c)
+            For i = 0 To parts.Length - 2 Step 2
+                If parts(i).Trim() = DirectCast(p.Style, Style).NameLocal Then level = CInt(parts(i + 1))
+            Next
+            Return level
+        End Function
     End Class
 
     Public Class TablesOfContents
@@ -1002,8 +1214,11 @@ Namespace Microsoft.Office.Interop.Word
         End Property
         Public Function Add(Range As Range, Optional UseHeadingStyles As Object = Nothing, Optional UpperHeadingLevel As Object = Nothing, Optional LowerHeadingLevel As Object = Nothing,
                             Optional UseFields As Object = Nothing, Optional TableID As Object = Nothing, Optional RightAlignPageNumbers As Object = Nothing,
-                            Optional IncludePageNumbers As Object = Nothing) As TableOfContents
+                            Optional IncludePageNumbers As Object = Nothing, Optional AddedStyles As Object = Nothing, Optional UseHyperlinks As Object = Nothing,
+                            Optional HidePageNumbersInWeb As Object = Nothing, Optional UseOutlineLevels As Object = Nothing) As TableOfContents
             Dim toc As New TableOfContents With {.Story = doc.MainStory}
+            If UseHeadingStyles IsNot Nothing Then toc.UseHeadingStyles = CBool(UseHeadingStyles)
+            If AddedStyles IsNot Nothing Then toc.AddedStyles = CStr(AddedStyles)
             If UpperHeadingLevel IsNot Nothing Then toc.UpperHeadingLevel = CInt(UpperHeadingLevel)
             If LowerHeadingLevel IsNot Nothing Then toc.LowerHeadingLevel = CInt(LowerHeadingLevel)
             If RightAlignPageNumbers IsNot Nothing Then toc.RightAlignPageNumbers = CBool(RightAlignPageNumbers)
@@ -1016,6 +1231,16 @@ Namespace Microsoft.Office.Interop.Word
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
         End Function
+
+        ' The format (Classic, Formal ...) of the document's tables of contents.
+        Public Property Format As WdTocFormat
+            Get
+                Return doc.TocFormat
+            End Get
+            Set(value As WdTocFormat)
+                doc.TocFormat = value
+            End Set
+        End Property
     End Class
 
     ' The runs of characters marked as spelling errors.
@@ -1045,31 +1270,84 @@ Namespace Microsoft.Office.Interop.Word
         End Function
     End Class
 
-    ' The text of a shape: its own story, and where that text sits vertically.
-    Public Class TextFrame
-        Private ReadOnly shape As Shape
-        Friend Sub New(shape As Shape)
-            Me.shape = shape
+    ' A footnote: its reference mark is a Chr(2) in the text carrying the note ("FN").
+    <Serializable>
+    Public Class Footnote
+        Friend ReadOnly Story As Story
+        Private ReadOnly main As Story
+        Friend Sub New(main As Story, text As String)
+            Me.main = main
+            Story = New Story(main.Doc, WdStoryType.wdFootnotesStory, False)
+            Story.Replace(0, 0, text)
         End Sub
-        Public ReadOnly Property TextRange As Range
+        Public ReadOnly Property Range As Range
             Get
-                If shape.TextStory Is Nothing Then shape.TextStory = New Story(Nothing, WdStoryType.wdTextFrameStory, True)
-                Return New Range(shape.TextStory, 0, shape.TextStory.Length)
+                Return New Range(Story, 0, Story.Length)
             End Get
         End Property
-        Public ReadOnly Property HasText As Integer
+        Public ReadOnly Property Reference As Range
             Get
-                Return If(shape.TextStory IsNot Nothing AndAlso shape.TextStory.Length > 1, -1, 0)
+                Dim span = main.SpanOf("FN", Me)
+                Return New Range(main, span(0), span(1))
             End Get
         End Property
-        Public Property VerticalAnchor As Microsoft.Office.Core.MsoVerticalAnchor
+    End Class
+
+    ' The document's footnotes; their number style is the document's.
+    Public Class Footnotes
+        Implements IEnumerable
+        Private ReadOnly doc As Document
+        Private ReadOnly items As List(Of Object)
+        Friend Sub New(doc As Document)
+            Me.doc = doc
+            items = doc.MainStory.ValuesOf("FN", 0, doc.MainStory.Length)
+        End Sub
+        Public ReadOnly Property Count As Integer
             Get
-                Return shape.TextAnchor
+                Return items.Count
             End Get
-            Set(value As Microsoft.Office.Core.MsoVerticalAnchor)
-                shape.TextAnchor = value
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As Footnote
+            Get
+                Return items(Index - 1)
+            End Get
+        End Property
+        Public Property NumberStyle As WdNoteNumberStyle
+            Get
+                Return doc.FootnoteNumberStyle
+            End Get
+            Set(value As WdNoteNumberStyle)
+                doc.FootnoteNumberStyle = value
             End Set
         End Property
+        ' Puts the reference mark at the end of the range.
+        Public Function Add(Range As Range, Optional Reference As Object = Nothing, Optional Text As Object = Nothing) As Footnote
+            Dim note As New Footnote(doc.MainStory, If(Text Is Nothing, "", CStr(Text)))
+            doc.MainStory.Replace(Range.End, Range.End, Chr(2))
+            doc.MainStory.Props(Range.End)("FN") = note
+            Return note
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return items.GetEnumerator()
+        End Function
+    End Class
+
+    <Serializable>
+    Public Class ThreeDFormat
+        Public ReadOnly Property PresetCamera As Microsoft.Office.Core.MsoPresetCamera = Microsoft.Office.Core.MsoPresetCamera.msoCameraOrthographicFront
+        Public Sub SetPresetCamera(PresetCamera As Microsoft.Office.Core.MsoPresetCamera)
+            _PresetCamera = PresetCamera
+        End Sub
+    End Class
+
+    <Serializable>
+    Public Class WrapFormat
+        Public Property Type As WdWrapType = WdWrapType.wdWrapNone
+    End Class
+
+    <Serializable>
+    Public Class SoftEdgeFormat
+        Public Property Radius As Single
     End Class
 
     <Serializable>
@@ -1079,86 +1357,10 @@ Namespace Microsoft.Office.Interop.Word
         Public Property OffsetY As Single
     End Class
 
-    <Serializable>
-    Public Class TextEffectFormat
-        Public Property Text As String = ""
-        Public Property FontName As String = ""
-        Public Property FontSize As Single
-    End Class
-
-    Public Class Hyperlinks
-        Implements IEnumerable
-        Private ReadOnly range As Range
-        Private ReadOnly items As List(Of Object)
-        Friend Sub New(range As Range)
-            Me.range = range
-            items = range.Story.ValuesOf("HL", range.Start, range.End)
-        End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return items.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(Index As Object) As Hyperlink
-            Get
-                Return items(CInt(Index) - 1)
-            End Get
-        End Property
-        ' Links the anchor's text (replaced by TextToDisplay when given).
-        Public Function Add(Anchor As Object, Optional Address As Object = Nothing, Optional SubAddress As Object = Nothing, Optional ScreenTip As Object = Nothing,
-                            Optional TextToDisplay As Object = Nothing, Optional Target As Object = Nothing) As Hyperlink
-            Dim where = DirectCast(Anchor, Range)
-            If TextToDisplay IsNot Nothing Then where.Text = CStr(TextToDisplay)
-            Dim link As New Hyperlink With {.Address = If(Address Is Nothing, "", CStr(Address)), .SubAddress = If(SubAddress Is Nothing, "", CStr(SubAddress)), .TextToDisplay = where.Text, .Story = where.Story}
-            For i = where.Start To where.End - 1
-                where.Story.Props(i)("HL") = link
-            Next
-            Return link
-        End Function
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return items.GetEnumerator()
-        End Function
-    End Class
-
 End Namespace
 
-' The Office types behind picture effects and SmartArt.
+' The Office types behind SmartArt.
 Namespace Microsoft.Office.Core
-
-    <Serializable>
-    Public Class PictureEffect
-        Public Property Type As MsoPictureEffectType
-    End Class
-
-    Public Class PictureEffects
-        Implements IEnumerable
-        Private ReadOnly items As List(Of PictureEffect)
-        Friend Sub New(items As List(Of PictureEffect))
-            Me.items = items
-        End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return items.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(Index As Integer) As PictureEffect
-            Get
-                Return items(Index - 1)
-            End Get
-        End Property
-        ' Position -1 (the default) puts the effect last.
-        Public Function Insert(EffectType As MsoPictureEffectType, Optional Position As Integer = -1) As PictureEffect
-            Dim effect As New PictureEffect With {.Type = EffectType}
-            items.Insert(If(Position < 1 OrElse Position > items.Count, items.Count, Position - 1), effect)
-            Return effect
-        End Function
-        Public Sub Delete(Optional Index As Integer = -1)
-            items.RemoveAt(If(Index < 1, items.Count, Index) - 1)
-        End Sub
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return items.GetEnumerator()
-        End Function
-    End Class
 
     ' Stand-in note: a layout is only its number in the gallery.
     <Serializable>

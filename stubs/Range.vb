@@ -44,8 +44,10 @@ Namespace Microsoft.Office.Interop.Word
                 Return Story.Slice(startPos, endPos)
             End Get
             Set(value As String)
-                Story.Replace(startPos, endPos, value)
-                endPos = Math.Min(startPos + value.Length, Story.Length)
+                ' A cell's range keeps its end-of-cell mark, as in Word.
+                Dim kept = If(endPos - startPos >= 2 AndAlso Story.Slice(endPos - 2, endPos) = vbCr & Chr(7) AndAlso Story.CharProps(startPos).ContainsKey("T"), 2, 0)
+                Story.Replace(startPos, endPos - kept, value)
+                endPos = Math.Min(startPos + value.Length + kept, Story.Length)
             End Set
         End Property
 
@@ -100,7 +102,10 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
 
         Public Overridable Sub [Select]()
-            If Story.Doc IsNot Nothing Then Story.Doc.ActiveWindow.Selection.SetRange(startPos, endPos)
+            If Story.Doc Is Nothing Then Return
+            ' The selection moves into the range's story (a footnote, a header ...).
+            Story.Doc.ActiveWindow.Selection.Story = Story
+            Story.Doc.ActiveWindow.Selection.SetRange(startPos, endPos)
         End Sub
 
         Public ReadOnly Property Find As Find
@@ -173,12 +178,6 @@ Namespace Microsoft.Office.Interop.Word
             Set(value As Single)
                 Call New CharStore(Me).SetValue("FitTextWidth", value)
             End Set
-        End Property
-
-        Public ReadOnly Property Hyperlinks As Hyperlinks
-            Get
-                Return New Hyperlinks(Me)
-            End Get
         End Property
     End Class
 
@@ -332,6 +331,40 @@ Namespace Microsoft.Office.Interop.Word
                 Return New FillFormat(Store, "Fill.")
             End Get
         End Property
+
+        Public Property EmphasisMark As WdEmphasisMark
+            Get
+                Return Store.GetValue("EmphasisMark", WdEmphasisMark.wdEmphasisMarkNone)
+            End Get
+            Set(value As WdEmphasisMark)
+                Store.SetValue("EmphasisMark", value)
+            End Set
+        End Property
+
+        Public Property NameFarEast As String
+            Get
+                Return Store.GetValue("NameFarEast", "ＭＳ 明朝")
+            End Get
+            Set(value As String)
+                Store.SetValue("NameFarEast", value)
+            End Set
+        End Property
+
+        Public Property Color As WdColor
+            Get
+                Return Store.GetValue("Color", WdColor.wdColorAutomatic)
+            End Get
+            Set(value As WdColor)
+                Store.SetValue("Color", value)
+            End Set
+        End Property
+
+        ' The text outline (Word 2010).
+        Public ReadOnly Property Line As LineFormat
+            Get
+                Return New LineFormat(Store, "Line.")
+            End Get
+        End Property
     End Class
 
     ' A fill: of characters (Font.Fill) or of a plain object such as the page background.
@@ -376,15 +409,10 @@ Namespace Microsoft.Office.Interop.Word
             store.SetValue(prefix & "Type", Microsoft.Office.Core.MsoFillType.msoFillGradient)
         End Sub
 
-        ' The picture effects of a picture's fill, in order.
+        ' The picture effects of a picture's fill, in order ("21;...").
         Public ReadOnly Property PictureEffects As Microsoft.Office.Core.PictureEffects
             Get
-                Dim list = TryCast(store.GetValue(prefix & "PictureEffects", Nothing), List(Of Microsoft.Office.Core.PictureEffect))
-                If list Is Nothing Then
-                    list = New List(Of Microsoft.Office.Core.PictureEffect)
-                    store.SetValue(prefix & "PictureEffects", list)
-                End If
-                Return New Microsoft.Office.Core.PictureEffects(list)
+                Return New Microsoft.Office.Core.PictureEffects(store, prefix & "PictureEffects")
             End Get
         End Property
     End Class
@@ -621,7 +649,7 @@ Namespace Microsoft.Office.Interop.Word
                 Return New Style(CStr(name))
             End Get
             Set(value As Object)
-                SetP("Style", Global.Microsoft.Office.Interop.Word.Style.NameFrom(value))
+                SetP("Style", Microsoft.Office.Interop.Word.Style.NameFrom(value))
             End Set
         End Property
 
@@ -637,6 +665,18 @@ Namespace Microsoft.Office.Interop.Word
             End Set
         End Property
 
+        Public ReadOnly Property Shading As Shading
+            Get
+                Return New Shading(New PrefixStore(Store, "P.Shading."))
+            End Get
+        End Property
+
+        Public ReadOnly Property TabStops As TabStops
+            Get
+                Return New TabStops(Store)
+            End Get
+        End Property
+
         Public Property CharacterUnitRightIndent As Single
             Get
                 Return GetP("CharacterUnitRightIndent", 0!)
@@ -644,12 +684,6 @@ Namespace Microsoft.Office.Interop.Word
             Set(value As Single)
                 SetP("CharacterUnitRightIndent", value)
             End Set
-        End Property
-
-        Public ReadOnly Property TabStops As TabStops
-            Get
-                Return New TabStops(Owner)
-            End Get
         End Property
     End Class
 
@@ -675,6 +709,18 @@ Namespace Microsoft.Office.Interop.Word
             If id <= WdBuiltinStyle.wdStyleHeading1 AndAlso id >= WdBuiltinStyle.wdStyleHeading9 Then Return "見出し " & (-id - 1)
             Return CStr(value)
         End Function
+
+        ' Set when the style comes from a document's Styles: that document keeps its list formatting.
+        Friend Doc As Document
+        Public ReadOnly Property ListTemplate As ListTemplate
+            Get
+                If Doc Is Nothing OrElse Not Doc.StyleLists.ContainsKey(NameLocal) Then Return Nothing
+                Return Doc.StyleLists(NameLocal)
+            End Get
+        End Property
+        Public Sub LinkToListTemplate(ListTemplate As ListTemplate, Optional ListLevelNumber As Object = Nothing)
+            If ListTemplate Is Nothing Then Doc.StyleLists.Remove(NameLocal) Else Doc.StyleLists(NameLocal) = ListTemplate
+        End Sub
     End Class
 
     Public Class Paragraph
@@ -728,54 +774,197 @@ Namespace Microsoft.Office.Interop.Word
         End Function
     End Class
 
-    ' The tab stops of the paragraphs a range touches, held on each paragraph's mark ("P.TabStops")
-    ' in order of position; read from the first of them.
+    ' The tab stops of the paragraphs behind a paragraph format, kept on their marks as one value
+    ' ("P.TabStops": position|alignment|leader;... by position), so alike paragraphs read alike.
     Public Class TabStops
         Implements IEnumerable
-        Private ReadOnly range As Range
-        Friend Sub New(range As Range)
-            Me.range = range
+        Private ReadOnly store As IStore
+        Friend Sub New(store As IStore)
+            Me.store = store
         End Sub
-        Private Function Marks() As List(Of Integer)
-            Return range.Story.ParagraphSpans().Where(Function(p) p(1) > range.Start AndAlso (p(0) < range.End OrElse p(0) = range.Start)).Select(Function(p) p(1) - 1).ToList()
+        Friend Function Stops() As List(Of Single())
+            Dim list As New List(Of Single())
+            Dim v = store.GetValue("P.TabStops", "")
+            If TypeOf v Is String Then
+                For Each s In CStr(v).Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
+                    list.Add(s.Split("|"c).Select(Function(x) Single.Parse(x, Globalization.CultureInfo.InvariantCulture)).ToArray())
+                Next
+            End If
+            Return list
         End Function
-        Private Function StopsAt(mark As Integer) As TabStop()
-            Dim v As Object = Nothing
-            Return If(range.Story.CharProps(mark).TryGetValue("P.TabStops", v), DirectCast(v, TabStop()), New TabStop() {})
-        End Function
+        Friend Sub SetStops(list As List(Of Single()))
+            store.SetValue("P.TabStops", String.Join(";", list.OrderBy(Function(t) t(0)).Select(Function(t) String.Join("|", t.Select(Function(x) x.ToString("R", Globalization.CultureInfo.InvariantCulture))))))
+        End Sub
         Public ReadOnly Property Count As Integer
             Get
-                Return StopsAt(Marks()(0)).Length
+                Return Stops().Count
             End Get
         End Property
         Default Public ReadOnly Property Item(Index As Object) As TabStop
             Get
-                Return StopsAt(Marks()(0))(CInt(Index) - 1)
+                Return New TabStop(Me, Stops()(CInt(Index) - 1)(0))
             End Get
         End Property
+        ' A stop at a position replaces the one already there.
         Public Function Add(Position As Single, Optional Alignment As Object = Nothing, Optional Leader As Object = Nothing) As TabStop
-            For Each mark In Marks()
-                Dim stops = StopsAt(mark).Where(Function(t) t.Position <> Position).ToList()
-                stops.Add(New TabStop With {.Position = Position, .Alignment = If(Alignment Is Nothing, WdTabAlignment.wdAlignTabLeft, CInt(Alignment)), .Leader = If(Leader Is Nothing, WdTabLeader.wdTabLeaderSpaces, CInt(Leader))})
-                range.Story.Props(mark)("P.TabStops") = stops.OrderBy(Function(t) t.Position).ToArray()
-            Next
-            Return StopsAt(Marks()(0)).First(Function(t) t.Position = Position)
+            Dim list = Stops()
+            list.RemoveAll(Function(t) t(0) = Position)
+            list.Add({Position, If(Alignment Is Nothing, 0, CInt(Alignment)), If(Leader Is Nothing, 0, CInt(Leader))})
+            SetStops(list)
+            Return New TabStop(Me, Position)
         End Function
         Public Sub ClearAll()
-            For Each mark In Marks()
-                range.Story.Props(mark).Remove("P.TabStops")
-            Next
+            SetStops(New List(Of Single()))
         End Sub
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return StopsAt(Marks()(0)).GetEnumerator()
+            Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
         End Function
     End Class
 
-    <Serializable>
     Public Class TabStop
+        Private ReadOnly owner As TabStops
+        Private at As Single
+        Friend Sub New(owner As TabStops, position As Single)
+            Me.owner = owner
+            at = position
+        End Sub
+        Private Function Value(i As Integer) As Single
+            Return owner.Stops().First(Function(t) t(0) = at)(i)
+        End Function
+        Private Sub Change(i As Integer, v As Single)
+            Dim list = owner.Stops()
+            list.First(Function(t) t(0) = at)(i) = v
+            owner.SetStops(list)
+            If i = 0 Then at = v
+        End Sub
         Public Property Position As Single
+            Get
+                Return Value(0)
+            End Get
+            Set(value As Single)
+                Change(0, value)
+            End Set
+        End Property
         Public Property Alignment As WdTabAlignment
+            Get
+                Return CInt(Value(1))
+            End Get
+            Set(value As WdTabAlignment)
+                Change(1, value)
+            End Set
+        End Property
         Public Property Leader As WdTabLeader
+            Get
+                Return CInt(Value(2))
+            End Get
+            Set(value As WdTabLeader)
+                Change(2, value)
+            End Set
+        End Property
+        Public Sub Clear()
+            Dim list = owner.Stops()
+            list.RemoveAll(Function(t) t(0) = at)
+            owner.SetStops(list)
+        End Sub
     End Class
 
+    ' A line: the outline of characters (Font.Line).
+    Public Class LineFormat
+        Private ReadOnly store As IStore
+        Private ReadOnly prefix As String
+        Friend Sub New(store As IStore, prefix As String)
+            Me.store = store
+            Me.prefix = prefix
+        End Sub
+        Public Property Visible As Integer
+            Get
+                Return store.GetValue(prefix & "Visible", Microsoft.Office.Core.MsoTriState.msoFalse)
+            End Get
+            Set(value As Integer)
+                store.SetValue(prefix & "Visible", value)
+            End Set
+        End Property
+        Public Property Style As Microsoft.Office.Core.MsoLineStyle
+            Get
+                Return store.GetValue(prefix & "Style", Microsoft.Office.Core.MsoLineStyle.msoLineSingle)
+            End Get
+            Set(value As Microsoft.Office.Core.MsoLineStyle)
+                store.SetValue(prefix & "Style", value)
+            End Set
+        End Property
+        Public Property Weight As Single
+            Get
+                Return store.GetValue(prefix & "Weight", 0.75!)
+            End Get
+            Set(value As Single)
+                store.SetValue(prefix & "Weight", value)
+            End Set
+        End Property
+        Public ReadOnly Property ForeColor As ColorFormat
+            Get
+                Return New ColorFormat(store, prefix & "ForeColor.")
+            End Get
+        End Property
+    End Class
+
+    ' A document's styles by name or WdBuiltinStyle.
+    Public Class Styles
+        Private ReadOnly doc As Document
+        Friend Sub New(doc As Document)
+            Me.doc = doc
+        End Sub
+        Default Public ReadOnly Property Item(Index As Object) As Style
+            Get
+                Return New Style(Style.NameFrom(Index)) With {.Doc = doc}
+            End Get
+        End Property
+    End Class
+End Namespace
+
+Namespace Microsoft.Office.Core
+    ' The picture effects of a fill, kept as their types in order ("21;...").
+    Public Class PictureEffects
+        Implements IEnumerable
+        Private ReadOnly store As Microsoft.Office.Interop.Word.IStore
+        Private ReadOnly key As String
+        Friend Sub New(store As Microsoft.Office.Interop.Word.IStore, key As String)
+            Me.store = store
+            Me.key = key
+        End Sub
+        Friend Function Types() As List(Of MsoPictureEffectType)
+            Return CStr(store.GetValue(key, "")).Split({";"c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(s) CType(CInt(s), MsoPictureEffectType)).ToList()
+        End Function
+        Public ReadOnly Property Count As Integer
+            Get
+                Return Types().Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(Index As Integer) As PictureEffect
+            Get
+                Return New PictureEffect(Types()(Index - 1))
+            End Get
+        End Property
+        ' Adds an effect at Position (1-based), or last for -1.
+        Public Function Insert(EffectType As MsoPictureEffectType, Optional Position As Integer = -1) As PictureEffect
+            Dim list = Types()
+            list.Insert(If(Position < 1 OrElse Position > list.Count, list.Count, Position - 1), EffectType)
+            store.SetValue(key, String.Join(";", list.Select(Function(t) CInt(t))))
+            Return New PictureEffect(EffectType)
+        End Function
+        Public Sub Delete(Index As Integer)
+            Dim list = Types()
+            list.RemoveAt(Index - 1)
+            store.SetValue(key, String.Join(";", list.Select(Function(t) CInt(t))))
+        End Sub
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Types().Select(Function(t) New PictureEffect(t)).GetEnumerator()
+        End Function
+    End Class
+
+    Public Class PictureEffect
+        Public ReadOnly Property Type As MsoPictureEffectType
+        Friend Sub New(type As MsoPictureEffectType)
+            Me.Type = type
+        End Sub
+    End Class
 End Namespace

@@ -24,6 +24,11 @@ Namespace Microsoft.Office.Interop.Word
             If Not ColumnState.ContainsKey(column) Then ColumnState(column) = New PlainStore
             Return ColumnState(column)
         End Function
+
+        Public PreferredWidthType As WdPreferredWidthType = WdPreferredWidthType.wdPreferredWidthAuto
+        Public PreferredWidth As Single
+        ' What belongs to the rows as a whole (Rows.Alignment ...).
+        Public ReadOnly RowsState As New PlainStore
     End Class
 
     Partial Public Class Range
@@ -144,13 +149,15 @@ Namespace Microsoft.Office.Interop.Word
             Return New Cell(Me, CellSpans().First(Function(s) s(0) = Row AndAlso s(1) = Column))
         End Function
 
-        ' Each cell becomes a paragraph, or the cells of a row are joined by Separator.
+        ' Each row becomes a paragraph, its cells joined by Separator.
         Public Function ConvertToText(Optional Separator As Object = Nothing, Optional NestedTables As Object = Nothing) As Range
             Dim spans = CellSpans()
             Dim s = spans.First()(2), e = spans.Last()(3)
+            ' A character, or wdSeparateByParagraphs (0), wdSeparateByTabs (1, the default) or wdSeparateByCommas (2).
+            Dim between = If(Separator Is Nothing, vbTab, If(TypeOf Separator Is String, CStr(Separator), {vbCr, vbTab, ","}(CInt(Separator))))
             For Each span In spans.AsEnumerable().Reverse()
                 Dim lastInRow = Not spans.Any(Function(o) o(0) = span(0) AndAlso o(1) > span(1))
-                Story.Replace(span(3) - 2, span(3), If(lastInRow OrElse Separator Is Nothing, vbCr, CStr(Separator)))
+                Story.Replace(span(3) - 2, span(3), If(lastInRow, vbCr, between))
                 e -= 1
             Next
             For i = s To e - 1
@@ -218,6 +225,24 @@ Namespace Microsoft.Office.Interop.Word
                 Data.ApplyStyleColumnBands = value
             End Set
         End Property
+
+        Public Property PreferredWidthType As WdPreferredWidthType
+            Get
+                Return Data.PreferredWidthType
+            End Get
+            Set(value As WdPreferredWidthType)
+                Data.PreferredWidthType = value
+            End Set
+        End Property
+
+        Public Property PreferredWidth As Single
+            Get
+                Return Data.PreferredWidth
+            End Get
+            Set(value As Single)
+                Data.PreferredWidth = value
+            End Set
+        End Property
     End Class
 
     Public Class Rows
@@ -239,6 +264,23 @@ Namespace Microsoft.Office.Interop.Word
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).GetEnumerator()
         End Function
+
+        Public Property Alignment As WdRowAlignment
+            Get
+                Return table.Data.RowsState.GetValue("Alignment", WdRowAlignment.wdAlignRowLeft)
+            End Get
+            Set(value As WdRowAlignment)
+                table.Data.RowsState.SetValue("Alignment", value)
+            End Set
+        End Property
+        Public Property WrapAroundText As Integer
+            Get
+                Return table.Data.RowsState.GetValue("WrapAroundText", 0)
+            End Get
+            Set(value As Integer)
+                table.Data.RowsState.SetValue("WrapAroundText", value)
+            End Set
+        End Property
     End Class
 
     Public Class Row
@@ -364,8 +406,9 @@ Namespace Microsoft.Office.Interop.Word
         End Property
 
         ' Joins the cells of this row from this one to MergeTo into this one; the cells after them
-        ' move left.
+        ' move left. A MergeTo below joins the cells of this column down to it (MergeDown).
         Public Sub Merge(MergeTo As Cell)
+            If MergeTo.RowIndex <> RowIndex Then MergeDown(MergeTo) : Return
             Dim row = RowIndex, last = MergeTo.ColumnIndex
             Dim story = table.Story
             For Each other In table.CellSpans().Where(Function(s) s(0) = row AndAlso s(1) > ColumnIndex AndAlso s(1) <= last).Reverse().ToList()
@@ -386,6 +429,19 @@ Namespace Microsoft.Office.Interop.Word
                 Return Range.Borders
             End Get
         End Property
+
+        ' Joins the cells of this column from this row down to MergeTo's row into this one: their
+        ' text moves into it and the rows below keep their other cells.
+        Private Sub MergeDown(MergeTo As Cell)
+            Dim column = ColumnIndex, first = RowIndex, last = MergeTo.RowIndex
+            Dim story = table.Story
+            For Each other In table.CellSpans().Where(Function(s) s(1) = column AndAlso s(0) > first AndAlso s(0) <= last).Reverse().ToList()
+                Dim inner = story.Slice(other(2), other(3) - 2)
+                story.Replace(other(2), other(3), "")
+                Dim target = table.CellSpans().First(Function(s) s(0) = first AndAlso s(1) = column)
+                story.Replace(target(3) - 2, target(3) - 2, inner)
+            Next
+        End Sub
     End Class
 
     Public Class Shading
@@ -399,6 +455,14 @@ Namespace Microsoft.Office.Interop.Word
             End Get
             Set(value As WdColorIndex)
                 store.SetValue("BackgroundPatternColorIndex", value)
+            End Set
+        End Property
+        Public Property BackgroundPatternColor As WdColor
+            Get
+                Return store.GetValue("BackgroundPatternColor", WdColor.wdColorAutomatic)
+            End Get
+            Set(value As WdColor)
+                store.SetValue("BackgroundPatternColor", value)
             End Set
         End Property
     End Class

@@ -20,6 +20,14 @@ Public Class Exam1Tests
         Return windowsPath.Replace("\"c, Path.DirectorySeparatorChar)
     End Function
 
+    ' A theme file as the stand-in reads it: its theme XML.
+    Private Shared Function ThemeFile(name As String) As String
+        Dim file = Path.Combine(Path.GetTempPath(), name & ".thmx")
+        IO.File.WriteAllText(file, "<a:theme xmlns:a=""http://schemas.openxmlformats.org/drawingml/2006/main"" name=""" & name & """><a:themeElements><a:clrScheme name=""" & name &
+                             """/><a:fontScheme name=""" & name & """/><a:fmtScheme name=""" & name & """/></a:themeElements></a:theme>")
+        Return file
+    End Function
+
     Private Shared Sub Caret(doc As Word.Document, position As Integer)
         doc.ActiveWindow.Selection.SetRange(position, position)
     End Sub
@@ -185,7 +193,7 @@ Public Class Exam1Tests
         Next
         If solved Then
             top.TextFrame2.TextRange.Text = "インターネット"
-            d.ApplyDocumentTheme("C:\Program Files\Microsoft Office\Document Themes 14\Composite.thmx")
+            d.ApplyDocumentTheme(ThemeFile("Composite"))
         End If
         Return d
     End Function
@@ -665,7 +673,7 @@ Public Class Exam1Tests
         Grade(1, 12)
         Expect(True, False, "112 至急 2")
         d = Doc113()
-        d.ApplyDocumentTheme("C:\Program Files\Microsoft Office\Document Themes 14\Civic.thmx")
+        d.ApplyDocumentTheme(ThemeFile("Civic"))
         Grade(1, 13)
         Expect(True, False, "113 Civic")
         d = Doc118()
