@@ -480,14 +480,17 @@ Namespace Microsoft.Office.Interop.Word
         End Function
     End Class
 
-    ' An endnote: its reference mark is a Chr(2) in the text carrying the note ("EN").
+    ' A footnote or an endnote: its reference mark is a Chr(2) in the text carrying the note under
+    ' the key of its kind ("FN" or "EN"); its text is a story of its own.
     <Serializable>
-    Public Class Endnote
+    Public MustInherit Class Note
         Friend ReadOnly Story As Story
         Private ReadOnly main As Story
-        Friend Sub New(main As Story, text As String)
+        Private ReadOnly key As String
+        Friend Sub New(main As Story, text As String, type As WdStoryType, key As String)
             Me.main = main
-            Story = New Story(main.Doc, WdStoryType.wdEndnotesStory, False)
+            Me.key = key
+            Story = New Story(main.Doc, type, False)
             Story.Replace(0, 0, text)
         End Sub
         Public ReadOnly Property Range As Range
@@ -497,7 +500,7 @@ Namespace Microsoft.Office.Interop.Word
         End Property
         Public ReadOnly Property Reference As Range
             Get
-                Dim span = main.SpanOf("EN", Me)
+                Dim span = main.SpanOf(key, Me)
                 Return New Range(main, span(0), span(1))
             End Get
         End Property
@@ -506,33 +509,80 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
     End Class
 
-    Public Class Endnotes
+    <Serializable>
+    Public Class Endnote
+        Inherits Note
+        Friend Sub New(main As Story, text As String)
+            MyBase.New(main, text, WdStoryType.wdEndnotesStory, "EN")
+        End Sub
+    End Class
+
+    <Serializable>
+    Public Class Footnote
+        Inherits Note
+        Friend Sub New(main As Story, text As String)
+            MyBase.New(main, text, WdStoryType.wdFootnotesStory, "FN")
+        End Sub
+    End Class
+
+    ' The notes of one kind in a story, in text order.
+    Public MustInherit Class Notes(Of T As Note)
         Implements IEnumerable
-        Private ReadOnly story As Story
+        Friend ReadOnly Main As Story
+        Private ReadOnly key As String
         Private ReadOnly items As List(Of Object)
-        Friend Sub New(story As Story)
-            Me.story = story
-            items = story.ValuesOf("EN", 0, story.Length)
+        Friend Sub New(main As Story, key As String)
+            Me.Main = main
+            Me.key = key
+            items = main.ValuesOf(key, 0, main.Length)
         End Sub
         Public ReadOnly Property Count As Integer
             Get
                 Return items.Count
             End Get
         End Property
-        Default Public ReadOnly Property Item(Index As Integer) As Endnote
+        Default Public ReadOnly Property Item(Index As Integer) As T
             Get
                 Return items(Index - 1)
             End Get
         End Property
-        ' Puts the reference mark at the end of the range.
-        Public Function Add(Range As Range, Optional Reference As Object = Nothing, Optional Text As Object = Nothing) As Endnote
-            Dim note As New Endnote(story, If(Text Is Nothing, "", CStr(Text)))
-            story.Replace(Range.End, Range.End, Chr(2))
-            story.Props(Range.End)("EN") = note
+        ' Puts the note's reference mark at the end of the range.
+        Friend Function Insert(range As Range, note As T) As T
+            Main.Replace(range.End, range.End, Chr(2))
+            Main.Props(range.End)(key) = note
             Return note
         End Function
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Endnotes
+        Inherits Notes(Of Endnote)
+        Friend Sub New(story As Story)
+            MyBase.New(story, "EN")
+        End Sub
+        Public Function Add(Range As Range, Optional Reference As Object = Nothing, Optional Text As Object = Nothing) As Endnote
+            Return Insert(Range, New Endnote(Main, If(Text Is Nothing, "", CStr(Text))))
+        End Function
+    End Class
+
+    ' The document's footnotes; their number style is the document's.
+    Public Class Footnotes
+        Inherits Notes(Of Footnote)
+        Friend Sub New(doc As Document)
+            MyBase.New(doc.MainStory, "FN")
+        End Sub
+        Public Property NumberStyle As WdNoteNumberStyle
+            Get
+                Return Main.Doc.FootnoteNumberStyle
+            End Get
+            Set(value As WdNoteNumberStyle)
+                Main.Doc.FootnoteNumberStyle = value
+            End Set
+        End Property
+        Public Function Add(Range As Range, Optional Reference As Object = Nothing, Optional Text As Object = Nothing) As Footnote
+            Return Insert(Range, New Footnote(Main, If(Text Is Nothing, "", CStr(Text))))
         End Function
     End Class
 
@@ -1265,68 +1315,6 @@ Namespace Microsoft.Office.Interop.Word
                 Return items(Index - 1)
             End Get
         End Property
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return items.GetEnumerator()
-        End Function
-    End Class
-
-    ' A footnote: its reference mark is a Chr(2) in the text carrying the note ("FN").
-    <Serializable>
-    Public Class Footnote
-        Friend ReadOnly Story As Story
-        Private ReadOnly main As Story
-        Friend Sub New(main As Story, text As String)
-            Me.main = main
-            Story = New Story(main.Doc, WdStoryType.wdFootnotesStory, False)
-            Story.Replace(0, 0, text)
-        End Sub
-        Public ReadOnly Property Range As Range
-            Get
-                Return New Range(Story, 0, Story.Length)
-            End Get
-        End Property
-        Public ReadOnly Property Reference As Range
-            Get
-                Dim span = main.SpanOf("FN", Me)
-                Return New Range(main, span(0), span(1))
-            End Get
-        End Property
-    End Class
-
-    ' The document's footnotes; their number style is the document's.
-    Public Class Footnotes
-        Implements IEnumerable
-        Private ReadOnly doc As Document
-        Private ReadOnly items As List(Of Object)
-        Friend Sub New(doc As Document)
-            Me.doc = doc
-            items = doc.MainStory.ValuesOf("FN", 0, doc.MainStory.Length)
-        End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return items.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(Index As Integer) As Footnote
-            Get
-                Return items(Index - 1)
-            End Get
-        End Property
-        Public Property NumberStyle As WdNoteNumberStyle
-            Get
-                Return doc.FootnoteNumberStyle
-            End Get
-            Set(value As WdNoteNumberStyle)
-                doc.FootnoteNumberStyle = value
-            End Set
-        End Property
-        ' Puts the reference mark at the end of the range.
-        Public Function Add(Range As Range, Optional Reference As Object = Nothing, Optional Text As Object = Nothing) As Footnote
-            Dim note As New Footnote(doc.MainStory, If(Text Is Nothing, "", CStr(Text)))
-            doc.MainStory.Replace(Range.End, Range.End, Chr(2))
-            doc.MainStory.Props(Range.End)("FN") = note
-            Return note
-        End Function
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
         End Function

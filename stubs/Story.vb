@@ -20,7 +20,7 @@ Namespace Microsoft.Office.Interop.Word
         Private version As Integer
 
         ' Properties that belong to one character only and are not copied onto typed text.
-        Private Shared ReadOnly NotInherited As String() = {"IS", "EN", "F", "SB", "SpellingError", "TOC"}
+        Private Shared ReadOnly NotInherited As String() = {"IS", "EN", "FN", "F", "SB", "SpellingError", "TOC"}
 
         Friend Sub New(doc As Document, type As WdStoryType, keepsFinalMark As Boolean)
             Me.Doc = doc
