@@ -3,6 +3,7 @@
 ' character. Paragraph properties sit on the paragraph's mark; a table cell's characters carry the
 ' table, row and column; an inline picture is a "/" carrying its InlineShape; a Chr(12) carrying a
 ' section ends its paragraph and that section.
+Imports System.Runtime.Serialization
 Imports System.Text
 
 Namespace Microsoft.Office.Interop.Word
@@ -27,6 +28,23 @@ Namespace Microsoft.Office.Interop.Word
             StoryType = type
             Me.KeepsFinalMark = keepsFinalMark
             If keepsFinalMark Then Replace(0, 0, vbCr)
+        End Sub
+
+        ' In the saved form a run of characters with the same properties shares one dictionary,
+        ' which keeps the file small; in memory each character has its own again.
+        <OnSerializing>
+        Private Sub ShareRuns(context As StreamingContext)
+            For i = 1 To Props.Count - 1
+                Dim a = Props(i), b = Props(i - 1)
+                If a.Count = b.Count AndAlso a.All(Function(p) b.ContainsKey(p.Key) AndAlso Object.Equals(b(p.Key), p.Value)) Then Props(i) = b
+            Next
+        End Sub
+
+        <OnSerialized, OnDeserialized>
+        Private Sub UnshareRuns(context As StreamingContext)
+            For i = 1 To Props.Count - 1
+                If Props(i) Is Props(i - 1) Then Props(i) = New Dictionary(Of String, Object)(Props(i))
+            Next
         End Sub
 
         Friend ReadOnly Property Length As Integer
