@@ -30,21 +30,61 @@ Namespace Microsoft.Office.Interop.Word
             If keepsFinalMark Then Replace(0, 0, vbCr)
         End Sub
 
-        ' In the saved form a run of characters with the same properties shares one dictionary,
-        ' which keeps the file small; in memory each character has its own again.
+        ' The saved form keeps one set of properties for each run of characters that have the same
+        ' ones (keys and values as arrays), which keeps the file small; loading gives each character
+        ' its own dictionary again.
+        Private savedRunLengths As Integer()
+        Private savedKeys As String()()
+        Private savedValues As Object()()
+        <NonSerialized> Private savedProps As List(Of Dictionary(Of String, Object))
+
         <OnSerializing>
-        Private Sub ShareRuns(context As StreamingContext)
-            For i = 1 To Props.Count - 1
-                Dim a = Props(i), b = Props(i - 1)
-                If a.Count = b.Count AndAlso a.All(Function(p) b.ContainsKey(p.Key) AndAlso Object.Equals(b(p.Key), p.Value)) Then Props(i) = b
+        Private Sub SaveRuns(context As StreamingContext)
+            Dim lengths As New List(Of Integer), keys As New List(Of String()), values As New List(Of Object())
+            For i = 0 To Props.Count - 1
+                Dim a = Props(i)
+                If i > 0 Then
+                    Dim b = Props(i - 1)
+                    If a.Count = b.Count AndAlso a.All(Function(p) b.ContainsKey(p.Key) AndAlso Object.Equals(b(p.Key), p.Value)) Then
+                        lengths(lengths.Count - 1) += 1
+                        Continue For
+                    End If
+                End If
+                lengths.Add(1)
+                keys.Add(a.Keys.ToArray())
+                values.Add(a.Values.ToArray())
             Next
+            savedRunLengths = lengths.ToArray()
+            savedKeys = keys.ToArray()
+            savedValues = values.ToArray()
+            savedProps = Props
+            Props = Nothing
         End Sub
 
-        <OnSerialized, OnDeserialized>
-        Private Sub UnshareRuns(context As StreamingContext)
-            For i = 1 To Props.Count - 1
-                If Props(i) Is Props(i - 1) Then Props(i) = New Dictionary(Of String, Object)(Props(i))
+        <OnSerialized>
+        Private Sub RestoreAfterSave(context As StreamingContext)
+            Props = savedProps
+            savedProps = Nothing
+            savedRunLengths = Nothing
+            savedKeys = Nothing
+            savedValues = Nothing
+        End Sub
+
+        <OnDeserialized>
+        Private Sub LoadRuns(context As StreamingContext)
+            Props = New List(Of Dictionary(Of String, Object))
+            For r = 0 To savedRunLengths.Length - 1
+                For n = 1 To savedRunLengths(r)
+                    Dim d As New Dictionary(Of String, Object)
+                    For k = 0 To savedKeys(r).Length - 1
+                        d(savedKeys(r)(k)) = savedValues(r)(k)
+                    Next
+                    Props.Add(d)
+                Next
             Next
+            savedRunLengths = Nothing
+            savedKeys = Nothing
+            savedValues = Nothing
         End Sub
 
         Friend ReadOnly Property Length As Integer
