@@ -254,7 +254,9 @@ Partial Module Answer1
         Dim iPara As Integer
         For iPara = 1 To MyApp.ActiveDocument.Paragraphs.Count
             oRange = MyApp.ActiveDocument.Paragraphs(iPara).Range
-            If oRange.Find.Execute(FindText:="誤記内容　下表のとおり", Forward:=True) Then Exit For
+            If oRange.Find.Execute(FindText:="誤記内容　下表のとおり", Forward:=True) Then
+                Exit For
+            End If
         Next
         ' 水色 is turquoise; the paragraphs before and after stay without highlight.
         If oRange.HighlightColorIndex <> Word.WdColorIndex.wdTurquoise Then
@@ -295,21 +297,29 @@ Partial Module Answer1
             For i = 1 To .InlineShapes.Count
                 blnEffect = False
                 For k = 1 To .InlineShapes(i).Fill.PictureEffects.Count
-                    blnEffect = blnEffect Or (.InlineShapes(i).Fill.PictureEffects(k).Type = Microsoft.Office.Core.MsoPictureEffectType.msoEffectPastelsSmooth)
+                    If .InlineShapes(i).Fill.PictureEffects(k).Type = Microsoft.Office.Core.MsoPictureEffectType.msoEffectPastelsSmooth Then
+                        blnEffect = True
+                    End If
                 Next
                 If blnEffect Then
                     iCount = iCount + 1
-                    If .InlineShapes(i).Range.Information(Word.WdInformation.wdActiveEndPageNumber) <> 2 Then Q1 = False
+                    If .InlineShapes(i).Range.Information(Word.WdInformation.wdActiveEndPageNumber) <> 2 Then
+                        Q1 = False
+                    End If
                 End If
             Next
             For i = 1 To .Shapes.Count
                 blnEffect = False
                 For k = 1 To .Shapes(i).Fill.PictureEffects.Count
-                    blnEffect = blnEffect Or (.Shapes(i).Fill.PictureEffects(k).Type = Microsoft.Office.Core.MsoPictureEffectType.msoEffectPastelsSmooth)
+                    If .Shapes(i).Fill.PictureEffects(k).Type = Microsoft.Office.Core.MsoPictureEffectType.msoEffectPastelsSmooth Then
+                        blnEffect = True
+                    End If
                 Next
                 If blnEffect Then
                     iCount = iCount + 1
-                    If .Shapes(i).Anchor.Information(Word.WdInformation.wdActiveEndPageNumber) <> 2 Then Q1 = False
+                    If .Shapes(i).Anchor.Information(Word.WdInformation.wdActiveEndPageNumber) <> 2 Then
+                        Q1 = False
+                    End If
                 End If
             Next
         End With
@@ -323,8 +333,12 @@ Partial Module Answer1
             If .Split <> True Then
                 Q2 = False
             Else
-                If .Panes(1).Selection.Information(Word.WdInformation.wdActiveEndPageNumber) <> 1 Then Q2 = False
-                If .Panes(2).Selection.Information(Word.WdInformation.wdActiveEndPageNumber) <> 2 Then Q2 = False
+                If .Panes(1).Selection.Information(Word.WdInformation.wdActiveEndPageNumber) <> 1 Then
+                    Q2 = False
+                End If
+                If .Panes(2).Selection.Information(Word.WdInformation.wdActiveEndPageNumber) <> 2 Then
+                    Q2 = False
+                End If
             End If
         End With
 
@@ -374,7 +388,9 @@ Partial Module Answer1
         Dim i As Integer
         ' タイトル(1段落目)の下の、空行でない最初の段落
         For i = 2 To MyApp.ActiveDocument.Paragraphs.Count
-            If MyApp.ActiveDocument.Paragraphs(i).Range.Text <> vbCr Then Exit For
+            If MyApp.ActiveDocument.Paragraphs(i).Range.Text <> vbCr Then
+                Exit For
+            End If
         Next
         ' Left and right indents of 2 characters; the title keeps its own indent.
         If MyApp.ActiveDocument.Paragraphs(i).CharacterUnitLeftIndent <> 2 Then
@@ -458,11 +474,19 @@ Partial Module Answer1
         Else
             With MyApp.ActiveDocument.Shapes(iBottom)
                 ' オフセット（斜め左下）: a visible shadow shifted left and down.
-                If .Shadow.Visible <> Microsoft.Office.Core.MsoTriState.msoTrue Then Q2 = False
-                If .Shadow.OffsetX >= 0 Then Q2 = False
-                If .Shadow.OffsetY <= 0 Then Q2 = False
+                If .Shadow.Visible <> Microsoft.Office.Core.MsoTriState.msoTrue Then
+                    Q2 = False
+                End If
+                If .Shadow.OffsetX >= 0 Then
+                    Q2 = False
+                End If
+                If .Shadow.OffsetY <= 0 Then
+                    Q2 = False
+                End If
                 ' 垂直方向の中央
-                If .TextFrame.VerticalAnchor <> Microsoft.Office.Core.MsoVerticalAnchor.msoAnchorMiddle Then Q2 = False
+                If .TextFrame.VerticalAnchor <> Microsoft.Office.Core.MsoVerticalAnchor.msoAnchorMiddle Then
+                    Q2 = False
+                End If
             End With
         End If
 
@@ -503,8 +527,12 @@ Partial Module Answer1
             For i = 1 To .Count
                 If .Item(i).Name.IndexOf("PowerPlusWaterMarkObject") = 0 Then
                     iCount = iCount + 1
-                    If .Item(i).TextEffect.Text <> "至急" Then Q2 = False
-                    If .Item(i).Rotation <> 315 Then Q2 = False
+                    If .Item(i).TextEffect.Text <> "至急" Then
+                        Q2 = False
+                    End If
+                    If .Item(i).Rotation <> 315 Then
+                        Q2 = False
+                    End If
                 End If
             Next
         End With
@@ -526,14 +554,18 @@ Partial Module Answer1
             If MyApp.ActiveDocument.InlineShapes(i).HasSmartArt = Microsoft.Office.Core.MsoTriState.msoTrue Then
                 oArt = MyApp.ActiveDocument.InlineShapes(i).SmartArt
             End If
-            If oArt IsNot Nothing Then Exit For
+            If oArt IsNot Nothing Then
+                Exit For
+            End If
         Next
         If oArt Is Nothing Then
             For i = 1 To MyApp.ActiveDocument.Shapes.Count
                 If MyApp.ActiveDocument.Shapes(i).HasSmartArt = Microsoft.Office.Core.MsoTriState.msoTrue Then
                     oArt = MyApp.ActiveDocument.Shapes(i).SmartArt
                 End If
-                If oArt IsNot Nothing Then Exit For
+                If oArt IsNot Nothing Then
+                    Exit For
+                End If
             Next
         End If
 
@@ -545,13 +577,19 @@ Partial Module Answer1
             For i = 1 To oArt.AllNodes.Count
                 If oArt.AllNodes(i).Level = 1 Then
                     iLevel1 = iLevel1 + 1
-                    If oArt.AllNodes(i).TextFrame2.TextRange.Text <> "インターネット" Then Q1 = False
+                    If oArt.AllNodes(i).TextFrame2.TextRange.Text <> "インターネット" Then
+                        Q1 = False
+                    End If
                 ElseIf oArt.AllNodes(i).Level = 2 Then
                     iLevel2 = iLevel2 + 1
                 End If
             Next
-            If iLevel1 <> 1 Then Q1 = False
-            If iLevel2 <> 3 Then Q1 = False
+            If iLevel1 <> 1 Then
+                Q1 = False
+            End If
+            If iLevel2 <> 3 Then
+                Q1 = False
+            End If
         End If
 
         Q2 = True
@@ -564,7 +602,9 @@ Partial Module Answer1
             Q2 = False
         Else
             strXML = strXML.Substring(iPos, strXML.IndexOf(">", iPos) - iPos)
-            If strXML.IndexOf("name=""Composite""") < 0 And strXML.IndexOf("name=""コンポジット""") < 0 Then Q2 = False
+            If strXML.IndexOf("name=""Composite""") < 0 And strXML.IndexOf("name=""コンポジット""") < 0 Then
+                Q2 = False
+            End If
         End If
 
     End Function
@@ -775,10 +815,14 @@ err1:
                 blnTab = False
                 With MyApp.ActiveDocument.Paragraphs(i).TabStops
                     For k = 1 To .Count
-                        blnTab = blnTab Or (.Item(k).Alignment = Word.WdTabAlignment.wdAlignTabLeft And .Item(k).Leader <> Word.WdTabLeader.wdTabLeaderSpaces And ValueCheckWithError(.Item(k).Position, 210, 1))
+                        If .Item(k).Alignment = Word.WdTabAlignment.wdAlignTabLeft And .Item(k).Leader <> Word.WdTabLeader.wdTabLeaderSpaces And ValueCheckWithError(.Item(k).Position, 210, 1) Then
+                            blnTab = True
+                        End If
                     Next
                 End With
-                If blnTab <> (i > iPara) Then Q2 = False
+                If blnTab <> (i > iPara) Then
+                    Q2 = False
+                End If
             Next
         End If
 

@@ -477,13 +477,17 @@ Partial Module Answer5
         'コメントのみ許可して保護、パスワードなし
         Q2 = True
 
-        With MyApp.ActiveDocument
-            If .ProtectionType <> word.WdProtectionType.wdAllowOnlyComments Then
-                Q2 = False
-            Else
-                If .HasPassword = True Then Q2 = False
-            End If
-        End With
+        If MyApp.ActiveDocument.ProtectionType <> word.WdProtectionType.wdAllowOnlyComments Then
+            Q2 = False
+        Else
+            ' No protection password: Unprotect with none succeeds. A failing Unprotect jumps to
+            ' errorline; grading leaves the document unprotected.
+            On Error GoTo errorline
+            MyApp.ActiveDocument.Unprotect()
+        End If
+        Exit Function
+errorline:
+        Q2 = False
     End Function
 
 	'Q10

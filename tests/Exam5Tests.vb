@@ -542,6 +542,8 @@ Public Class Exam5Tests
         Assert.Equal("FF", Marks(4, 2))                       ' 90 degrees; accent 1
         Doc509(True, Word.WdProtectionType.wdAllowOnlyRevisions)
         Assert.Equal("TF", Marks(9, 2))                       ' tracked changes, not comments only
+        Doc509(True, Word.WdProtectionType.wdNoProtection).Protect(Word.WdProtectionType.wdAllowOnlyComments, Password:="pass")
+        Assert.Equal("TF", Marks(9, 2))                       ' a protection password
         Watermark(NewFromTemplate("レポート（エッセンシャル）", "企画書", "変更案.docx"), 120)
         Assert.Equal("TF", Marks(15, 2))                      ' 120 pt
         Watermark(NewFromTemplate("レポート（エッセンシャル）", "企画書", "変更案.docx"), 96).Fill.ForeColor.RGB = &HFF
