@@ -59,8 +59,8 @@ Public Module basMain
     End Sub
 
     ''' <summary>
-    ''' Runs one question of ShikenInfo row <paramref name="row"/> (0-based index): opens its
-    ''' document, runs the tasks' before steps, shows the tasks, waits for Enter, grades, adds each
+    ''' Runs one question of ShikenInfo row <paramref name="row"/> (0-based index): opens a copy of
+    ''' its document, runs the tasks' before steps, shows the tasks, waits for Enter, grades, adds each
     ''' passed task's points to <paramref name="won"/> and every task's to
     ''' <paramref name="possible"/>, closes the documents and runs the after steps.
     ''' </summary>
@@ -75,8 +75,13 @@ Public Module basMain
             Case "NEW"
                 MyApp.Documents.Add()
             Case Else
+                ' The learner works on a copy in the program's working folder, so that a save
+                ' leaves the question document in SourceDir as given.
                 Try
-                    MyApp.Documents.Open(SourceDir & info.QuestionFile)
+                    Dim workFolder = Path.Combine(Path.GetTempPath(), "WORD2010")
+                    Directory.CreateDirectory(workFolder)
+                    File.Copy(SourceDir & info.QuestionFile, Path.Combine(workFolder, info.QuestionFile), True)
+                    MyApp.Documents.Open(Path.Combine(workFolder, info.QuestionFile))
                 Catch ex As Exception
                     Console.WriteLine("文書を開けません: " & SourceDir & info.QuestionFile)
                 End Try

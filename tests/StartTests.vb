@@ -69,17 +69,16 @@ Public Class StartTests
         Assert.Equal(0, won)
     End Sub
 
-    ' Records, when the learner is asked to press Enter, whether a file is there.
-    Private Class WatchingReader
+    ' Does, when the learner is asked to press Enter, what the learner or a check does meanwhile.
+    Private Class WaitingReader
         Inherits StringReader
-        Private ReadOnly watched As String
-        Public SeenWhileWaiting As Boolean
-        Public Sub New(watched As String)
+        Private ReadOnly whileWaiting As Action
+        Public Sub New(whileWaiting As Action)
             MyBase.New(vbLf)
-            Me.watched = watched
+            Me.whileWaiting = whileWaiting
         End Sub
         Public Overrides Function ReadLine() As String
-            SeenWhileWaiting = File.Exists(watched)
+            whileWaiting()
             Return MyBase.ReadLine()
         End Function
     End Class
@@ -89,12 +88,24 @@ Public Class StartTests
     Public Sub Data_file_is_copied_for_the_question_and_removed_after_grading()
         File.WriteAllText(SourceDir & "名簿.xlsx", "records")
         Dim copy = Path.Combine(GetFolderPath(CSIDL_MYDOCUMENTS), "名簿.xlsx")
-        Dim reader As New WatchingReader(copy)
-        Console.SetIn(reader)
+        Dim seenWhileWaiting As Boolean
+        Console.SetIn(New WaitingReader(Sub() seenWhileWaiting = File.Exists(copy)))
         Dim won, possible As Integer
         RunQuestion(0, 19, won, possible)
-        Assert.True(reader.SeenWhileWaiting)
+        Assert.True(seenWhileWaiting)
         Assert.False(File.Exists(copy))
+    End Sub
+
+    ' Exam 1 question 17: the learner's changes, and CheckQ117's Save, go to the working copy.
+    <Fact>
+    Public Sub Question_document_in_SourceDir_stays_as_given()
+        NewDoc("写真の圧縮", "研修日程").SaveAs(SourceDir & "w01-17.docx")
+        MyApp.ActiveDocument.Close()
+        Dim given = File.ReadAllBytes(SourceDir & "w01-17.docx")
+        Console.SetIn(New WaitingReader(Sub() MyApp.ActiveDocument.Content.InsertAfter("変更")))
+        Dim won, possible As Integer
+        RunQuestion(0, 16, won, possible)
+        Assert.Equal(given, File.ReadAllBytes(SourceDir & "w01-17.docx"))
     End Sub
 
     ' Exam 4 question 18: 114 with "2" removes the theme file and every チラシ用.* in Documents.
