@@ -130,6 +130,9 @@ Public Module basMain
     ' The set-up steps that the exam data gives a task.
     Private Sub RunBeforeStep(ByVal task As QuestionInfoType)
         Select Case task.BeforeQuestion
+            Case 100
+                ' Close a task pane.
+                MyApp.CommandBars(task.BeforePara1).Visible = False
             Case 101, 102
                 ' Copy a file from SourceDir into a user folder; 102 also opens the copy in Word
                 ' beside the question's document, which stays the active document.
@@ -152,12 +155,19 @@ Public Module basMain
                 Directory.CreateDirectory(LocalPath(task.BeforePara1))
             Case 129
                 Console.WriteLine(task.BeforePara1)
+            Case 156
+                DeleteAutoCorrectEntry(task.BeforePara1)
+                DeleteAutoCorrectEntry(task.BeforePara2)
+            Case 157
+                DeleteAutoCorrectException(task.BeforePara1)
         End Select
     End Sub
 
     ' The clean-up steps that the exam data gives a task.
     Private Sub RunAfterStep(ByVal task As QuestionInfoType)
         Select Case task.AfterQuestion
+            Case 100
+                MyApp.CommandBars(task.AfterPara1).Visible = False
             Case 107, 116
                 DeleteFiles(task.AfterPara1)
             Case 114
@@ -166,7 +176,47 @@ Public Module basMain
                 If task.AfterPara1 = "2" Then DeleteFiles(task.AfterPara3)
             Case 138
                 If Directory.Exists(LocalPath(task.AfterPara1)) Then Directory.Delete(LocalPath(task.AfterPara1), True)
+            Case 158
+                DeleteBuildingBlock(task.AfterPara1)
+            Case 159
+                DeleteAutoCorrectEntry(task.AfterPara1)
+            Case 160
+                DeleteAutoCorrectException(task.AfterPara1)
         End Select
+    End Sub
+
+    ' AutoCorrect entries, exceptions and building blocks outlive the question in Word, so the
+    ' steps remove the ones a question adds or finds.
+    Private Sub DeleteAutoCorrectEntry(ByVal name As String)
+        If String.IsNullOrEmpty(name) Then Return
+        With MyApp.AutoCorrect.Entries
+            For i = .Count To 1 Step -1
+                If .Item(i).Name = name Then .Item(i).Delete()
+            Next
+        End With
+    End Sub
+
+    ' An exception on the Other Corrections tab, its case not compared (as CheckQ213 and CheckQ512).
+    Private Sub DeleteAutoCorrectException(ByVal word As String)
+        With MyApp.AutoCorrect.OtherCorrectionsExceptions
+            For i = .Count To 1 Step -1
+                If .Item(i).Name.ToLower() = word.ToLower() Then .Item(i).Delete()
+            Next
+        End With
+    End Sub
+
+    ' A building block of Building Blocks.dotx (as CheckQ312 finds it).
+    Private Sub DeleteBuildingBlock(ByVal name As String)
+        MyApp.Templates.LoadBuildingBlocks()
+        For i = 1 To MyApp.Templates.Count
+            If MyApp.Templates.Item(i).Name = "Building Blocks.dotx" Then
+                With MyApp.Templates.Item(i).BuildingBlockEntries
+                    For k = .Count To 1 Step -1
+                        If .Item(k).Name = name Then .Item(k).Delete()
+                    Next
+                End With
+            End If
+        Next
     End Sub
 
     ' Deletes a file; a name ending in .* stands for that name with any extension.

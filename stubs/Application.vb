@@ -566,7 +566,7 @@ Namespace Microsoft.Office.Interop.Word
         End Property
         ' The building block holds the text of the range.
         Public Function Add(Name As String, Type As WdBuildingBlockTypes, Category As String, Range As Range, Optional Description As Object = Nothing, Optional InsertOptions As Object = Nothing) As BuildingBlock
-            Dim block As New BuildingBlock With {.Name = Name, .Type = New BuildingBlockType(Type), .Value = Range.Text}
+            Dim block As New BuildingBlock With {.Name = Name, .Type = New BuildingBlockType(Type), .Value = Range.Text, .Owner = items}
             items.Add(block)
             Return block
         End Function
@@ -576,9 +576,13 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Public Class BuildingBlock
+        Friend Owner As List(Of BuildingBlock)
         Public Property Name As String
         Public Property Value As String
         Public Property Type As BuildingBlockType
+        Public Sub Delete()
+            Owner.Remove(Me)
+        End Sub
     End Class
 
     Public Class BuildingBlockType

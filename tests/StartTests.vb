@@ -96,6 +96,35 @@ Public Class StartTests
         Assert.False(File.Exists(copy))
     End Sub
 
+    ' Exam 3 question 2: 156 removes an entry TGP left from before, 159 the learner's after grading.
+    <Fact>
+    Public Sub AutoCorrect_entry_is_removed_before_the_question_and_after_grading()
+        NewDoc("第1回", "第2回").SaveAs(SourceDir & "w03-02.docx")
+        MyApp.ActiveDocument.Close()
+        MyApp.AutoCorrect.Entries.Add("TGP", "東方グリーンパーク")
+        Dim countWhileWaiting = -1
+        Console.SetIn(New WaitingReader(Sub()
+                                            countWhileWaiting = MyApp.AutoCorrect.Entries.Count
+                                            MyApp.AutoCorrect.Entries.Add("TGP", "東方グリーンパーク")
+                                        End Sub))
+        Dim won, possible As Integer
+        RunQuestion(2, 1, won, possible)
+        Assert.Contains("設問1 ○", output.ToString())
+        Assert.Equal(0, countWhileWaiting)
+        Assert.Equal(0, MyApp.AutoCorrect.Entries.Count)
+    End Sub
+
+    ' Exam 1 question 16: 100 closes the Navigation pane that an earlier question left open.
+    <Fact>
+    Public Sub Task_pane_is_closed_before_the_question()
+        MyApp.CommandBars("Navigation").Visible = True
+        Dim openWhileWaiting = True
+        Console.SetIn(New WaitingReader(Sub() openWhileWaiting = MyApp.CommandBars("Navigation").Visible))
+        Dim won, possible As Integer
+        RunQuestion(0, 15, won, possible)
+        Assert.False(openWhileWaiting)
+    End Sub
+
     ' Exam 1 question 17: the learner's changes, and CheckQ117's Save, go to the working copy.
     <Fact>
     Public Sub Question_document_in_SourceDir_stays_as_given()
