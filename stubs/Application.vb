@@ -158,6 +158,7 @@ Namespace Microsoft.Office.Interop.Word
         Friend Sub New(doc As Document)
             Me.Doc = doc
             Selection = New Selection(doc.MainStory)
+            View.Doc = doc
         End Sub
 
         Public ReadOnly Property Document As Document
@@ -179,11 +180,14 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
+        ' The screen's usable area in points; a window starts maximized over it.
+        Friend Const UsableWidth As Integer = 960
+        Friend Const UsableHeight As Integer = 540
         Public Property WindowState As WdWindowState = WdWindowState.wdWindowStateMaximize
         Public Property Left As Integer
         Public Property Top As Integer
-        Public Property Width As Integer
-        Public Property Height As Integer
+        Public Property Width As Integer = UsableWidth
+        Public Property Height As Integer = UsableHeight
         Public Property Split As Boolean
 
         ' Side by side with another document's window (Windows.CompareSideBySideWith).
@@ -196,6 +200,7 @@ Namespace Microsoft.Office.Interop.Word
 
     <Serializable>
     Public Class View
+        Friend Doc As Document
         Public Property Type As WdViewType = WdViewType.wdPrintView
         Public Property TableGridlines As Boolean = True
         Public Property ShowComments As Boolean = True
@@ -205,10 +210,10 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Zoom As New Zoom
         Private ReadOnly reviewerShown As New Dictionary(Of String, Boolean)
 
-        ' The reviewers by name (a comment's author); each is shown until hidden.
+        ' The reviewers: the authors of the document's comments, each shown until hidden.
         Public ReadOnly Property Reviewers As Reviewers
             Get
-                Return New Reviewers(reviewerShown)
+                Return New Reviewers(Doc.CommentList.Select(Function(c) c.Author).Distinct().ToList(), reviewerShown)
             End Get
         End Property
     End Class
@@ -366,14 +371,23 @@ Namespace Microsoft.Office.Interop.Word
             Return items.GetEnumerator()
         End Function
 
-        ' Shows the active document's window and the document's side by side, scrolling together.
+        ' Shows the active document's window on the left and the document's on the right, both
+        ' restored at the same top, each half the screen wide, scrolling together.
         Public Function CompareSideBySideWith(Document As Object) As Boolean
             Dim other = DirectCast(Document, Document)
             Dim active = other.App.ActiveDocument
             If active Is other Then Throw New COMException("A document cannot be compared with itself.")
-            For Each w In {active.ActiveWindow, other.ActiveWindow}
-                w.SideBySide = True
-                w.SyncScrolling = True
+            Dim sides = {active.ActiveWindow, other.ActiveWindow}
+            For k = 0 To 1
+                With sides(k)
+                    .SideBySide = True
+                    .SyncScrolling = True
+                    .WindowState = WdWindowState.wdWindowStateNormal
+                    .Left = k * Window.UsableWidth \ 2
+                    .Top = 0
+                    .Width = Window.UsableWidth \ 2
+                    .Height = Window.UsableHeight
+                End With
             Next
             Return True
         End Function
@@ -400,26 +414,29 @@ Namespace Microsoft.Office.Interop.Word
 
     Public Class Reviewers
         Implements IEnumerable
+        Private ReadOnly names As List(Of String)
         Private ReadOnly shown As Dictionary(Of String, Boolean)
-        Friend Sub New(shown As Dictionary(Of String, Boolean))
+        Friend Sub New(names As List(Of String), shown As Dictionary(Of String, Boolean))
+            Me.names = names
             Me.shown = shown
         End Sub
         Public ReadOnly Property Count As Integer
             Get
-                Return shown.Count
+                Return names.Count
             End Get
         End Property
+        ' By number, or by the reviewer's name.
         Default Public ReadOnly Property Item(Index As Object) As Reviewer
             Get
                 If TypeOf Index Is String Then
-                    If Not shown.ContainsKey(CStr(Index)) Then shown(CStr(Index)) = True
+                    If Not names.Contains(CStr(Index)) Then Throw New COMException("The requested member of the collection does not exist.")
                     Return New Reviewer(shown, CStr(Index))
                 End If
-                Return New Reviewer(shown, shown.Keys.ElementAt(CInt(Index) - 1))
+                Return New Reviewer(shown, names(CInt(Index) - 1))
             End Get
         End Property
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return shown.Keys.Select(Function(k) New Reviewer(shown, k)).ToList().GetEnumerator()
+            Return names.Select(Function(k) New Reviewer(shown, k)).ToList().GetEnumerator()
         End Function
     End Class
 
@@ -432,7 +449,7 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
         Public Property Visible As Boolean
             Get
-                Return shown(name)
+                Return Not shown.ContainsKey(name) OrElse shown(name)
             End Get
             Set(value As Boolean)
                 shown(name) = value

@@ -658,10 +658,21 @@ Namespace Microsoft.Office.Core
             Return New ThemeColor(values, Index)
         End Function
 
-        ' Loading a theme colors file (Theme Colors\*.xml) takes its scheme's name.
+        ' Loading a theme colors file (Theme Colors\*.xml) takes its scheme's name and its colors
+        ' dk1 to accent6, hlink and folHlink (an srgbClr's val, or a sysClr's lastClr).
         Friend Name As String = "Office"
         Public Sub Load(FileName As String)
             Name = OfficeTheme.SchemeName(FileName, "a:clrScheme")
+            Dim content = IO.File.ReadAllText(Microsoft.Office.Interop.Word.Document.LocalPath(FileName))
+            Dim tags = {"dk1", "lt1", "dk2", "lt2", "accent1", "accent2", "accent3", "accent4", "accent5", "accent6", "hlink", "folHlink"}
+            For i = 0 To tags.Length - 1
+                Dim m = System.Text.RegularExpressions.Regex.Match(content, "<a:" & tags(i) & ">\s*<a:(?:srgbClr\s[^>]*?\bval|sysClr\s[^>]*?\blastClr)=""([0-9A-Fa-f]{6})""")
+                If m.Success Then
+                    ' RRGGBB in the file; red + green * 256 + blue * 65536 as RGB.
+                    Dim rrggbb = Convert.ToInt32(m.Groups(1).Value, 16)
+                    values(i + 1) = (rrggbb >> 16) + (rrggbb And &HFF00) + ((rrggbb And &HFF) << 16)
+                End If
+            Next
         End Sub
     End Class
 

@@ -598,6 +598,8 @@ Namespace Microsoft.Office.Interop.Word
         Public Property AlternativeText As String = ""
         Public Property Hyperlink As Hyperlink
         Friend FileName As String = ""
+        ' The picture file's bytes, saved with the document.
+        Friend PictureData As Byte()
         Friend Function OpenXml() As String
             Return "<pic:cNvPr name=""" & Security.SecurityElement.Escape(IO.Path.GetFileName(FileName)) & """ descr=""" & Security.SecurityElement.Escape(AlternativeText) & """/>" & EffectsXml()
         End Function
@@ -700,7 +702,7 @@ Namespace Microsoft.Office.Interop.Word
         ' when none is given).
         Public Function AddPicture(FileName As String, Optional LinkToFile As Object = Nothing, Optional SaveWithDocument As Object = Nothing, Optional Range As Object = Nothing) As InlineShape
             Dim where As Range = If(Range, New Range(Me.range.Story, Me.range.Start, Me.range.Start))
-            Dim shape As New InlineShape With {.Story = where.Story, .FileName = FileName}
+            Dim shape As New InlineShape With {.Story = where.Story, .FileName = FileName, .PictureData = PictureFile(FileName)}
             where.Story.Replace(where.Start, where.End, "/")
             where.Story.Props(where.Start)("IS") = shape
             Return shape
@@ -708,11 +710,17 @@ Namespace Microsoft.Office.Interop.Word
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
         End Function
+
+        ' A picture added from a file holds that file's bytes (none where there is no such file).
+        Friend Shared Function PictureFile(fileName As String) As Byte()
+            Return If(IO.File.Exists(Document.LocalPath(fileName)), IO.File.ReadAllBytes(Document.LocalPath(fileName)), Nothing)
+        End Function
     End Class
 
     <Serializable>
     Public Class Shape
         Private ReadOnly store As New PlainStore
+        Friend PictureData As Byte()
         Public Property Name As String = ""
         Public Property Type As Integer
         Public Property Left As Single
@@ -899,6 +907,7 @@ Namespace Microsoft.Office.Interop.Word
                                    Optional Top As Object = Nothing, Optional Width As Object = Nothing, Optional Height As Object = Nothing, Optional Anchor As Object = Nothing) As Shape
             Dim s = Added(Microsoft.Office.Core.MsoShapeType.msoPicture, Left, Top, Width, Height, Anchor)
             s.AlternativeText = IO.Path.GetFileName(Document.LocalPath(FileName))
+            s.PictureData = InlineShapes.PictureFile(FileName)
             Return s
         End Function
 

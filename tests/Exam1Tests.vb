@@ -228,19 +228,24 @@ Public Class Exam1Tests
         Return d
     End Function
 
-    ' Kept small: the stand-in's saved form takes some 350 bytes a character, and the saved
-    ' document may not pass 80000 bytes.
-    Private Shared Function Doc117() As Word.Document
+    ' One of the three shapes is the tiger photo; a saved picture counts its file's bytes, and
+    ' the saved document may not pass 80000 bytes (the untouched photo is larger).
+    Private Shared Function Doc117(Optional solved As Boolean = True) As Word.Document
         Dim d = NewDoc("ご案内", "", "■営業時間", "")
-        For i = 1 To 3
+        Dim photo = Path.Combine(Path.GetTempPath(), "tiger.jpg")
+        File.WriteAllBytes(photo, New Byte(If(solved, 20000, 90000) - 1) {})
+        d.Shapes.AddPicture(photo, Left:=40, Top:=100, Width:=100, Height:=80)
+        For i = 2 To 3
             d.Shapes.AddShape(1, 40, 100 * i, 100, 80)
         Next
         d.Tables.Add(d.Paragraphs(2).Range, 1, 1)
-        Dim t = d.Tables.Add(d.Paragraphs(d.Paragraphs.Count).Range, 3, 2)
-        Dim cells = {"３月", "９：００", "４月", "９：００", "１月", "１０：００"}
-        For k = 0 To 5
-            t.Cell(k \ 2 + 1, k Mod 2 + 1).Range.InsertBefore(cells(k))
-        Next
+        If solved Then
+            Dim t = d.Tables.Add(d.Paragraphs(d.Paragraphs.Count).Range, 3, 2)
+            Dim cells = {"３月", "９：００", "４月", "９：００", "１月", "１０：００"}
+            For k = 0 To 5
+                t.Cell(k \ 2 + 1, k Mod 2 + 1).Range.InsertBefore(cells(k))
+            Next
+        End If
         d.SaveAs(Path.Combine(Path.GetTempPath(), "w01-17.docx"))
         Return d
     End Function
@@ -750,7 +755,7 @@ Public Class Exam1Tests
             {1, Function() Doc101(False)}, {3, Function() Doc103(False)}, {5, Function() Doc105(False)},
             {6, Function() Doc106(False)}, {7, Function() Doc107(False)}, {9, Function() Doc109(False)},
             {10, Function() Doc110(False)}, {11, Function() Doc111(False)}, {12, Function() Doc112(False)},
-            {13, Function() Doc113(False)}, {18, Function() Doc118(False)}}
+            {13, Function() Doc113(False)}, {17, Function() Doc117(False)}, {18, Function() Doc118(False)}}
         For Each c In cases
             Dim d = c.Value.Invoke()
             d.SaveAs(Path.Combine(Path.GetTempPath(), "w01-untouched.docx"))

@@ -276,9 +276,9 @@ Public Class Exam2Tests
         Return doc
     End Function
 
-    ' w02-19: when solved, the first table turned into text and the two windows placed at the
-    ' given spots.
-    Private Shared Sub Doc219(solved As Boolean, left2 As Single, top2 As Single, Optional separator As String = "；")
+    ' w02-19: when solved, the first table turned into text and the two documents side by side
+    ' (or stacked, Arrange All).
+    Private Shared Sub Doc219(solved As Boolean, Optional stacked As Boolean = False, Optional separator As String = "；")
         Dim doc = NewDoc("立礼について", "表1 立礼の種類", "", "表2 座礼の種類")
         Dim table = doc.Tables.Add(doc.Paragraphs(3).Range, 2, 2)
         table.Cell(1, 1).Range.InsertBefore("種類") : table.Cell(1, 2).Range.InsertBefore("角度")
@@ -287,11 +287,13 @@ Public Class Exam2Tests
         doc.SaveAs(Temp("w02-19.docx"))
         Dim other = MyApp.Documents.Add()
         other.SaveAs(Temp("w02-19-2.docx"))
-        If solved Then
-            Place(doc.ActiveWindow, 0, 0)
-            Place(other.ActiveWindow, left2, top2)
-        End If
         doc.Activate()
+        If stacked Then
+            Place(doc.ActiveWindow, 0, 0)
+            Place(other.ActiveWindow, 0, 600)
+        ElseIf solved Then
+            MyApp.Windows.CompareSideBySideWith(other)
+        End If
     End Sub
 
     Private Shared Sub Place(window As Word.Window, left As Single, top As Single)
@@ -425,7 +427,7 @@ Public Class Exam2Tests
     End Sub
 
     <Fact> Public Sub Q219_passes_on_solved_document()
-        Doc219(True, 400, 0)
+        Doc219(True)
         Expect(19, True, 1, 2)
     End Sub
 
@@ -523,7 +525,7 @@ Public Class Exam2Tests
         Expect(11, True, 1)
         Expect(11, False, 2)
         ' Windows stacked one above the other (Arrange All) instead of side by side.
-        Doc219(True, 0, 600)
+        Doc219(True, stacked:=True)
         Expect(19, True, 1)
         Expect(19, False, 2)
         ' Accent 1 instead of Accent 5.
@@ -538,7 +540,7 @@ Public Class Exam2Tests
         Expect(16, False, 1)
         Expect(16, True, 2)
         ' Columns separated by tabs.
-        Doc219(True, 400, 0, vbTab)
+        Doc219(True, separator:=vbTab)
         Expect(19, False, 1)
         Expect(19, True, 2)
         ' The link on part of the phrase only.
@@ -599,7 +601,7 @@ Public Class Exam2Tests
         Expect(16, False, 1, 2)
         Doc218(False, False)
         Expect(18, False, 1, 2)
-        Doc219(False, 0, 0)
+        Doc219(False)
         Expect(19, False, 1, 2)
         ' Setup 155 turns contextual spelling on before the question.
         Dim doc = NewDoc("ご案内", "詳しくは事務局まで")

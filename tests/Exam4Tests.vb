@@ -123,9 +123,6 @@ Public Class Exam4Tests
         doc.Comments.Add(FindRange(doc, "キャンプ場"), "日程を確認").Author = "谷本"
         doc.Comments.Add(FindRange(doc, "広場"), "写真を追加").Author = "佐藤"
         doc.Comments.Add(FindRange(doc, "予約"), "料金も記載").Author = "谷本"
-        ' The document's reviewers, both shown until the learner hides one.
-        MyApp.ActiveWindow.View.Reviewers("谷本").Visible = True
-        MyApp.ActiveWindow.View.Reviewers("佐藤").Visible = True
         If solved Then
             doc.Sections(1).Footers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Text = "自然の家"
             MyApp.ActiveWindow.View.Reviewers("佐藤").Visible = False

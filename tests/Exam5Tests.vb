@@ -63,7 +63,10 @@ Public Class Exam5Tests
     <Fact>
     Public Sub Q501_passes_on_solved_document()
         Dim d = NewFromTemplate("ニュースレター（フォーマル）", "社内ニュース4月号", "社内報.docx")
-        SetAccents(d, &H3BD17F, &H7A15EA)                   ' メトロ: 7FD13B, EA157A
+        Dim colors = InTemp("メトロ.xml")
+        File.WriteAllText(colors, "<a:clrScheme xmlns:a=""http://schemas.openxmlformats.org/drawingml/2006/main"" name=""メトロ"">" &
+                          "<a:accent1><a:srgbClr val=""7FD13B""/></a:accent1><a:accent2><a:srgbClr val=""EA157A""/></a:accent2></a:clrScheme>")
+        d.DocumentTheme.ThemeColorScheme.Load(colors)
         Assert.Equal("TT", Marks(1, 2))
     End Sub
 
