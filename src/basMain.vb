@@ -80,8 +80,9 @@ Public Module basMain
                 Try
                     Dim workFolder = Path.Combine(Path.GetTempPath(), "WORD2010")
                     Directory.CreateDirectory(workFolder)
-                    File.Copy(SourceDir & info.QuestionFile, Path.Combine(workFolder, info.QuestionFile), True)
-                    MyApp.Documents.Open(Path.Combine(workFolder, info.QuestionFile))
+                    Dim copy = Path.Combine(workFolder, info.QuestionFile)
+                    File.Copy(SourceDir & info.QuestionFile, copy, True)
+                    MyApp.Documents.Open(copy)
                 Catch ex As Exception
                     Console.WriteLine("文書を開けません: " & SourceDir & info.QuestionFile)
                 End Try

@@ -713,7 +713,8 @@ Namespace Microsoft.Office.Interop.Word
 
         ' A picture added from a file holds that file's bytes (none where there is no such file).
         Friend Shared Function PictureFile(fileName As String) As Byte()
-            Return If(IO.File.Exists(Document.LocalPath(fileName)), IO.File.ReadAllBytes(Document.LocalPath(fileName)), Nothing)
+            Dim local = Document.LocalPath(fileName)
+            Return If(IO.File.Exists(local), IO.File.ReadAllBytes(local), Nothing)
         End Function
     End Class
 
