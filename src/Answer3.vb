@@ -239,9 +239,9 @@ L0:
         If iTmp <= 1 Then Q2 = False
         If Q2 Then
             '	郵便番号：272-0816 (0.5)
-            If MyApp.ActiveDocument.Paragraphs.Item(iTmp - 3).Range.Text.IndexOf("272-0816") < 0 Then Q1 = False
+            If MyApp.ActiveDocument.Paragraphs.Item(iTmp - 3).Range.Text.IndexOf("272-0816") < 0 Then Q2 = False
             '	2行目:千葉県市川市本北方2-1-X-305 (0.5)
-            If MyApp.ActiveDocument.Paragraphs.Item(iTmp - 2).Range.Text.IndexOf("千葉県市川市本北方2-1-X-305") < 0 Then Q1 = False
+            If MyApp.ActiveDocument.Paragraphs.Item(iTmp - 2).Range.Text.IndexOf("千葉県市川市本北方2-1-X-305") < 0 Then Q2 = False
         End If
     End Function
 
@@ -687,7 +687,7 @@ L0:
         '※ガイド１ページ目は全ての記載内容が端的にまとめられており、現状一番読み手にとって必要な情報だと判断する
         '２ページ目の 「以上」から後を連続した用紙で印刷されるようにする。24.75 の並びにする。2 段組にする(0.5)
         '２ページ目の向きは横、用紙はレター（0.5）
-        '２ページ目の上下の余白は2cm（0.5）
+        '２ページ目の上下の余白は10mm（0.5）
         Q2 = True
         ' Section 2 is checked for paper size, orientation and top and bottom margins, in that
         ' order. The first mismatch stops the chain.

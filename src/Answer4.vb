@@ -703,7 +703,7 @@ errorline:
             Q2 = True
             '問題3　箇条書きタグの設定
             With MyApp.ActiveDocument
-                If .Tables.Item(1).Columns.Count <> 4 And .Lists.Count <> 1 Then
+                If .Tables.Item(1).Columns.Count <> 4 Or .Lists.Count <> 1 Then
                     Q2 = False
                 Else
                     ' There should be 19 list paragraphs, one for each data row.

@@ -101,15 +101,16 @@ Public Class Exam3Tests
     End Function
 
     ' The envelope: postal code, addresses, a blank line and the name with 様; records 1 to 3.
-    Private Shared Function Doc305() As Word.Document
+    ' Swapped: 住所1 on line 1 and 郵便番号 on line 2.
+    Private Shared Function Doc305(Optional swapped As Boolean = False) As Word.Document
         Dim doc = NewDoc("", "", "", " 様")
         With doc.MailMerge
             .OpenDataSource(Docs("会員名簿.xlsx"), SQLStatement:="SELECT * FROM `Sheet1$`")
             .DataSource.StandInAddRecord("郵便番号", "100-0001", "住所1", "東京都千代田区1-1", "住所2", "", "氏名", "青木 一郎")
             .DataSource.StandInAddRecord("郵便番号", "150-0002", "住所1", "東京都渋谷区2-2", "住所2", "", "氏名", "井上 花子")
             .DataSource.StandInAddRecord("郵便番号", "272-0816", "住所1", "千葉県市川市本北方2-1-X-305", "住所2", "", "氏名", "北河 美咲")
-            .Fields.Add(doc.Range(P(1).Range.Start, P(1).Range.Start), "郵便番号")
-            .Fields.Add(doc.Range(P(2).Range.Start, P(2).Range.Start), "住所1")
+            .Fields.Add(doc.Range(P(1).Range.Start, P(1).Range.Start), If(swapped, "住所1", "郵便番号"))
+            .Fields.Add(doc.Range(P(2).Range.Start, P(2).Range.Start), If(swapped, "郵便番号", "住所1"))
             .Fields.Add(doc.Range(P(2).Range.End - 1, P(2).Range.End - 1), "住所2")
             .Fields.Add(doc.Range(P(4).Range.Start, P(4).Range.Start), "氏名")
             .ViewMailMergeFieldCodes = 0
@@ -609,6 +610,10 @@ Public Class Exam3Tests
         doc.Hyperlinks.Add(FindRange(doc, "ハーブティー"), Address:="http://example.com/")
         Grade(3, 18)
         Assert.False(Q1)
+        ' The third record shown with its postal code and address lines swapped.
+        Doc305(True)
+        Grade(3, 5)
+        AssertTasks(False, False)
     End Sub
 
     <Fact>
