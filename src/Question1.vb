@@ -2,8 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Imports Word = Microsoft.Office.Interop.Word
-Imports Excel = Microsoft.Office.Interop.Excel
-Imports Microsoft.Office.Core
 
 ''' <summary>
 ''' Holds only the data for the first practice exam. Nothing in this module opens documents or
@@ -72,12 +70,12 @@ Module Question1
         ShikenInfo(Examination, Question).QuestionInfo(1).SyouTask = 1     'タスク数
         ShikenInfo(Examination, Question).QuestionInfo(1).Point1 = 1      '配点1
         ' Step 102 takes two paths here: BeforePara1 is w01-01図.docx in SourceDir, and BeforePara2
-        ' is the same name under GetFolderPath(5). That document is the source of the figure the
+        ' is the same name under GetFolderPath(CSIDL_MYDOCUMENTS). That document is the source of the figure the
         ' task pastes from.
         ShikenInfo(Examination, Question).QuestionInfo(1).BeforeQuestion = 102          '操作前画面
         ShikenInfo(Examination, Question).QuestionInfo(1).BeforePara1 = SourceDir & "w01-01図.docx"   '操作前パラメタ1
-        ' The name starts with a backslash because it is appended directly to GetFolderPath(5).
-        ShikenInfo(Examination, Question).QuestionInfo(1).BeforePara2 = GetFolderPath(5) & "\w01-01図.docx" '操作前パラメタ2
+        ' The name starts with a backslash because it is appended directly to GetFolderPath(CSIDL_MYDOCUMENTS).
+        ShikenInfo(Examination, Question).QuestionInfo(1).BeforePara2 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\w01-01図.docx" '操作前パラメタ2
         ' Step 114 takes "1" and the path of the copy named in BeforePara2.
         ShikenInfo(Examination, Question).QuestionInfo(1).AfterQuestion = 114          '操作後画面
         ShikenInfo(Examination, Question).QuestionInfo(1).AfterPara1 = "1"             '操作後パラメタ1
@@ -329,7 +327,7 @@ Module Question1
         ' The file name is fixed, but the extension is written as .*, so the path does not tie the
         ' check to one extension for the web page type the user picks. The task text names the
         ' folder to save into, and this path has to point at that same folder.
-        ShikenInfo(Examination, Question).QuestionInfo(1).AfterPara2 = GetFolderPath(5) & "\w01-09.*" '操作後パラメタ2
+        ShikenInfo(Examination, Question).QuestionInfo(1).AfterPara2 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\w01-09.*" '操作後パラメタ2
 
         '問題10
         Question = Question + 1
@@ -466,9 +464,9 @@ Module Question1
         ' Same step 114 as questions 1 and 9, with "1" as its first parameter.
         ShikenInfo(Examination, Question).QuestionInfo(1).AfterQuestion = 114         '操作後画面
         ShikenInfo(Examination, Question).QuestionInfo(1).AfterPara1 = "1"   '操作後パラメタ1
-        ' The check path is the fixed name mostemp114.docx under GetFolderPath(5), not the
+        ' The check path is the fixed name mostemp114.docx under GetFolderPath(CSIDL_MYDOCUMENTS), not the
         ' question file name w01-14.docx.
-        ShikenInfo(Examination, Question).QuestionInfo(1).AfterPara2 = GetFolderPath(5) & "\mostemp114.docx"   '操作後パラメタ2
+        ShikenInfo(Examination, Question).QuestionInfo(1).AfterPara2 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\mostemp114.docx"   '操作後パラメタ2
 
         '問題15
         Question = Question + 1
@@ -637,15 +635,15 @@ Module Question1
         ShikenInfo(Examination, Question).QuestionInfo(0).SyouTask = 1     'タスク数
         ShikenInfo(Examination, Question).QuestionInfo(0).Point1 = 1      '配点1
         ' Step 101 takes a source path for 名簿.xlsx in SourceDir and a target path under
-        ' GetFolderPath(5). 名簿 is the data file the task text names, so the file name here and in
+        ' GetFolderPath(CSIDL_MYDOCUMENTS). 名簿 is the data file the task text names, so the file name here and in
         ' the text must match.
         ShikenInfo(Examination, Question).QuestionInfo(0).BeforeQuestion = 101        '操作前画面
         ShikenInfo(Examination, Question).QuestionInfo(0).BeforePara1 = SourceDir & "名簿.xlsx"    '操作前パラメタ1
         ' Has to name the same file as AfterPara1 below, so change both together.
-        ShikenInfo(Examination, Question).QuestionInfo(0).BeforePara2 = GetFolderPath(5) & "\名簿.xlsx"
+        ShikenInfo(Examination, Question).QuestionInfo(0).BeforePara2 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\名簿.xlsx"
         ' Step 107 takes the target path of 名簿.xlsx, not the SourceDir copy.
         ShikenInfo(Examination, Question).QuestionInfo(0).AfterQuestion = 107         '操作後画面
-        ShikenInfo(Examination, Question).QuestionInfo(0).AfterPara1 = GetFolderPath(5) & "\名簿.xlsx"  '操作後パラメタ1
+        ShikenInfo(Examination, Question).QuestionInfo(0).AfterPara1 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\名簿.xlsx"  '操作後パラメタ1
         '設問２
         ShikenInfo(Examination, Question).QuestionInfo(1).Question = "２．　データが差し込まれた状態を表示します。"
         ' This task shows the merged data set up by task 1, so task 1 must come first.

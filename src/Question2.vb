@@ -80,7 +80,7 @@ Module Question2
         ' GetFolderPath is evaluated once, when this sub runs. The stored path does not follow a
         ' later change of that folder. The task keeps the current file name, so only the base name
         ' w02-02 is written here and the extension is left as .*.
-        ShikenInfo(i,j).QuestionInfo(1).AfterPara1 = GetFolderPath(5) + "\w02-02.*"  '設定後の解答データ(パラ1)
+        ShikenInfo(i,j).QuestionInfo(1).AfterPara1 = GetFolderPath(CSIDL_MYDOCUMENTS) + "\w02-02.*"  '設定後の解答データ(パラ1)
 
         j += 1
         ShikenInfo(i,j).QuestionFile = "w02-03.docx"                  '出題ファイル名
@@ -111,7 +111,7 @@ Module Question2
         ' SourceDir is joined with no separator, so it must end in a path separator. GetFolderPath
         ' results are joined with a leading backslash instead, so they must not end in one.
         ShikenInfo(i,j).QuestionInfo(1).BeforePara1 = SourceDir + "コーヒーカップ.jpg"
-        ShikenInfo(i,j).QuestionInfo(1).BeforePara2 = GetFolderPath(39) + "\コーヒーカップ.jpg"
+        ShikenInfo(i,j).QuestionInfo(1).BeforePara2 = GetFolderPath(CSIDL_MYPICTURES) + "\コーヒーカップ.jpg"
         ShikenInfo(i,j).QuestionInfo(1).AfterQuestion = 107                               '設定後のデータ解答(行番号:数字)
         ' This copies the value BeforePara2 holds at this point, so the line must stay below the
         ' BeforePara2 assignment. Moved above it, AfterPara1 would get whatever BeforePara2 held
@@ -137,9 +137,9 @@ Module Question2
         ' own copy rather than reusing BeforePara1, so any change to one expression must be made
         ' to the other.
         ShikenInfo(i,j).QuestionInfo(0).BeforeQuestion = 117
-        ShikenInfo(i,j).QuestionInfo(0).BeforePara1 = GetFolderPath(5) + "\MOS2010作業用"
+        ShikenInfo(i,j).QuestionInfo(0).BeforePara1 = GetFolderPath(CSIDL_MYDOCUMENTS) + "\MOS2010作業用"
         ShikenInfo(i,j).QuestionInfo(0).AfterQuestion = 138                               '設定後のデータ解答(行番号:数字)
-        ShikenInfo(i,j).QuestionInfo(0).AfterPara1 = GetFolderPath(5) + "\MOS2010作業用"                       '設定後の解答データ(パラ1)
+        ShikenInfo(i,j).QuestionInfo(0).AfterPara1 = GetFolderPath(CSIDL_MYDOCUMENTS) + "\MOS2010作業用"                       '設定後の解答データ(パラ1)
 
         j += 1
         ShikenInfo(i,j).QuestionFile = "w02-05.docx"                  '出題ファイル名
@@ -203,7 +203,7 @@ Module Question2
         ShikenInfo(i,j).QuestionInfo(0).Point1 = 1                                   '配点
         ShikenInfo(i,j).QuestionInfo(0).BeforeQuestion = 101
         ShikenInfo(i,j).QuestionInfo(0).BeforePara1 = SourceDir + "登録顧客.accdb"
-        ShikenInfo(i,j).QuestionInfo(0).BeforePara2 = GetFolderPath(5) + "\登録顧客.accdb"
+        ShikenInfo(i,j).QuestionInfo(0).BeforePara2 = GetFolderPath(CSIDL_MYDOCUMENTS) + "\登録顧客.accdb"
         ShikenInfo(i,j).QuestionInfo(0).AfterQuestion = 107                               '設定後のデータ解答(行番号:数字)
         ' Same copy as in the image task: keep it below the BeforePara2 line so the check refers
         ' to the path the setup step names.
@@ -412,7 +412,7 @@ Module Question2
         ShikenInfo(i,j).QuestionInfo(1).AfterQuestion = 114                               '設定後のデータ解答(行番号:数字)
         ShikenInfo(i,j).QuestionInfo(1).AfterPara1 = "1"  '設定後の解答データ(パラ1)
         ' As with w02-02, only the base name is fixed; the extension part is written as .*.
-        ShikenInfo(i,j).QuestionInfo(1).AfterPara2 = GetFolderPath(5) + "\コーラス.*"  '設定後の解答データ(パラ2)
+        ShikenInfo(i,j).QuestionInfo(1).AfterPara2 = GetFolderPath(CSIDL_MYDOCUMENTS) + "\コーラス.*"  '設定後の解答データ(パラ2)
 
         j += 1
         ShikenInfo(i,j).QuestionFile = "w02-15.docx"                  '出題ファイル名
@@ -542,7 +542,7 @@ Module Question2
         ' that the side-by-side view needs.
         ShikenInfo(i,j).QuestionInfo(1).BeforeQuestion = 102
         ShikenInfo(i,j).QuestionInfo(1).BeforePara1 = SourceDir + "w02-19-2.docx"
-        ShikenInfo(i,j).QuestionInfo(1).BeforePara2 = GetFolderPath(5) + "\w02-19-2.docx"
+        ShikenInfo(i,j).QuestionInfo(1).BeforePara2 = GetFolderPath(CSIDL_MYDOCUMENTS) + "\w02-19-2.docx"
         ShikenInfo(i,j).QuestionInfo(1).AfterQuestion = 114                               '設定後のデータ解答(行番号:数字)
         ShikenInfo(i,j).QuestionInfo(1).AfterPara1 = "1"  '設定後の解答データ(パラ1)
         ' Copied from BeforePara2 at this point, so it must stay below that assignment.

@@ -10,7 +10,6 @@ Module Question4
     ''' holds forty steps of one point each.
     ''' </summary>
     Public Sub SetQuestion4()
-        '↓↓↓↓↓=== Start Section Information ====================================
 
         Dim Section As Short = 3
         ' Question starts at 0 and is the only thing that moves between tasks. Section stays 3 for
@@ -554,7 +553,7 @@ Module Question4
         Setsumon = 1
         ShikenInfo(Section, Question).QuestionInfo(Setsumon).Question = "２．　現在のテーマに「チラシ用」という名前を付けて既定のフォルダーに保存します。"
         ' Code 114 takes three parameters here: the string "2", the theme file under Word's user
-        ' templates folder, and a wildcard path under GetFolderPath(5).
+        ' templates folder, and a wildcard path under GetFolderPath(CSIDL_MYDOCUMENTS).
         ShikenInfo(Section, Question).QuestionInfo(Setsumon).AfterQuestion = 114
         ' AfterPara1 is the string "2", not a number. All parameters and Skill values in this
         ' section are text.
@@ -565,7 +564,7 @@ Module Question4
         ShikenInfo(Section, Question).QuestionInfo(Setsumon).AfterPara2 = MyApp.Options.DefaultFilePath(WdDefaultFilePath.wdUserTemplatesPath) & "\Document Themes\チラシ用.thmx"
         ' The "*" matches any extension. The check therefore covers every file with this base name
         ' in that folder, not only the .thmx written under the templates path.
-        ShikenInfo(Section, Question).QuestionInfo(Setsumon).AfterPara3 = GetFolderPath(5) & "\チラシ用.*"
+        ShikenInfo(Section, Question).QuestionInfo(Setsumon).AfterPara3 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\チラシ用.*"
         ShikenInfo(Section, Question).QuestionInfo(Setsumon).Keyword1 = Nothing
         ShikenInfo(Section, Question).QuestionInfo(Setsumon).Keyword2 = Nothing
         ShikenInfo(Section, Question).QuestionInfo(Setsumon).ContextID1 = cwMenu
@@ -587,19 +586,19 @@ Module Question4
         ' fourth bullet and is indented one full-width space further.
         ShikenInfo(Section, Question).QuestionInfo(Setsumon).Question = "１．　次の設定でウィザードを使用して宛名ラベルを作成します（注：その他はすべて既定の設定を使用します）。 " & vbCrLf & "　　　・ラベルの種類は「A-ONE　26503」にする。" & vbCrLf & "　　　・データファイルとして、［ドキュメント］フォルダーのExcelファイル「住所録」の「Sheet1」シートを設定する。" & vbCrLf & "　　　・ラベルの1行目に「郵便番号」、2行目に「住所」、3行目は空白行を空けて、4行目に「氏名」フィールドをレイアウトする。" & vbCrLf & "　　　　さらに「氏名」の後ろに全角1文字分のスペースを空けて「様」と表示する。"
         ' The before-check takes two paths: a source under SourceDir and a target under
-        ' GetFolderPath(5), both for the same address-book file name.
+        ' GetFolderPath(CSIDL_MYDOCUMENTS), both for the same address-book file name.
         ShikenInfo(Section, Question).QuestionInfo(Setsumon).BeforeQuestion = 101
-        ' SourceDir is joined to the file name with no separator, unlike the GetFolderPath(5)
+        ' SourceDir is joined to the file name with no separator, unlike the GetFolderPath(CSIDL_MYDOCUMENTS)
         ' lines, which add "\" themselves. SourceDir must therefore already end in a backslash, or
         ' the path runs the folder and file names together.
         ShikenInfo(Section, Question).QuestionInfo(Setsumon).BeforePara1 = SourceDir & "住所録.xlsx"
-        ' BeforePara2 here and AfterPara1 below are built the same way from GetFolderPath(5) and
+        ' BeforePara2 here and AfterPara1 below are built the same way from GetFolderPath(CSIDL_MYDOCUMENTS) and
         ' the same file name. Keep the two strings identical so the before and after checks of
         ' this step point at one path.
-        ShikenInfo(Section, Question).QuestionInfo(Setsumon).BeforePara2 = GetFolderPath(5) & "\住所録.xlsx"
+        ShikenInfo(Section, Question).QuestionInfo(Setsumon).BeforePara2 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\住所録.xlsx"
         ' The after-check takes only the target path, the same one given as BeforePara2.
         ShikenInfo(Section, Question).QuestionInfo(Setsumon).AfterQuestion = 107
-        ShikenInfo(Section, Question).QuestionInfo(Setsumon).AfterPara1 = GetFolderPath(5) & "\住所録.xlsx"
+        ShikenInfo(Section, Question).QuestionInfo(Setsumon).AfterPara1 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\住所録.xlsx"
         ShikenInfo(Section, Question).QuestionInfo(Setsumon).Keyword1 = Nothing
         ShikenInfo(Section, Question).QuestionInfo(Setsumon).Keyword2 = Nothing
         ShikenInfo(Section, Question).QuestionInfo(Setsumon).ContextID1 = cwWizard

@@ -40,7 +40,7 @@ Module Question5
             ' The file name after the backslash must match the name the step tells the learner to
             ' save under: 社内報 here, with .docx appended. Change the step text and this path
             ' together.
-            .QuestionInfo(0).AfterPara2 = GetFolderPath(5) & "\社内報.docx"
+            .QuestionInfo(0).AfterPara2 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\社内報.docx"
             .QuestionInfo(1).Question = "２．　テーマの色を「メトロ」に変更します。"
             .QuestionInfo(1).Keyword1 = Nothing
             .QuestionInfo(1).Keyword2 = Nothing
@@ -86,7 +86,7 @@ Module Question5
             ' trailing one.
             .QuestionInfo(1).BeforePara1 = SourceDir & "w05-02-2.docx"
             ' The copied file keeps the name w05-02-2.docx, the same as its source.
-            .QuestionInfo(1).BeforePara2 = GetFolderPath(5) & "\w05-02-2.docx"
+            .QuestionInfo(1).BeforePara2 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\w05-02-2.docx"
             .QuestionInfo(1).AfterQuestion = 114
             .QuestionInfo(1).AfterPara1 = "1"
             ' This reads BeforePara2, so it must stay below the line that sets it. If moved above,
@@ -161,11 +161,11 @@ Module Question5
             .QuestionInfo(0).Point1 = 1
             .QuestionInfo(0).BeforeQuestion = 101
             ' The file name must match ト音記号.jpg as written in the step text. It is copied from
-            ' SourceDir into the GetFolderPath(39) folder under the same name.
+            ' SourceDir into the GetFolderPath(CSIDL_MYPICTURES) folder under the same name.
             .QuestionInfo(0).BeforePara1 = SourceDir & "ト音記号.jpg"
-            ' Unlike the GetFolderPath(5) paths elsewhere in this exam, this destination uses
-            ' GetFolderPath(39). The backslash is added here as in the other paths.
-            .QuestionInfo(0).BeforePara2 = GetFolderPath(39) & "\ト音記号.jpg"
+            ' Unlike the GetFolderPath(CSIDL_MYDOCUMENTS) paths elsewhere in this exam, this destination uses
+            ' GetFolderPath(CSIDL_MYPICTURES). The backslash is added here as in the other paths.
+            .QuestionInfo(0).BeforePara2 = GetFolderPath(CSIDL_MYPICTURES) & "\ト音記号.jpg"
             .QuestionInfo(0).AfterQuestion = 107
             ' The same ordering rule applies here. AfterPara1 takes the path BeforePara2 was just
             ' given, so the before and after steps always name the same file. Change the
@@ -302,7 +302,7 @@ Module Question5
             .QuestionInfo(0).BeforePara1 = SourceDir & "合唱団名簿.accdb"
             ' The destination name must match the Access file 合唱団名簿 named in the step text, with
             ' the .accdb extension kept from the source file.
-            .QuestionInfo(0).BeforePara2 = GetFolderPath(5) & "\合唱団名簿.accdb"
+            .QuestionInfo(0).BeforePara2 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\合唱団名簿.accdb"
             .QuestionInfo(0).AfterQuestion = 107
             ' AfterPara1 copies BeforePara2, so this line must stay below it. Both steps then name
             ' the same 合唱団名簿.accdb path.
@@ -459,7 +459,7 @@ Module Question5
             .QuestionInfo(0).AfterQuestion = 114
             .QuestionInfo(0).AfterPara1 = "1"
             ' The saved name 変更案 in the step text must match this file name.
-            .QuestionInfo(0).AfterPara2 = GetFolderPath(5) & "\変更案.docx"
+            .QuestionInfo(0).AfterPara2 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\変更案.docx"
             .QuestionInfo(1).Question = "２．　文書に「配布禁止」というユーザー設定の透かしを、フォントを「ＭＳ 明朝」、サイズを「96」、色を［自動］で挿入します。"
             .QuestionInfo(1).Keyword1 = Nothing
             .QuestionInfo(1).Keyword2 = Nothing
@@ -549,7 +549,7 @@ Module Question5
             .QuestionInfo(1).AfterQuestion = 114
             .QuestionInfo(1).AfterPara1 = "1"
             ' The saved name サポーター in the step text must match this file name.
-            .QuestionInfo(1).AfterPara2 = GetFolderPath(5) & "\サポーター.docx"
+            .QuestionInfo(1).AfterPara2 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\サポーター.docx"
         End With
 
         nQuestionSubNo = nQuestionSubNo + 1
@@ -583,7 +583,7 @@ Module Question5
             ' The trailing * leaves the extension open, so the pattern covers w05-19.pdf as well
             ' as w05-19.docx. The base name must follow QuestionFile, because the step keeps the
             ' current file name.
-            .QuestionInfo(1).AfterPara1 = GetFolderPath(5) & "\" & "w05-19.*"
+            .QuestionInfo(1).AfterPara1 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\" & "w05-19.*"
         End With
 
         nQuestionSubNo = nQuestionSubNo + 1
@@ -603,9 +603,9 @@ Module Question5
             .QuestionInfo(0).BeforeQuestion = 117
             ' The before and after steps both name the MOS2010履歴 folder that the step text refers
             ' to. Keep the two strings identical.
-            .QuestionInfo(0).BeforePara1 = GetFolderPath(5) & "\MOS2010履歴"
+            .QuestionInfo(0).BeforePara1 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\MOS2010履歴"
             .QuestionInfo(0).AfterQuestion = 138
-            .QuestionInfo(0).AfterPara1 = GetFolderPath(5) & "\MOS2010履歴"
+            .QuestionInfo(0).AfterPara1 = GetFolderPath(CSIDL_MYDOCUMENTS) & "\MOS2010履歴"
             .QuestionInfo(1).Question = "２．　見出し「ポイントを使う」の前で文書を分割します。"
             .QuestionInfo(1).Keyword1 = Nothing
             .QuestionInfo(1).Keyword2 = Nothing
