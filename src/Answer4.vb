@@ -229,7 +229,7 @@ Partial Module Answer4
             If MyApp.Application.CommandBars.Item("Navigation").Visible <> True Then Q2 = False
             strSearch = "荷造り"
             ' This holds the count of paragraphs that contain the search word.
-            Dim NumeberedPage As String = 0
+            Dim FoundCount As String = 0
             With MyApp.ActiveDocument
                 For i = 1 To .Paragraphs.Count
                     rngFind = .Paragraphs.Item(i).Range
@@ -237,11 +237,11 @@ Partial Module Answer4
                     ' apply to that word only.
                     With rngFind.Find
                         If .Execute(strSearch) = True Then
-                            NumeberedPage = NumeberedPage + 1
+                            FoundCount = FoundCount + 1
                             With rngFind
                                 ' Only the second occurrence must be bold. All others must be
                                 ' plain.
-                                If NumeberedPage = 2 Then
+                                If FoundCount = 2 Then
                                     If .Font.Bold <> True Then Q2 = False
                                 Else
                                     If .Font.Bold = True Then Q2 = False
@@ -258,7 +258,7 @@ Partial Module Answer4
             End With
             ' Each paragraph is counted at most once, so exactly 7 paragraphs must contain the
             ' word.
-            If NumeberedPage <> 7 Then Q2 = False
+            If FoundCount <> 7 Then Q2 = False
         End With
     End Function
     Private Function CheckQ404() As Boolean
@@ -639,7 +639,6 @@ errorline:
         Dim strHead As String
         Dim strEND As String
         Dim strOpenXML As String
-        Dim ImageB2 As String
 
         Q1 = False
         strSearch = "モーツァルト：ピアノ・ソナタ"
@@ -677,7 +676,6 @@ errorline:
             strOpenXML = .WordOpenXML
         End With
         With MyApp
-            ImageB2 = "/jpeg"" pkg:compression=""store""><pkg:binaryData>/9j/4AAQSkZJRgABAAEAlgCWAAD//gAfTEVBRCBUZWNobm9sb2dpZXMgSW5jLiBWMS4wMQD/2wCE"
             strEND = ":artisticPencilSketch/>"
             strHead = "<a:schemeClr val=""accent1"">"
             strText = "<a:shade val=""45000""/><a:satMod val=""135000""/>"
@@ -760,7 +758,7 @@ errorline:
         End With
         With MyApp.ActiveDocument
             With .Paragraphs
-                If (.Item(i - 2).Range.Text.IndexOf(Chr(12)) < 0 And .Item(i - 3).Range.Text.IndexOf(Chr(12)) < 0) Then Q1 = False
+                If .Item(i - 2).Range.Text.IndexOf(Chr(12)) < 0 And .Item(i - 3).Range.Text.IndexOf(Chr(12)) < 0 Then Q1 = False
             End With
         End With
 
@@ -885,9 +883,9 @@ errorline:
 
             Q2 = True
             '問題6　データの入力
-            strFile = GetFolderPath(5) & ("\請求書.doc")
+            strFile = GetFolderPath(CSIDL_MYDOCUMENTS) & "\請求書.doc"
             ' The document must be saved under this name, and the file must exist in the folder
-            ' returned by GetFolderPath(5).
+            ' returned by GetFolderPath(CSIDL_MYDOCUMENTS).
             If MyApp.ActiveDocument.Name.IndexOf("請求書.") < 0 Then Q2 = False
             If FileExist(strFile) = False Then Q2 = False
         End With
