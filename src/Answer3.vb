@@ -120,7 +120,7 @@ Partial Module Answer3
 
         '【ポイント】2. 書き込みパスワード「news」を設定し、ドキュメントに「自治会」で保存する
         Q2 = True
-        sFile = GetFolderPath(5) & "\自治会.docx"
+        sFile = GetFolderPath(CSIDL_MYDOCUMENTS) & "\自治会.docx"
         If MyApp.ActiveDocument.Name <> "自治会.docx" Then Q2 = False
         If FileExist(sFile) = False Then Q2 = False
         ' 書き込みパスワードだけ（読み取りパスワードはなし）
@@ -333,12 +333,11 @@ L0:
 
         '【ポイント】2. ドキュメントに「株主総会」をPDF形式で保存する
         Q2 = True
-        If FileExist(GetFolderPath(5) & "\株主総会.pdf") = False Then Q2 = False
+        If FileExist(GetFolderPath(CSIDL_MYDOCUMENTS) & "\株主総会.pdf") = False Then Q2 = False
     End Function
 
     Private Function CheckQ309() As Boolean
         Dim iTmp As Integer, sTmp As String
-        Dim bTmp As Boolean
         On Error Resume Next
 
         ' Q1 starts False and becomes True only when the heading is found. All the spacing checks
@@ -396,7 +395,6 @@ L0:
     End Function
 
     Private Function CheckQ310() As Boolean
-        '	2.	宛名ラベルの設定 (4.5)
         On Error Resume Next
         '【ポイント】1. ラベルサイズのパラメーターを設定する (1.0)
         Q1 = True
@@ -595,7 +593,7 @@ L0:
             sPath = ""
             sTmp = MyApp.Documents.Item(iTmp).Name
             sPath = MyApp.Documents.Item(iTmp).Path
-            If sTmp = "ツアー詳細.docx" And StrComp(sPath, GetFolderPath(5), CompareMethod.Text) = 0 Then Q2 = True
+            If sTmp = "ツアー詳細.docx" And StrComp(sPath, GetFolderPath(CSIDL_MYDOCUMENTS), CompareMethod.Text) = 0 Then Q2 = True
         Next
         ' 並べて比較すると同時スクロールになる
         If MyApp.Windows.SyncScrollingSideBySide <> True Then Q2 = False
@@ -618,7 +616,7 @@ L0:
 
         '【ポイント】2. ドキュメントに「お手入れ方法」をWord97-2003文書形式で保存する
         Q2 = True
-        sFile = GetFolderPath(5) & "\お手入れ方法.doc"
+        sFile = GetFolderPath(CSIDL_MYDOCUMENTS) & "\お手入れ方法.doc"
         If MyApp.ActiveDocument.Name <> "お手入れ方法.doc" Then Q2 = False
         If MyApp.ActiveDocument.SaveFormat <> Microsoft.Office.Interop.Word.WdSaveFormat.wdFormatDocument Then Q2 = False
         If FileExist(sFile) = False Then Q2 = False
@@ -703,8 +701,8 @@ L0:
             Q2 = False
         End If
 
-        Dim sFirstPageHeader As String = "以上"
-        Dim sSecondPageHeader As String = "■PLAZA西河"
+        Dim sFirstPageEnd As String = "以上"
+        Dim sSecondPageHeading As String = "■PLAZA西河"
         Dim iFirstPage As Integer = 0
         Dim iSecondPage As Integer = 0
 
@@ -713,9 +711,9 @@ L0:
             With MyApp.ActiveDocument.Paragraphs.Item(iTmp).Range
                 ' iFirstPage keeps the last 以上 paragraph found before the first ■PLAZA西河
                 ' paragraph. The loop stops at that heading.
-                If .Find.Execute(findText:=sFirstPageHeader, Forward:=True) Then
+                If .Find.Execute(findText:=sFirstPageEnd, Forward:=True) Then
                     iFirstPage = iTmp
-                ElseIf .Find.Execute(findText:=sSecondPageHeader, Forward:=True) Then
+                ElseIf .Find.Execute(findText:=sSecondPageHeading, Forward:=True) Then
                     iSecondPage = iTmp
                     Exit For
                 End If
