@@ -1,53 +1,51 @@
 Imports Word = Microsoft.Office.Interop.Word
 
 Partial Module Answer1
-    '#######################################################################################################
-    '판정 루틴 작성
     Public Function CheckQ1(ByVal QuestionIndex As Short) As Boolean
         ' Callers pass a 0-based index. After this shift, only 1 to 20 are handled; any other
         ' value leaves the function returning False.
         QuestionIndex = QuestionIndex + 1
         Select Case QuestionIndex
             Case 1
-                Return (CheckQ101())
+                Return CheckQ101()
             Case 2
-                Return (CheckQ102())
+                Return CheckQ102()
             Case 3
-                Return (CheckQ103())
+                Return CheckQ103()
             Case 4
-                Return (CheckQ104())
+                Return CheckQ104()
             Case 5
-                Return (CheckQ105())
+                Return CheckQ105()
             Case 6
-                Return (CheckQ106())
+                Return CheckQ106()
             Case 7
-                Return (CheckQ107())
+                Return CheckQ107()
             Case 8
-                Return (CheckQ108())
+                Return CheckQ108()
             Case 9
-                Return (CheckQ109())
+                Return CheckQ109()
             Case 10
-                Return (CheckQ110())
+                Return CheckQ110()
             Case 11
-                Return (CheckQ111())
+                Return CheckQ111()
             Case 12
-                Return (CheckQ112())
+                Return CheckQ112()
             Case 13
-                Return (CheckQ113())
+                Return CheckQ113()
             Case 14
-                Return (CheckQ114())
+                Return CheckQ114()
             Case 15
-                Return (CheckQ115())
+                Return CheckQ115()
             Case 16
-                Return (CheckQ116())
+                Return CheckQ116()
             Case 17
-                Return (CheckQ117())
+                Return CheckQ117()
             Case 18
-                Return (CheckQ118())
+                Return CheckQ118()
             Case 19
-                Return (CheckQ119())
+                Return CheckQ119()
             Case 20
-                Return (CheckQ120())
+                Return CheckQ120()
         End Select
     End Function
 
@@ -103,7 +101,7 @@ Partial Module Answer1
             Q1 = False
         Else
             For i As Integer = 1 To 4
-                If MyApp.ActiveDocument.Sections(1).Borders(i).ArtStyle <> 1 Then   '線種
+                If MyApp.ActiveDocument.Sections(1).Borders(i).ArtStyle <> Word.WdPageBorderArt.wdArtApples Then   '線種
                     Q1 = False
                 End If
                 If MyApp.ActiveDocument.Sections(1).Borders(i).ArtWidth <> 20 Then   '幅
@@ -127,7 +125,7 @@ Partial Module Answer1
         If MyApp.ActiveDocument.InlineShapes(2).ScaleWidth <> 75 Then
             Q2 = False
         End If
-        If ValueCheckWithError((MyApp.ActiveDocument.InlineShapes(2).Width), 224.95, 4) = False Then
+        If ValueCheckWithError(MyApp.ActiveDocument.InlineShapes(2).Width, 224.95, 4) = False Then
             Q2 = False
         End If
 
@@ -354,26 +352,26 @@ Partial Module Answer1
         If MyApp.ActiveDocument.PageSetup.PaperSize <> Word.WdPaperSize.wdPaperB5 Then
             Q1 = False
         End If
-        If ValueCheckWithError((MyApp.ActiveDocument.PageSetup.LeftMargin), 54, 1) = False Then
+        If ValueCheckWithError(MyApp.ActiveDocument.PageSetup.LeftMargin, 54, 1) = False Then
             Q1 = False
         End If
 
         Q2 = True
-        Dim oCharacter As Object
+        Dim oRange As Object
         Dim iCount As Integer
-        oCharacter = MyApp.ActiveDocument.Content
+        oRange = MyApp.ActiveDocument.Content
         ' Find.Execute narrows the range to the match, so the search restarts from the match end
         ' to the document end; this counts every occurrence, and exactly 3 are required.
-        While (oCharacter.Find.Execute(FindText:="レッスン", Forward:=True) = True)
-            oCharacter = MyApp.ActiveDocument.Range(Start:=oCharacter.End, End:=MyApp.ActiveDocument.Content.End)
+        While oRange.Find.Execute(FindText:="レッスン", Forward:=True) = True
+            oRange = MyApp.ActiveDocument.Range(Start:=oRange.End, End:=MyApp.ActiveDocument.Content.End)
             iCount = iCount + 1
         End While
         If iCount <> 3 Then
             Q2 = False
         End If
 
-        oCharacter = MyApp.ActiveDocument.Content
-        With oCharacter
+        oRange = MyApp.ActiveDocument.Content
+        With oRange
             ' Any remaining occurrence of this word fails part 2.
             If .Find.Execute(FindText:="授業", Forward:=True) Then
                 Q2 = False
@@ -411,10 +409,10 @@ Partial Module Answer1
         If MyApp.ActiveDocument.Name.IndexOf("w01-09.") <> 0 Then
             Q2 = False
         End If
-        If MyApp.ActiveDocument.Path.ToUpper() <> GetFolderPath(5).ToUpper() Then
+        If MyApp.ActiveDocument.Path.ToUpper() <> GetFolderPath(CSIDL_MYDOCUMENTS).ToUpper() Then
             Q2 = False
         End If
-        If FileExist(GetFolderPath(5) & "\" & MyApp.ActiveDocument.Name) = False Then
+        If FileExist(GetFolderPath(CSIDL_MYDOCUMENTS) & "\" & MyApp.ActiveDocument.Name) = False Then
             Q2 = False
         End If
 
@@ -629,7 +627,7 @@ Partial Module Answer1
             Q2 = False
         Else
             Dim filetempname As String
-            filetempname = GetFolderPath(5) & "\" & "mostemp114.docx"
+            filetempname = GetFolderPath(CSIDL_MYDOCUMENTS) & "\" & "mostemp114.docx"
             MyApp.ActiveDocument.SaveAs(filetempname)
             MyApp.ActiveDocument.Close(True)
             On Error GoTo err1
@@ -706,10 +704,8 @@ err1:
             Q1 = False
         End If
 
-        Dim myViewObj As Word.Selection
-        myViewObj = MyApp.ActiveDocument.ActiveWindow.Selection
         ' The selection must be on page 3.
-        If myViewObj.Information(Word.WdInformation.wdActiveEndPageNumber) <> 3 Then
+        If MyApp.ActiveDocument.ActiveWindow.Selection.Information(Word.WdInformation.wdActiveEndPageNumber) <> 3 Then
             Q1 = False
         End If
 
@@ -833,7 +829,7 @@ err1:
         '段落を１ページに１つ含んでいる
         Dim oRange As Object
         Dim i As Integer
-        Dim iPageNo As Integer = 1
+        Dim iPara As Integer = 1
         ' The search starts at paragraph 25 and stops at the first paragraph containing the
         ' heading.
         For i = 25 To MyApp.ActiveDocument.Paragraphs.Count
@@ -841,10 +837,10 @@ err1:
             With oRange
                 If .Find.Execute(FindText:="（６）有害情報", Forward:=True) Then
                     Q1 = True
-                    iPageNo = i
-                    ' iPageNo holds a paragraph index, not a page. Chr(12) is Word's manual page
-                    ' break, so the paragraph before the heading must end the previous page.
-                    If MyApp.ActiveDocument.Paragraphs(iPageNo - 1).Range.Text.IndexOf(Chr(12)) < 0 Then
+                    iPara = i
+                    ' Chr(12) is Word's manual page break, so the paragraph before the heading must
+                    ' end the previous page.
+                    If MyApp.ActiveDocument.Paragraphs(iPara - 1).Range.Text.IndexOf(Chr(12)) < 0 Then
                         Q1 = False
                     End If
                     Exit For
@@ -865,7 +861,7 @@ err1:
                 Q2 = False
             End If
 
-            oRange = MyApp.ActiveDocument.Paragraphs(iPageNo + 1).Range
+            oRange = MyApp.ActiveDocument.Paragraphs(iPara + 1).Range
             With oRange
                 ' Chr(2) is Word's footnote/endnote reference mark, so the endnote must sit
                 ' between these two words.
