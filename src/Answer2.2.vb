@@ -10,8 +10,8 @@ Partial Module Answer2
         Q1 = True
         With MyApp
             ' The comparison ignores case, and the expected folder is a subfolder under the path
-            ' from GetFolderPath(5).
-            If .Options.DefaultFilePath(WdDefaultFilePath.wdAutoRecoverPath).ToUpper() <> GetFolderPath(5).ToUpper() & "\MOS2010作業用" Then Q1 = False
+            ' from GetFolderPath(CSIDL_MYDOCUMENTS).
+            If .Options.DefaultFilePath(WdDefaultFilePath.wdAutoRecoverPath).ToUpper() <> GetFolderPath(CSIDL_MYDOCUMENTS).ToUpper() & "\MOS2010作業用" Then Q1 = False
         End With
 
     End Function
@@ -53,18 +53,18 @@ Partial Module Answer2
         End With
 
         Q2 = True
-        Dim Text1 As String = "お茶"
-        Dim Text2 As String = "日本茶"
-        Dim CountOfReplace As Integer = 0
-        Dim ReplacedAreaStart As Integer
-        Dim UnitIndex As Integer
-        Dim ReplacedAreaStart2 As Integer
+        Dim ReplaceText As String = "お茶"
+        Dim FindText As String = "日本茶"
+        Dim FindTextCount As Integer = 0
+        Dim FindTextStart As Integer
+        Dim ReplaceTextCount As Integer
+        Dim ReplaceTextStart As Integer
 
 
         With MyApp.ActiveDocument.Content
             ' A successful Find.Execute moves this range onto the match, and SetRange then moves
             ' it to the rest of the document, so each pass finds the next occurrence.
-            While .Find.Execute(Text2, , , , , , True) = True
+            While .Find.Execute(FindText, , , , , , True) = True
                 ' Any italic occurrence fails the check at once.
                 If .Font.Italic <> 0 Then
                     Q2 = False
@@ -72,37 +72,37 @@ Partial Module Answer2
                 Else
                     ' A match at the same start as the last one ends the loop, so it cannot spin
                     ' on one match.
-                    If ReplacedAreaStart = .Start Then
+                    If FindTextStart = .Start Then
                         Exit While
 
                     Else
-                        CountOfReplace += 1
-                        ReplacedAreaStart = .Start
+                        FindTextCount += 1
+                        FindTextStart = .Start
                         .SetRange(.End, MyApp.ActiveDocument.Content.End)
                     End If
                 End If
             End While
             ' There must be exactly 2 non-italic occurrences.
-            If CountOfReplace <> 2 Then Q2 = False
+            If FindTextCount <> 2 Then Q2 = False
         End With
 
         ' The second search runs only if the first one passed.
         If Q2 = True Then
-            UnitIndex = 0
+            ReplaceTextCount = 0
             With MyApp.ActiveDocument.Content
-                While .Find.Execute(Text1, , , , , , True) = True
+                While .Find.Execute(ReplaceText, , , , , , True) = True
                     ' Every occurrence must be fully italic (-1).
                     If .Font.Italic <> -1 Then Q2 = False
-                    If ReplacedAreaStart2 = .Start Then
+                    If ReplaceTextStart = .Start Then
                         Exit While
                     End If
-                    UnitIndex += 1
-                    ReplacedAreaStart2 = .Start
+                    ReplaceTextCount += 1
+                    ReplaceTextStart = .Start
                     ' The next search starts 2 characters past the end of each match.
                     .SetRange(.End + 2, MyApp.ActiveDocument.Content.End)
                 End While
                 ' There must be exactly 12 occurrences.
-                If UnitIndex <> 12 Then Q2 = False
+                If ReplaceTextCount <> 12 Then Q2 = False
             End With
         End If
 
@@ -221,7 +221,7 @@ Partial Module Answer2
         If NewsDoc Is Nothing Then Q1 = False
         With NewsDoc
             ' Saved under that name in the Documents folder.
-            If FileExist(GetFolderPath(5) & "\" & .Name) = False Then Q1 = False
+            If FileExist(GetFolderPath(CSIDL_MYDOCUMENTS) & "\" & .Name) = False Then Q1 = False
             ' Made from a template: the attached template is not Normal.
             If .AttachedTemplate.Name.ToUpper().IndexOf("NORMAL.") = 0 Then Q1 = False
             ' The title typed into the template.
@@ -270,7 +270,6 @@ Partial Module Answer2
         End With
 
         Q2 = True
-        Dim hder_footr As Microsoft.Office.Interop.Word.HeaderFooter
         Dim hder As Microsoft.Office.Interop.Word.HeaderFooter
         Dim page_setup As Microsoft.Office.Interop.Word.PageSetup
 
@@ -278,7 +277,6 @@ Partial Module Answer2
 
             ' Only the first section's primary header is checked.
             hder = .Sections.Item(1).Headers(WdHeaderFooterIndex.wdHeaderFooterPrimary)
-            hder_footr = .Sections.Item(1).Footers(WdHeaderFooterIndex.wdHeaderFooterPrimary)
             page_setup = .Sections.Item(1).PageSetup
 
             ''確認見出し・フッターはあるか
@@ -500,7 +498,7 @@ Partial Module Answer2
         With BlogDoc
             ' Saved as コーラス in the Documents folder, still open, and not the practice file
             ' itself.
-            If FileExist(GetFolderPath(5) & "\" & .Name) = False Then Q2 = False
+            If FileExist(GetFolderPath(CSIDL_MYDOCUMENTS) & "\" & .Name) = False Then Q2 = False
             If .FullName = QuestionDoc.FullName Then Q2 = False
             ' Made from the current file: the post carries the practice file's last line of text.
             For i = QuestionDoc.Paragraphs.Count To 1 Step -1
@@ -642,7 +640,7 @@ Partial Module Answer2
         With ReportDoc
             ' Saved under that name in the Documents folder, made from a template other than
             ' Normal, with the title typed in.
-            If FileExist(GetFolderPath(5) & "\" & .Name) = False Then Q1 = False
+            If FileExist(GetFolderPath(CSIDL_MYDOCUMENTS) & "\" & .Name) = False Then Q1 = False
             If .AttachedTemplate.Name.ToUpper().IndexOf("NORMAL.") = 0 Then Q1 = False
             If .Content.Find.Execute("参考資料", , , , , , True) = False Then Q1 = False
         End With

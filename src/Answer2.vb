@@ -97,7 +97,7 @@ Partial Module Answer2
 
         Q2 = True
         ' The PDF keeps the document's base name and lies in the Documents folder.
-        If FileExist(GetFolderPath(5) & "\w02-02.pdf") = False Then Q2 = False
+        If FileExist(GetFolderPath(CSIDL_MYDOCUMENTS) & "\w02-02.pdf") = False Then Q2 = False
 
     End Function
 
