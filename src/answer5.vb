@@ -55,8 +55,8 @@ Partial Module Answer5
 
         '［ドキュメント］フォルダーに「社内報」で保存されていること
         If MyApp.ActiveDocument.Name <> sName Then Q1 = False
-        If MyApp.ActiveDocument.Path.ToUpper() <> GetFolderPath(5).ToUpper() Then Q1 = False
-        If FileExist(GetFolderPath(5) & "\" & sName) = False Then Q1 = False
+        If MyApp.ActiveDocument.Path.ToUpper() <> GetFolderPath(CSIDL_MYDOCUMENTS).ToUpper() Then Q1 = False
+        If FileExist(GetFolderPath(CSIDL_MYDOCUMENTS) & "\" & sName) = False Then Q1 = False
 
         '===============================================================
         'テーマの色「メトロ」（アクセント1 = 7FD13B、アクセント2 = EA157A）
@@ -664,7 +664,7 @@ errorline:
         Q1 = True
 
         Dim amegu As String
-        Dim kawa As String = "コース"
+        Dim kosu As String = "コース"
         Dim yamamichi As String = "山道"
         Dim iFind_k, iFontRevision_k As Integer
         Dim iFontRevision As Integer = 0
@@ -700,7 +700,7 @@ errorline:
             iFontRevision_k = 0
 
             rng_k = MyApp.ActiveDocument.Content      'Wholeを指定
-            Do While rng_k.Find.Execute(FindText:=kawa, Forward:=True)
+            Do While rng_k.Find.Execute(FindText:=kosu, Forward:=True)
                 If rng_k.Font.Bold = True Then
                     iFontRevision_k = iFontRevision_k + 1
                 End If
@@ -785,8 +785,8 @@ errorline:
 
         '［ドキュメント］フォルダーに「変更案」で保存されていること
         If MyApp.ActiveDocument.Name <> sName Then Q1 = False
-        If MyApp.ActiveDocument.Path.ToUpper() <> GetFolderPath(5).ToUpper() Then Q1 = False
-        If FileExist(GetFolderPath(5) & "\" & sName) = False Then Q1 = False
+        If MyApp.ActiveDocument.Path.ToUpper() <> GetFolderPath(CSIDL_MYDOCUMENTS).ToUpper() Then Q1 = False
+        If FileExist(GetFolderPath(CSIDL_MYDOCUMENTS) & "\" & sName) = False Then Q1 = False
 
         '===============================================================
         'ユーザー設定の透かし「配布禁止」：ＭＳ 明朝、96、色は自動（シルバー）
@@ -923,8 +923,8 @@ errorline:
         Q2 = True
 
         If MyApp.ActiveDocument.Name <> "サポーター.docx" Then Q2 = False
-        If MyApp.ActiveDocument.Path.ToUpper() <> GetFolderPath(5).ToUpper() Then Q2 = False
-        If FileExist(GetFolderPath(5) & "\" & "サポーター.docx") = False Then Q2 = False
+        If MyApp.ActiveDocument.Path.ToUpper() <> GetFolderPath(CSIDL_MYDOCUMENTS).ToUpper() Then Q2 = False
+        If FileExist(GetFolderPath(CSIDL_MYDOCUMENTS) & "\" & "サポーター.docx") = False Then Q2 = False
     End Function
 
     'Q19　太字特殊書式
@@ -972,11 +972,9 @@ errorline:
         '***********************
         Q2 = True
 
-        Dim w05c19 As String
-        w05c19 = GetFolderPath(5) & "\" & "w05-19.pdf"
-        ' Only the PDF's existence in the folder from GetFolderPath(5) is checked; its content is
+        ' Only the PDF's existence in the folder from GetFolderPath(CSIDL_MYDOCUMENTS) is checked; its content is
         ' not inspected.
-        If FileExist(w05c19) = False Then Q2 = False
+        If FileExist(GetFolderPath(CSIDL_MYDOCUMENTS) & "\" & "w05-19.pdf") = False Then Q2 = False
 
     End Function
 
@@ -987,7 +985,7 @@ errorline:
         Q1 = True
 
         '自動回復用ファイルの場所（大文字小文字は区別しない）
-        If MyApp.Options.DefaultFilePath(word.WdDefaultFilePath.wdAutoRecoverPath).ToUpper() <> GetFolderPath(5).ToUpper() & "\MOS2010履歴" Then Q1 = False
+        If MyApp.Options.DefaultFilePath(word.WdDefaultFilePath.wdAutoRecoverPath).ToUpper() <> GetFolderPath(CSIDL_MYDOCUMENTS).ToUpper() & "\MOS2010履歴" Then Q1 = False
 
         '===============================================================
         'ウィンドウを分割（2つのウィンドウ枠）
