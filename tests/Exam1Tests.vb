@@ -81,8 +81,8 @@ Public Class Exam1Tests
 
     Private Shared Function Doc105(Optional solved As Boolean = True) As Word.Document
         Dim d = NewDoc("各位", "社員旅行の行き先が決まりました。")
-        d.Shapes.AddShape(1, 40, 500, 300, 60)
-        Dim top = d.Shapes.AddShape(1, 40, 20, 300, 60)
+        d.Shapes.AddShape(MsoAutoShapeType.msoShapeRectangle, 40, 500, 300, 60)
+        Dim top = d.Shapes.AddShape(MsoAutoShapeType.msoShapeRectangle, 40, 20, 300, 60)
         If solved Then
             top.TextFrame.TextRange.Text = "社内レター"
             top.TextFrame.TextRange.Font.Size = 18
@@ -126,14 +126,14 @@ Public Class Exam1Tests
         Return d
     End Function
 
-    Private Shared ReadOnly WebPage As String = GetFolderPath(5) & "\w01-09.mht"
+    Private Shared ReadOnly WebPage As String = GetFolderPath(CSIDL_MYDOCUMENTS) & "\w01-09.mht"
 
     Private Shared Function Doc109(Optional solved As Boolean = True) As Word.Document
         Dim d = NewDoc("ボランティア募集", "", "地域の清掃活動に参加しませんか。", "日時　5月10日")
         If solved Then
             d.Paragraphs(3).CharacterUnitLeftIndent = 2
             d.Paragraphs(3).CharacterUnitRightIndent = 2
-            Directory.CreateDirectory(GetFolderPath(5))
+            Directory.CreateDirectory(GetFolderPath(CSIDL_MYDOCUMENTS))
             d.SaveAs(WebPage, Word.WdSaveFormat.wdFormatWebArchive)
         End If
         Return d
@@ -236,7 +236,7 @@ Public Class Exam1Tests
         File.WriteAllBytes(photo, New Byte(If(solved, 20000, 90000) - 1) {})
         d.Shapes.AddPicture(photo, Left:=40, Top:=100, Width:=100, Height:=80)
         For i = 2 To 3
-            d.Shapes.AddShape(1, 40, 100 * i, 100, 80)
+            d.Shapes.AddShape(MsoAutoShapeType.msoShapeRectangle, 40, 100 * i, 100, 80)
         Next
         d.Tables.Add(d.Paragraphs(2).Range, 1, 1)
         If solved Then
@@ -270,7 +270,7 @@ Public Class Exam1Tests
 
     Private Shared Function Doc120() As Word.Document
         Dim d = NewDoc("感謝状", "", "殿", "長年のご尽力に感謝します。")
-        d.MailMerge.OpenDataSource(GetFolderPath(5) & "\名簿.xlsx", SQLStatement:="SELECT * FROM `勤続年数$`")
+        d.MailMerge.OpenDataSource(GetFolderPath(CSIDL_MYDOCUMENTS) & "\名簿.xlsx", SQLStatement:="SELECT * FROM `勤続年数$`")
         d.MailMerge.DataSource.StandInAddRecord("氏名", "山田　花子")
         d.MailMerge.Fields.Add(d.Range(d.Paragraphs(3).Range.Start, d.Paragraphs(3).Range.Start), "氏名")
         d.MailMerge.ViewMailMergeFieldCodes = 0
@@ -376,9 +376,9 @@ Public Class Exam1Tests
 
     <Fact>
     Public Sub Q114_passes_on_solved_document()
-        Dim copy = GetFolderPath(5) & "\mostemp114.docx"
+        Dim copy = GetFolderPath(CSIDL_MYDOCUMENTS) & "\mostemp114.docx"
         Try
-            Directory.CreateDirectory(GetFolderPath(5))
+            Directory.CreateDirectory(GetFolderPath(CSIDL_MYDOCUMENTS))
             Doc114()
             Grade(1, 14)
             Expect(True, True, "114")
@@ -467,9 +467,9 @@ Public Class Exam1Tests
         d = Doc114()
         d.Content.InsertAfter("図 ")
         d.Fields.Add(d.Range(d.Content.End - 1, d.Content.End - 1), Word.WdFieldType.wdFieldEmpty, "SEQ 図 \* ROMAN")
-        Directory.CreateDirectory(GetFolderPath(5))
+        Directory.CreateDirectory(GetFolderPath(CSIDL_MYDOCUMENTS))
         Grade(1, 14)
-        File.Delete(Local(GetFolderPath(5) & "\mostemp114.docx"))
+        File.Delete(Local(GetFolderPath(CSIDL_MYDOCUMENTS) & "\mostemp114.docx"))
         Expect(False, True, "114 three captions")
     End Sub
 
@@ -600,12 +600,12 @@ Public Class Exam1Tests
         Try
             d = Doc109()
             d.Paragraphs(1).CharacterUnitLeftIndent = 2
-            d.SaveAs(GetFolderPath(5) & "\w01-09a.mht", Word.WdSaveFormat.wdFormatWebArchive)
+            d.SaveAs(GetFolderPath(CSIDL_MYDOCUMENTS) & "\w01-09a.mht", Word.WdSaveFormat.wdFormatWebArchive)
             Grade(1, 9)
             Expect(False, False, "109 title indented, other name")
         Finally
             File.Delete(Local(WebPage))
-            File.Delete(Local(GetFolderPath(5) & "\w01-09a.mht"))
+            File.Delete(Local(GetFolderPath(CSIDL_MYDOCUMENTS) & "\w01-09a.mht"))
         End Try
         ' The link on 弊社のWebサイト only.
         d = Doc110()
@@ -658,12 +658,12 @@ Public Class Exam1Tests
         Expect(False, True, "106 yellow")
         Try
             d = Doc109()
-            d.SaveAs(GetFolderPath(5) & "\w01-09.htm", Word.WdSaveFormat.wdFormatHTML)
+            d.SaveAs(GetFolderPath(CSIDL_MYDOCUMENTS) & "\w01-09.htm", Word.WdSaveFormat.wdFormatHTML)
             Grade(1, 9)
             Expect(True, False, "109 web page, not single file")
         Finally
             File.Delete(Local(WebPage))
-            File.Delete(Local(GetFolderPath(5) & "\w01-09.htm"))
+            File.Delete(Local(GetFolderPath(CSIDL_MYDOCUMENTS) & "\w01-09.htm"))
         End Try
         d = Doc110()
         d.Hyperlinks(1).Address = "http://www.meron.xxx.com/"
@@ -757,8 +757,7 @@ Public Class Exam1Tests
             {10, Function() Doc110(False)}, {11, Function() Doc111(False)}, {12, Function() Doc112(False)},
             {13, Function() Doc113(False)}, {17, Function() Doc117(False)}, {18, Function() Doc118(False)}}
         For Each c In cases
-            Dim d = c.Value.Invoke()
-            d.SaveAs(Path.Combine(Path.GetTempPath(), "w01-untouched.docx"))
+            c.Value.Invoke().SaveAs(Path.Combine(Path.GetTempPath(), "w01-untouched.docx"))
             Grade(1, c.Key)
             Expect(False, False, "1" & c.Key.ToString("00") & " untouched")
         Next

@@ -13,7 +13,7 @@ Public Class Exam2Tests
     End Function
 
     Private Shared Function Docs(name As String) As String
-        Return Path.Combine(GetFolderPath(5), name)
+        Return Path.Combine(GetFolderPath(CSIDL_MYDOCUMENTS), name)
     End Function
 
     Private Shared Sub Gone(name As String)
@@ -66,7 +66,7 @@ Public Class Exam2Tests
         Range(doc, 2, 1 + spaced).Font.Spacing = 1
         Dim list = Range(doc, 5, 9)
         list.ListFormat.ApplyBulletDefault()
-        list.ListFormat.ListTemplate.ListLevels(1).ApplyPictureBullet(GetFolderPath(39) & "\コーヒーカップ.jpg")
+        list.ListFormat.ListTemplate.ListLevels(1).ApplyPictureBullet(GetFolderPath(CSIDL_MYPICTURES) & "\コーヒーカップ.jpg")
         Return doc
     End Function
 
@@ -94,7 +94,7 @@ Public Class Exam2Tests
         Dim doc = NewDoc("モリミリア株式会社", "お客様の電子メールアドレス", "", "ニュースレターのご登録に関するご案内")
         With doc.MailMerge
             .MainDocumentType = Word.WdMailMergeMainDocType.wdEMail
-            .OpenDataSource(GetFolderPath(5) & "\登録顧客.accdb")
+            .OpenDataSource(GetFolderPath(CSIDL_MYDOCUMENTS) & "\登録顧客.accdb")
             For Each user In {"user-a", "user-b", "commerce", "user-c", "user-d", "user-e", "user-f", "user-g", "user-h"}
                 .DataSource.StandInAddRecord("メールアドレス", user & "@mori-emailxxx.ne.jp")
             Next
@@ -120,8 +120,7 @@ Public Class Exam2Tests
     ' w02-17: the linked picture, widow control off throughout, keep-together on the given
     ' paragraphs.
     Private Shared Sub Doc217(ParamArray kept() As Integer)
-        Dim lines = Paras(29, "お茶の種類").Concat({"番茶", "製法は煎茶と同様ですが、硬い葉を使います。", "代表的なハーブティー"}).ToArray()
-        Dim doc = NewDoc(lines)
+        Dim doc = NewDoc(Paras(29, "お茶の種類").Concat({"番茶", "製法は煎茶と同様ですが、硬い葉を使います。", "代表的なハーブティー"}).ToArray())
         doc.InlineShapes.AddPicture(Temp("herb.jpg"), Range:=doc.Range(0, 0))
         doc.Hyperlinks.Add(doc.InlineShapes(1), SubAddress:="_代表的なハーブティー")
         doc.Content.ParagraphFormat.WidowControl = False
@@ -158,8 +157,7 @@ Public Class Exam2Tests
     ' NOFILE: a newsletter made from the template, titled, saved as given, footer at footer pt.
     Private Shared Sub Doc208(saveAs As String, footer As Single)
         NewDoc()
-        Dim tpl = Template("ニュースレター（オータム）.dotx")
-        Dim doc = MyApp.Documents.Add(Template:=tpl)
+        Dim doc = MyApp.Documents.Add(Template:=Template("ニュースレター（オータム）.dotx"))
         doc.Paragraphs(1).Range.Text = "モリミリア・ニュース"
         doc.SaveAs(Docs(saveAs))
         doc.Sections(1).PageSetup.FooterDistance = footer
@@ -339,7 +337,7 @@ Public Class Exam2Tests
 
     <Fact> Public Sub Q204_passes_on_solved_document()
         NewDoc("自動回復")
-        MyApp.Options.DefaultFilePath(Word.WdDefaultFilePath.wdAutoRecoverPath) = GetFolderPath(5) & "\MOS2010作業用"
+        MyApp.Options.DefaultFilePath(Word.WdDefaultFilePath.wdAutoRecoverPath) = GetFolderPath(CSIDL_MYDOCUMENTS) & "\MOS2010作業用"
         Expect(4, True, 1)
     End Sub
 
@@ -559,7 +557,7 @@ Public Class Exam2Tests
         Expect(9, False, 2)
         ' AutoRecover into the Pictures folder.
         NewDoc("自動回復")
-        MyApp.Options.DefaultFilePath(Word.WdDefaultFilePath.wdAutoRecoverPath) = GetFolderPath(39) & "\MOS2010作業用"
+        MyApp.Options.DefaultFilePath(Word.WdDefaultFilePath.wdAutoRecoverPath) = GetFolderPath(CSIDL_MYPICTURES) & "\MOS2010作業用"
         Expect(4, False, 1)
         ' Only the as-you-type replacement of addresses turned off.
         Doc210("ネットでも使える")

@@ -19,7 +19,7 @@ Public Class Exam3Tests
     End Sub
 
     Private Shared Function Docs(name As String) As String
-        Return GetFolderPath(5) & "\" & name
+        Return GetFolderPath(CSIDL_MYDOCUMENTS) & "\" & name
     End Function
 
     Private Shared Function Local(path As String) As String
@@ -141,7 +141,7 @@ Public Class Exam3Tests
 
     Private Shared Sub Watermark(doc As Word.Document, color As Word.WdThemeColorIndex)
         Dim shape = doc.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Shapes.AddTextEffect(
-            Microsoft.Office.Core.MsoPresetTextEffect.msoTextEffect1, "回覧", "ＭＳ ゴシック", 1, 0, 0, 0, 0)
+            Microsoft.Office.Core.MsoPresetTextEffect.msoTextEffect1, "回覧", "ＭＳ ゴシック", 1, Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoTriState.msoFalse, 0, 0)
         shape.Fill.ForeColor.ObjectThemeColor = color
     End Sub
 
@@ -289,7 +289,7 @@ Public Class Exam3Tests
         Dim doc = NewDoc("いちご狩りのご案内", "日時", "場所")
         doc.Comments.Add(FindRange(doc, "日時"), "写真を入れる")
         If solved Then
-            Dim pic = doc.Shapes.AddPicture(GetFolderPath(39) & "\いちご.jpg", Anchor:=P(1).Range)
+            Dim pic = doc.Shapes.AddPicture(GetFolderPath(CSIDL_MYPICTURES) & "\いちご.jpg", Anchor:=P(1).Range)
             pic.WrapFormat.Type = Word.WdWrapType.wdWrapSquare
             pic.AutoShapeType = Microsoft.Office.Core.MsoAutoShapeType.msoShapeOval
             pic.SoftEdge.Radius = 10
@@ -541,8 +541,7 @@ Public Class Exam3Tests
         Grade(3, 2)
         AssertTasks(False, True)
         ' The watermark in Accent 6; the spacing of paragraph 1 not copied to 周辺地図.
-        Dim doc = Doc306(True)
-        doc.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Shapes(1).Fill.ForeColor.ObjectThemeColor = Word.WdThemeColorIndex.wdThemeColorAccent6
+        Doc306(True).Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Shapes(1).Fill.ForeColor.ObjectThemeColor = Word.WdThemeColorIndex.wdThemeColorAccent6
         P(5).SpaceBefore = 0
         Grade(3, 6)
         AssertTasks(False, False)
@@ -676,7 +675,7 @@ Public Class Exam3Tests
         P(1).Style = Word.WdBuiltinStyle.wdStyleHeading2
         Fails(14)
         doc = NewDoc("バスツアーのご案内")
-        doc.Shapes.AddTextbox(1, 0, 600, 300, 80).TextFrame.TextRange.Text = "お申し込み・お問い合わせは観光センターへ"
+        doc.Shapes.AddTextbox(Microsoft.Office.Core.MsoTextOrientation.msoTextOrientationHorizontal, 0, 600, 300, 80).TextFrame.TextRange.Text = "お申し込み・お問い合わせは観光センターへ"
         Fails(15)
         NewDoc("お手入れ方法", "ブラシで汚れを落とします。")
         Fails(16)

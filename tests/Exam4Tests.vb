@@ -56,9 +56,9 @@ Public Class Exam4Tests
         r.Collapse()
         r.InsertBreak(Word.WdBreakType.wdSectionBreakContinuous)
         doc.Sections(2).PageSetup.TextColumns.SetCount(If(solved, 1, 2))
-        Para(doc, "【ピアノ】").OutlineLevel = 2
-        Para(doc, "【バイオリン】").OutlineLevel = 2
-        Para(doc, "【フルート】").OutlineLevel = If(solved, 2, 1)
+        Para(doc, "【ピアノ】").OutlineLevel = Word.WdOutlineLevel.wdOutlineLevel2
+        Para(doc, "【バイオリン】").OutlineLevel = Word.WdOutlineLevel.wdOutlineLevel2
+        Para(doc, "【フルート】").OutlineLevel = If(solved, Word.WdOutlineLevel.wdOutlineLevel2, Word.WdOutlineLevel.wdOutlineLevel1)
         If solved Then MyApp.ActiveWindow.View.Type = Word.WdViewType.wdOutlineView
         Return doc
     End Function
@@ -282,7 +282,7 @@ Public Class Exam4Tests
         Next
         Dim doc = NewDoc(lines.ToArray())
         doc.MailMerge.MainDocumentType = Word.WdMailMergeMainDocType.wdMailingLabels
-        doc.MailMerge.OpenDataSource(GetFolderPath(5) & "\" & source, SQLStatement:="SELECT * FROM `Sheet1$`")
+        doc.MailMerge.OpenDataSource(GetFolderPath(CSIDL_MYDOCUMENTS) & "\" & source, SQLStatement:="SELECT * FROM `Sheet1$`")
         doc.MailMerge.DataSource.StandInAddRecord("郵便番号", "100-0001", "住所", "東京都千代田区", "氏名", "山田花子")
         Dim r = FindRange(doc, "{")
         While r IsNot Nothing
@@ -310,7 +310,7 @@ Public Class Exam4Tests
             End With
         Next
         If Not solved Then t.Cell(8, 2).Range.Borders(Word.WdBorderType.wdBorderDiagonalUp).LineStyle = Word.WdLineStyle.wdLineStyleSingle
-        If solved Then doc.SaveAs(Keep(GetFolderPath(5) & "\" & file), Word.WdSaveFormat.wdFormatDocument97)
+        If solved Then doc.SaveAs(Keep(GetFolderPath(CSIDL_MYDOCUMENTS) & "\" & file), Word.WdSaveFormat.wdFormatDocument97)
         Return doc
     End Function
 

@@ -21,7 +21,7 @@ Public Class Exam5Tests
     End Function
 
     Private Function InDocuments(name As String) As String
-        Return InFolder(GetFolderPath(5), name)
+        Return InFolder(GetFolderPath(CSIDL_MYDOCUMENTS), name)
     End Function
 
     Private Function InTemp(name As String) As String
@@ -104,7 +104,7 @@ Public Class Exam5Tests
 
     ' Q03: the picture 80% across the inside margin; a 3 by 6 empty table, window-wide, at the end.
     Private Function Doc503(solved As Boolean, Optional rows As Integer = 6, Optional relative As Single = 80,
-                            Optional from As Integer = Word.WdRelativeHorizontalPosition.wdRelativeHorizontalPositionInnerMarginArea) As Word.Document
+                            Optional from As Word.WdRelativeHorizontalPosition = Word.WdRelativeHorizontalPosition.wdRelativeHorizontalPositionInnerMarginArea) As Word.Document
         Dim d = NewDoc("スポーツクラブのご案内", "写真のとおり新しいプールが完成しました。", "ここに表が入る")
         d.Shapes.AddPicture("pool.jpg", Anchor:=d.Paragraphs(1).Range)
         If solved Then
@@ -148,7 +148,7 @@ Public Class Exam5Tests
         Dim box = d.Shapes.AddTextbox(Microsoft.Office.Core.MsoTextOrientation.msoTextOrientationHorizontal, 0, 0, 200, 40, d.Paragraphs(5).Range)
         box.TextFrame.TextRange.Text = "詳しくはここをクリック"
         If solved Then
-            d.Lists(1).Range.ListFormat.ListTemplate.ListLevels(1).ApplyPictureBullet(GetFolderPath(39) & "\ト音記号.jpg")
+            d.Lists(1).Range.ListFormat.ListTemplate.ListLevels(1).ApplyPictureBullet(GetFolderPath(CSIDL_MYPICTURES) & "\ト音記号.jpg")
             For i = 1 To links
                 Dim r = box.TextFrame.TextRange
                 r.Find.Execute(If(i = 1, "ここをクリック", "詳しく"))
@@ -254,7 +254,7 @@ Public Class Exam5Tests
     ' merged data shown with 渡村 晶子 left out.
     Private Function Doc510(excluded As Boolean, fields As Integer) As Word.Document
         Dim d = NewDoc("団体名称", "氏名　様", "", "合唱祭の打ち合わせについてご連絡します。")
-        d.MailMerge.OpenDataSource(GetFolderPath(5) & "\合唱団名簿.accdb")
+        d.MailMerge.OpenDataSource(GetFolderPath(CSIDL_MYDOCUMENTS) & "\合唱団名簿.accdb")
         d.MailMerge.MainDocumentType = Word.WdMailMergeMainDocType.wdEMail
         Dim names = {"後藤田", "吉田", "堀江", "松尾", "青木", "井上", "上田", "江口", "大野", "加藤", "木村", "工藤",
                      "小林", "斉藤", "杉山", "田中", "渡村", "秋元", "中村"}
@@ -374,8 +374,7 @@ Public Class Exam5Tests
 
     <Fact>
     Public Sub Q515_passes_on_solved_document()
-        Dim d = NewFromTemplate("レポート（エッセンシャル）", "企画書", "変更案.docx")
-        Watermark(d, 96)
+        Watermark(NewFromTemplate("レポート（エッセンシャル）", "企画書", "変更案.docx"), 96)
         Assert.Equal("TT", Marks(15, 2))
     End Sub
 
@@ -428,7 +427,7 @@ Public Class Exam5Tests
 
     <Fact>
     Public Sub Q518_passes_on_solved_document()
-        Doc518(True, GetFolderPath(5))
+        Doc518(True, GetFolderPath(CSIDL_MYDOCUMENTS))
         Assert.Equal("TT", Marks(18, 2))
     End Sub
 
@@ -437,7 +436,7 @@ Public Class Exam5Tests
         Dim d = NewDoc("和食処さくら", "会席コース", "松", "竹", "梅", "", "季節のお料理", "天ぷら", "", "ご家族でどうぞ", "お子様膳", "ハンバーグ")
         If solved Then
             With d.Paragraphs(11).Range.Font
-                .Fill.TwoColorGradient(1, 1)
+                .Fill.TwoColorGradient(Microsoft.Office.Core.MsoGradientStyle.msoGradientHorizontal, 1)
                 .Fill.ForeColor.RGB = 25983
                 .Fill.ForeColor.ObjectThemeColor = Word.WdThemeColorIndex.wdThemeColorAccent4
                 .Bold = True
@@ -457,7 +456,7 @@ Public Class Exam5Tests
 
     Private Shared Sub Doc520(folder As String, split As Boolean)
         NewDoc("ポイントカードのご案内", "ポイントを貯める", "お買い物で貯まります。", "ポイントを使う", "500ポイントから使えます。")
-        If folder <> "" Then MyApp.Options.DefaultFilePath(Word.WdDefaultFilePath.wdAutoRecoverPath) = GetFolderPath(5) & "\" & folder
+        If folder <> "" Then MyApp.Options.DefaultFilePath(Word.WdDefaultFilePath.wdAutoRecoverPath) = GetFolderPath(CSIDL_MYDOCUMENTS) & "\" & folder
         MyApp.ActiveWindow.Split = split
     End Sub
 
@@ -526,8 +525,7 @@ Public Class Exam5Tests
         Assert.Equal("FT", Marks(17, 2))                      ' the footer on every page
         NewFromTemplate("", "社内ニュース4月号", "社内報.docx")
         Assert.Equal("FF", Marks(1, 2))                       ' a blank document, not the template
-        Dim d = Doc510(True, 2)
-        d.MailMerge.ViewMailMergeFieldCodes = True
+        Doc510(True, 2).MailMerge.ViewMailMergeFieldCodes = True
         Assert.Equal("TTF", Marks(10, 3))                     ' field codes still shown
         MyApp.CommandBars("Mail Merge Panes").Visible = False
         MyApp.ActiveDocument.MailMerge.ViewMailMergeFieldCodes = False
@@ -551,9 +549,7 @@ Public Class Exam5Tests
         Assert.Equal("TF", Marks(15, 2))                      ' 120 pt
         Watermark(NewFromTemplate("レポート（エッセンシャル）", "企画書", "変更案.docx"), 96).Fill.ForeColor.RGB = &HFF
         Assert.Equal("TF", Marks(15, 2))                      ' red, not automatic
-        Dim d As Word.Document
-        d = NewFromTemplate("ニュースレター（フォーマル）", "社内ニュース4月号", "社内報.docx")
-        SetAccents(d, &H3BD17F, &H4D50C0)
+        SetAccents(NewFromTemplate("ニュースレター（フォーマル）", "社内ニュース4月号", "社内報.docx"), &H3BD17F, &H4D50C0)
         Assert.Equal("TF", Marks(1, 2))                       ' another colour scheme
         Doc518(True, Path.Combine(Path.GetTempPath(), "word2010-exam5"))
         Assert.Equal("TF", Marks(18, 2))                      ' saved outside Documents
@@ -573,7 +569,7 @@ Public Class Exam5Tests
         Assert.Equal("FT", Marks(19, 2))                      ' the next paragraph struck too
         Doc517(True, "情報システム部", 1)
         Assert.Equal("TF", Marks(17, 2))                      ' every paragraph kept together
-        Doc518(True, GetFolderPath(5), vbTab)
+        Doc518(True, GetFolderPath(CSIDL_MYDOCUMENTS), vbTab)
         Assert.Equal("FT", Marks(18, 2))                      ' columns split by tabs
     End Sub
 
