@@ -20,7 +20,6 @@ Namespace Microsoft.Office.Interop.Word
         Friend ReadOnly CommentList As New List(Of Comment)
         Friend ReadOnly ListData As New Dictionary(Of Integer, ListTemplate)
         Friend ReadOnly TableData As New Dictionary(Of Integer, TableData)
-        Friend ReadOnly TocList As New List(Of TableOfContents)
         Friend NextId As Integer = 1
 
         Public ReadOnly Property ActiveWindow As Window

@@ -829,10 +829,8 @@ Namespace Microsoft.Office.Interop.Word
 
     Public Class Hyperlinks
         Implements IEnumerable
-        Private ReadOnly range As Range
         Private ReadOnly items As List(Of Object)
         Friend Sub New(range As Range)
-            Me.range = range
             items = range.Story.ValuesOf("HL", range.Start, range.End)
         End Sub
         Public ReadOnly Property Count As Integer

@@ -82,8 +82,7 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub InsertBreak(Optional Type As Object = WdBreakType.wdPageBreak)
             Story.Replace(startPos, endPos, Chr(12))
             If CInt(Type) <> WdBreakType.wdPageBreak AndAlso CInt(Type) <> WdBreakType.wdColumnBreak AndAlso CInt(Type) <> WdBreakType.wdLineBreak Then
-                Dim section = Story.Doc.SectionAt(startPos + 1).Data
-                Dim copy = Document.CloneData(section)
+                Dim copy = Document.CloneData(Story.Doc.SectionAt(startPos + 1).Data)
                 copy.BreakType = CInt(Type)
                 Story.Props(startPos)("SB") = copy
             End If
