@@ -1,4 +1,3 @@
-Imports Microsoft.Office.Interop
 Imports Microsoft.Office.Interop.Word
 
 Partial Module Answer4

@@ -1,6 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports VB = Microsoft.VisualBasic
 Imports word = Microsoft.Office.Interop.Word
 Partial Module Answer5
 	
